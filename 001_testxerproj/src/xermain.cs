@@ -18,6 +18,7 @@ namespace testxerproj
 	{
 		public static void Main(string[] args)
 		{
+			Application.Run(new Form1());
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
