@@ -5,7 +5,7 @@ Imports CyvoVex.MPCMainA
 Partial Public Class FormCustomConstructs
     Inherits System.Windows.Forms.Form
 
-    Private Sub FRMCustomConstructs_Load(sender As Object, e As EventArgs)
+    Private Sub FRMCustomConstructs_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         GetCCMilestonesObject()
 

@@ -74,6 +74,7 @@ Partial Class FormRefreshscreen
         Me.LeavescheduleOpen = New System.Windows.Forms.CheckBox()
         Me.CHKHighlightInactive = New System.Windows.Forms.CheckBox()
         Me.CHKReportInactive = New System.Windows.Forms.CheckBox()
+        Me.CHKMultifile = New System.Windows.Forms.CheckBox()
         Me.Panel6 = New System.Windows.Forms.Panel()
         Me.Panel7 = New System.Windows.Forms.Panel()
         Me.Panel8 = New System.Windows.Forms.Panel()
@@ -942,6 +943,14 @@ Partial Class FormRefreshscreen
         '
         'FormRefreshscreen
         '
+        '
+        'CHKMultifile
+        '
+        Me.CHKMultifile.Font = New System.Drawing.Font("Segoe UI", 9!)
+        Me.CHKMultifile.Location = New System.Drawing.Point(12, 600)
+        Me.CHKMultifile.Name = "CHKMultifile"
+        Me.CHKMultifile.Size = New System.Drawing.Size(300, 19)
+        Me.CHKMultifile.Text = "Symbols are tagged with project file nicknames"
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
@@ -951,6 +960,7 @@ Partial Class FormRefreshscreen
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.CHKHighlightInactive)
         Me.Controls.Add(Me.CHKReportInactive)
+        Me.Controls.Add(Me.CHKMultifile)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.GroupBox1)
@@ -1069,5 +1079,6 @@ End Sub
     Friend WithEvents Label7 As Label
     Public WithEvents CHKHighlightInactive As CheckBox
     Public WithEvents CHKReportInactive As CheckBox
+    Friend WithEvents CHKMultifile As CheckBox
     Friend WithEvents Panel1 As Panel
 End Class

@@ -140,7 +140,7 @@ Partial Public Class FormRefreshscreen
         CHKIgnoreTimes.CheckState = System.Windows.Forms.CheckState.Checked
         iRefreshOnlyVisibleTasks = Getregistrysettinginteger("iRefreshOnlyVisibleTasks", 0)
         refreshsymbolnotetype = Getregistrysettinginteger("refreshsymbolnotetype", 1)
-        refreshnotes = Getregistrysettinginteger("refreshnotes", 0)
+        MPCWizMain.refreshnotes = Getregistrysettinginteger("refreshnotes", 0)
         iReportProjectTasksNotMatched = Getregistrysettinginteger("iReportProjectTasksNotMatched", 1)
         ' In the multi-file modes, refresh-visible-only is cleared and locked. The nickname flag
         ' is read from the registry only in these modes and is 0 otherwise.
@@ -167,7 +167,7 @@ Partial Public Class FormRefreshscreen
         SetCheckBoxValue(CHKHighlightInactive, "iHighlightInactiveTasks")
         SetCheckBoxValue(CHKReportInactive, "iReportInactiveTasks")
         ' The note-source radios and combos are usable only while note refresh is on.
-        If refreshnotes = 1 Then
+        If MPCWizMain.refreshnotes = 1 Then
             RefreshNotes.CheckState = System.Windows.Forms.CheckState.Checked
             RBUpdateonlysymbolswithsymbolnotetags.Enabled = True
             RBUpdatesymbolnotesusingfieldsspecified.Enabled = True
@@ -181,7 +181,7 @@ Partial Public Class FormRefreshscreen
             CBFinishSymbolNote.Enabled = False
         End If
         ' Only types 1 and 2 select a radio. Any other stored value leaves both unchecked.
-        If refreshnotes = 1 Then
+        If MPCWizMain.refreshnotes = 1 Then
             If refreshsymbolnotetype = 1 Then
                 RBUpdateonlysymbolswithsymbolnotetags.Checked = True
             End If
@@ -454,8 +454,8 @@ Partial Public Class FormRefreshscreen
     ''' handler.
     ''' </summary>
     Private Sub RefreshNotes_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshNotes.CheckedChanged
-        refreshnotes = Getcheckboxvalue(RefreshNotes, "RefreshNotes")
-        If refreshnotes = 1 Then
+        MPCWizMain.refreshnotes = Getcheckboxvalue(RefreshNotes, "RefreshNotes")
+        If MPCWizMain.refreshnotes = 1 Then
             RBUpdateonlysymbolswithsymbolnotetags.Enabled = True
             RBUpdatesymbolnotesusingfieldsspecified.Enabled = True
             CBStartSymbolNote.Enabled = True
@@ -490,7 +490,7 @@ Partial Public Class FormRefreshscreen
         Setconstraintstuff()
     End Sub
 
-    Private Sub Multifile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Multifile_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHKMultifile.CheckedChanged
     End Sub
 
     Private Sub CHKHighlightObsoleteMilestones_CheckedChanged(sender As Object, e As EventArgs) Handles CHKHighlightObsoleteMilestones.CheckedChanged

@@ -13,14 +13,14 @@ Public Class FormUpdateProjectFromMilestones
         CBUpdateNote.CheckState = 0
     End Sub
 
-    Private Sub UpdatewithStartDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdatewithStartDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBUpdatewithStartDate.CheckedChanged
         If RBUpdatewithStartDate.Checked = True Then
             RBUpdatewithfinishdate.Checked = False
             whichMilestonesFieldtoUseforUpdate = "start"
         End If
     End Sub
 
-    Private Sub Updatewithfinishdate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Updatewithfinishdate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBUpdatewithfinishdate.CheckedChanged
         If RBUpdatewithfinishdate.Checked = True Then
             RBUpdatewithStartDate.Checked = False
             whichMilestonesFieldtoUseforUpdate = "finish"

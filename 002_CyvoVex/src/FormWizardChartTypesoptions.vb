@@ -11,7 +11,7 @@ Public Class FormWizardChartTypesoptions
         FormWizardChartTypes.Show()
     End Sub
 
-    Private Sub CBEV_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CBEV_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CBEV.TextChanged
         FNname = "frm_chartTypesNew_ev_TextChanged"
         'This routine is where the user can specify which of
         'the data sets correspond to the BCWP, BCWS and ACWP.
@@ -37,7 +37,7 @@ Public Class FormWizardChartTypesoptions
         Saveregistrysetting("spibarstring", spibarstring)
     End Sub
 
-    Private Sub CBEV_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CBEV_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CBEV.Leave
         FNname = "frm_chartTypesNew_ev_Leave"
         valuesetalignment = Trim(CBEV.Text)
     End Sub

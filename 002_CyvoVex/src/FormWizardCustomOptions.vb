@@ -211,7 +211,7 @@ skip:
       Updatecustomtitle()
    End Sub
 
-   Private Sub RBfromproject_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub RBfromproject_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBfromproject.CheckedChanged
       If bCustomOptionsInitialized = False Then Exit Sub
       If RBfromproject.Checked = True Then
          iCustomTitleOption = 2
@@ -240,7 +240,7 @@ skip:
    End Sub
 
 
-   Private Sub RBFromTemplate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+   Private Sub RBFromTemplate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBFromTemplate.CheckedChanged
       Dim objtemp As Object
       objtemp = objmilestonestemp
       If bCustomOptionsInitialized = False Then Exit Sub

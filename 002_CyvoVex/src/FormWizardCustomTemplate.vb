@@ -48,7 +48,7 @@ Public Class FormWizardCustomTemplate
                     'since some template are missing for a particular version of the software we will make a temporary array that cleans up and it's empty for the ones we don't
                     nLen = Len(customtemplatex(i)) 'for backslash insert
                     nPos = InStrRev(customtemplatex(i), "\")
-                    tempstring = Right((customtemplatex(i)), nLen - nPos)
+                    tempstring = Microsoft.VisualBasic.Right((customtemplatex(i)), nLen - nPos)
 
                     Try
                         ' Only templates whose file exists are listed. An exception from the check

@@ -74,8 +74,8 @@ Partial Module MPCCodedSummary
         arraynumber = 0
         fnname = "PutOutTasksdynamicrollup"
         On Error GoTo CatchError
-        earliestdateall = pcwizmain.projectstartdate
-        latestdateall = pcwizmain.projectfinishdate
+        earliestdateall = MPCcyvovexmain.projectstartdate
+        latestdateall = MPCcyvovexmain.projectfinishdate
         msgstringsub = " PutOutTasksdynamicrollup-1"
         bDebugMessages = True
         bDebugMessages = False
@@ -147,7 +147,7 @@ Partial Module MPCCodedSummary
             If CompareCodeLength < 3 Or CompareCodeLength > 20 Then CompareCodeLength = 5
             codelen = Len(fullcodetext)
             If CompareCodeLength < codelen Then
-                codetext = Left(fullcodetext, CompareCodeLength)
+                codetext = Microsoft.VisualBasic.Left(fullcodetext, CompareCodeLength)
             Else
                 codetext = fullcodetext
             End If

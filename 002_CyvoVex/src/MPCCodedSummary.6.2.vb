@@ -193,7 +193,7 @@ Partial Module MPCCodedSummary
                     End If
                 End If
             End If
-            pcwizfns.refreshstatusform("Scanning Project task: " & Str(tasknumber))
+            MPCWizFns.refreshstatusform("Scanning Project task: " & Str(tasknumber))
         Next objtask
         ' With no coded tasks nothing is drawn. Exit_Sub still sets the column width and lines
         ' per page.
@@ -354,7 +354,7 @@ Partial Module MPCCodedSummary
                     objmilestones.setcurrentpage(myNumberofPages)
                 End If
 
-                pcwizfns.refreshstatusform("Generating Page: " & Str(where) & " Row: " & Str(milerow))
+                MPCWizFns.refreshstatusform("Generating Page: " & Str(where) & " Row: " & Str(milerow))
 
                 If nsymbolsperline > 0 Then
                     onepercompleted = totalpercentmilestonescompleted / nsymbolsperline

@@ -12,8 +12,6 @@ Partial Module MPCCodedSummary
     ''' <summary>
     ''' An upper bound of 300 gives 301 slots, indices 0 through 300.
     ''' </summary>
-    Dim tasknamelist(300) As String
-    Dim tasknamecodelist(300) As String
 
     Dim tagstring As String
     Dim x As Integer

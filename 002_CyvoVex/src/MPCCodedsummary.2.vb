@@ -471,7 +471,7 @@ Partial Module MPCCodedsummary
 
                 Select Case FixedUpText(ptemplatename)
                     Case "dynamicrollup"
-                        Putouttasksdynamicrollup()
+                        Putouttasksdynamicrollup(False)
                     Case "codedfinishdates"
                         PutOutTasksCodedFinishDates()
                     Case "codedpresentationtimeline", "birdsonthewire"

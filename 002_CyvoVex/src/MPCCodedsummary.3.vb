@@ -87,7 +87,7 @@ label5:
             For Each tr In tasks
                 If tr Is Nothing Then GoTo label2
                 diagstring = "tsk unique ID" & tr.UniqueID
-                MilesSetStatusMessage("Scanning Project File: " & tr.UniqueID, "", "")
+                MPCRefreshmain.MilesSetStatusMessage("Scanning Project File: " & tr.UniqueID, "", "")
                 newargnum = GetCodeIndexforTask(tr)
                 ' Selection filtering applies only when SelectionFlag is longer than three
                 ' characters. It is applied here and in the plotting loop, so both see the same

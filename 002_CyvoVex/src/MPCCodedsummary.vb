@@ -47,7 +47,7 @@ Module MPCCodedsummary
     Private TaskTitle As String
     Private Mdate As String
     Private Nmilestones As Integer
-    Private ReadOnly Nmiles As Integer
+    Private Nmiles As Integer
     Private Afinish As String
     Private Bfinish As String
     Private SymText As String

@@ -306,7 +306,7 @@ Nextname:
         End With
     End Sub
     '=========================================================================================================================
-    Public Function Getrowindex(ByRef RowName As String, ByRef rownames() As String, ByRef nrownames As Integer) As Integer
+    Private Function Getrowindex(ByRef RowName As String, ByRef rownames() As String, ByRef nrownames As Integer) As Integer
         Dim index As Integer
         FNname = "getrowindex"
         ' 0 means "no row". Index 0 is never searched because rows start at 1.

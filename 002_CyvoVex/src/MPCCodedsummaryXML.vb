@@ -88,7 +88,7 @@ Partial Module MPCCodedsummaryXML
         objMiles = Nothing
     End Sub
 
-    Public Function Optimizedsymbology(symbologytype As Integer) As Integer
+    Private Function Optimizedsymbology(symbologytype As Integer) As Integer
         Optimizedsymbology = symbologytype
         ' Values 1 to 32 come back unchanged. Any other value only reaches Case Else, so the
         ' result is 1.
@@ -122,7 +122,7 @@ Partial Module MPCCodedsummaryXML
         End If
     End Function
 
-    Public Sub MilesSetPercentCompleteCodedSummary2(percentcomplete As Double)
+    Private Sub MilesSetPercentCompleteCodedSummary2(percentcomplete As Double)
 
         Try
             FNname = "MilesSetPercentCompleteCodedSummary2"
@@ -141,7 +141,7 @@ Partial Module MPCCodedsummaryXML
         End Try
 
     End Sub
-    Public Sub PutouttaskcelltagsCodedSummary(ByRef currentrow As Integer, uniqueidstring As String)
+    Private Sub PutouttaskcelltagsCodedSummary(ByRef currentrow As Integer, uniqueidstring As String)
         FNname = "putouttaskcelltagsCodedSummary"
         'Handles all of the column tags for new task, plus these extras
         'extracodetaskname
@@ -153,7 +153,7 @@ Partial Module MPCCodedsummaryXML
             objMiles = Nothing
         Next Ict
     End Sub
-    Public Function GetTaskColor(ByRef types As String) As Color
+    Private Function GetTaskColor(ByRef types As String) As Color
         FNname = "GetTaskColor"
         GetTaskColor = Color.Red
         For p = 1 To numberoftasknames
@@ -165,7 +165,7 @@ Partial Module MPCCodedsummaryXML
             End If
         Next p
     End Function
-    Public Function GetTaskTitle(ByRef types As String) As String
+    Private Function GetTaskTitle(ByRef types As String) As String
         FNname = "GetTaskTitle"
         GetTaskTitle = types
         For p = 1 To numberoftasknames
@@ -177,7 +177,7 @@ Partial Module MPCCodedsummaryXML
             End If
         Next p
     End Function
-    Public Function Isstatusdatefield(ByVal statusfield As String) As Boolean
+    Private Function Isstatusdatefield(ByVal statusfield As String) As Boolean
         FNname = "IsStatusDateField"
         Isstatusdatefield = False
         statusfield = FixedUpText(statusfield)
@@ -187,7 +187,7 @@ Partial Module MPCCodedsummaryXML
             Isstatusdatefield = True
         End If
     End Function
-    Public Sub GetTitles()
+    Private Sub GetTitles()
         FNname = "GetTitles"
 
         'Gets the titles and matches them up to their assigned colors
@@ -202,7 +202,7 @@ Partial Module MPCCodedsummaryXML
         ' throws IndexOutOfRangeException in this loop.
         numberoftasknames = 30
     End Sub
-    Public Sub Setsymprops(ByRef Row As Integer, ByRef Textpos As Integer, ByRef Datepos As Integer, ByRef Symsize As Double, ByRef Verticallevel As Integer, ByRef Symtype As Integer, ByRef Symcolor As Integer)
+    Private Sub Setsymprops(ByRef Row As Integer, ByRef Textpos As Integer, ByRef Datepos As Integer, ByRef Symsize As Double, ByRef Verticallevel As Integer, ByRef Symtype As Integer, ByRef Symcolor As Integer)
         FNname = "setsymprops"
 
         Try

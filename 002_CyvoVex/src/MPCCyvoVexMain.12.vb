@@ -100,7 +100,7 @@ Partial Module MPCcyvovexmain
         End If
         iShowBaseline = 1
         DontDoLinks = 0
-        setdateheadings = 1
+        MPCWizMain.setdateheadings = 1
         GetCustomTaskLinksShown()
 
 
@@ -157,7 +157,7 @@ Partial Module MPCcyvovexmain
         Else
             LegendHeight = Smartstringtodouble(objMilestonestemp.getlegendproperty(1, "height"))
 
-            setdateheadings = 0
+            MPCWizMain.setdateheadings = 0
             If Not BUsingCustomConstructTemplate Then
                 ' ptemplatename is taken from CustomTemplateType only here. A custom construct
                 ' template keeps the name it already had.
@@ -397,7 +397,7 @@ Partial Module MPCcyvovexmain
 
                     bsetupthecolumns = False
                     StandardOpts2()
-                    setdateheadings = 0
+                    MPCWizMain.setdateheadings = 0
                     PutOutTasksCoded()
 
                 Case "codedganttchart", "codedganttbars"
@@ -1123,7 +1123,7 @@ Partial Module MPCcyvovexmain
 
                 Case "percentcompletebargraph"
                     StandardOpts2()
-                    setdateheadings = 0
+                    MPCWizMain.setdateheadings = 0
                     bRefreshable = False
                     Putoutpercentagebars()
 
@@ -1673,7 +1673,7 @@ Partial Module MPCcyvovexmain
 
             ' Date headings are added only if nothing cleared setdateheadings. The custom-template
             ' path, codedsymbolsandbars2 and percentcompletebargraph all clear it.
-            If setdateheadings = 1 Then SetDateHeadingsNew()
+            If MPCWizMain.setdateheadings = 1 Then SetDateHeadingsNew()
 35003:
             Dim FNr As String
             ' This restores the logarithmic view that was turned off before the import.

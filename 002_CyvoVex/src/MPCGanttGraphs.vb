@@ -1,25 +1,5 @@
 Module MPCGanttGraphs
 	Private x As Integer
-	Public Function getrowindex(ByRef RowName As String, ByRef rownames() As String, ByRef nrownames As Integer) As Integer
-
-		' Returns the 1-based position of the first matching name, or 0 when nothing matches or
-		' the list is empty. Element 0 is never checked.
-		getrowindex = 0
-
-		If nrownames < 1 Then
-			getrowindex = 0
-			GoTo cleanup
-		End If
-
-		For x = 1 To nrownames
-			If RowName = rownames(x) Then
-				getrowindex = x
-				GoTo cleanup
-			End If
-		Next x
-
-cleanup:
-	End Function
 	Private Sub settoolboxHorizontalConnectorProperty(ByRef whichconn As Integer, ByRef whichtype As String, ByRef whichchoice As Integer)
 		Select Case whichtype
 			Case "type"

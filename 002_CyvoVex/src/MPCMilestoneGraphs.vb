@@ -60,7 +60,7 @@ Module MPCMilestoneGraphs
 
 
                     MPCXml.PutOutColumnValuesxml(f, MPCWizMain.currentrow)
-                    MPCcyvovexaux.SetFixOutlineLevel(MPCWizMain.currentrow, msummarylevel)
+                    MPCcyvovexmain.SetFixOutlineLevel(MPCWizMain.currentrow, msummarylevel)
                     MPCRefreshTagging.Putouttaskcelltagsxml(MPCWizMain.currentrow, f)
 
                     If MPCWizMain.WhichMain = "customtemplate" Then

@@ -52,13 +52,13 @@ Module MPCPerformanceGraphs
         Dim temptaskoutlinelevel As Integer
 		
 		
-		MPCWizFns.ClearLegend()
+		pcwizfns.ClearLegend()
 		nLegendEntry = 1
 		
         Dim tempbaselinerow1 As Integer ' baseline start
         Dim tempbaselinerow2 As Integer ' baseline finish
 
-        With MPCMain.objmilestones
+        With MPCcyvovexmain.objmilestones
             .setlegendproperty(nLegendEntry, 3, 2, 4)
             .setlegendtext(nLegendEntry, "Current Plan")
         End With
@@ -119,7 +119,7 @@ Module MPCPerformanceGraphs
 		nLegendEntry = 0
         
 
-With MPCMain.objmilestones
+With MPCcyvovexmain.objmilestones
 
         For Each cellrange In MPCWizMain.tasks
             temptaskoutlinelevel = MPCWizFns.SmartStringToInt(CStr(cellrange.OutlineLevel), 1)
@@ -131,18 +131,18 @@ With MPCMain.objmilestones
             temppercentageindent = 0
             If cellrange Is Nothing Then Exit Sub
             
-            tempstring = MPCcyvovexaux.GetTaskValue(cellrange, MPCMain.projectrefreshvariable)
+            tempstring = MPCcyvovexaux.GetTaskValue(cellrange, MPCcyvovexmain.projectrefreshvariable)
 
             ' NTotalTasksImported is not reset in this routine, so it keeps adding across calls.
             MPCWizMain.NTotalTasksImported = MPCWizMain.NTotalTasksImported + 1
             MPCWizMain.currentrow = MPCWizMain.currentrow + 1
 
-            MPCTasks.PutOutColumnValues(cellrange, MPCWizMain.currentrow)
+            MPCcyvovexmain.PutOutColumnValues(cellrange, MPCWizMain.currentrow)
 
 
-            MPCcyvovexaux.SetFixOutlineLevel(MPCWizMain.currentrow, cellrange.OutlineLevel)
+            MPCcyvovexmain.SetFixOutlineLevel(MPCWizMain.currentrow, cellrange.OutlineLevel)
 
-            MPCMain.lastoutlinelevel = MPCWizFns.SmartStringToInt(CStr(cellrange.OutlineLevel), 1)
+            MPCcyvovexmain.lastoutlinelevel = MPCWizFns.SmartStringToInt(CStr(cellrange.OutlineLevel), 1)
 
             '' here we need to put each of the baseline items onto the master schedule
             MPCWizMain.TempStartSymText1 = MPCWizFns.GetSymbolNoteorText(MPCWizMain.StartSymbolTextLine1, cellrange)
@@ -319,7 +319,7 @@ End With
 		' entry already filled. After the current plan entry, that value is 1.
 		nLegendEntry = nLegendEntry + 1
 		
-		With MPCMain.objmilestones
+		With MPCcyvovexmain.objmilestones
 			' This must stay the same formula as the symbols drawn per task, or the legend swatch
 			' will not match the bars. For rowMultbaseX = 4 the entry shows symbols 7 and 8 with
 			' bar 4.
@@ -342,7 +342,7 @@ End With
 		
 		' errortext still reads "start" if an assignment below throws before the routine reaches
 		' "finish".
-		MPCMain.errortext = "start"
+		MPCcyvovexmain.errortext = "start"
 
 		MPCWizMain.columnleft(1) = "name"
 		MPCWizMain.columnleft(2) = "none"
@@ -364,7 +364,7 @@ End With
 		MPCWizMain.columnright(8) = "none"
 		MPCWizMain.columnright(9) = "none"
 		MPCWizMain.columnright(10) = "none"
-		MPCMain.errortext = "finish"
+		MPCcyvovexmain.errortext = "finish"
 	End Sub
 	
 	''' <summary>
@@ -382,14 +382,14 @@ End With
 		Dim temprowtoputto As Integer
 		Dim temppagenumber As Integer
 		Dim temparrayofzerosandbelow(128) As Integer
-		Dim ntempdateformat As Integer = MPCcyvovexaux.GetDateFormat
+		Dim ntempdateformat As Integer = MPCcyvovexmain.GetDateFormat
 		
 		Dim tempprojectstartdate As String
 		Dim tempprojectenddate As String
-		MPCMain.errortext = "start"
+		MPCcyvovexmain.errortext = "start"
 
         Dim tempstartdate As String
-        With MPCMain.objmilestones
+        With MPCcyvovexmain.objmilestones
 
         
         MPCWizMain.Checkforescapekey()
@@ -413,7 +413,7 @@ End With
 			' from the start date.
 			tempprojectstartdate = "1/1/2001"
 			tempprojectenddate = "4/10/2001"
-			ntempdateformat = MPCcyvovexaux.GetDateFormat
+			ntempdateformat = MPCcyvovexmain.GetDateFormat
 			' Any other format value keeps the month-first strings set just above.
 			Select Case ntempdateformat
 				
@@ -436,7 +436,7 @@ End With
 			.SetDateHeading(2, "daily", 3) ' middle
 			
 			temprowtoputto = 1
-			MPCMain.currentpage = 1
+			MPCcyvovexmain.currentpage = 1
 			.use20columns
             ''
             ''    here's where the legend is set by turning it on or off
@@ -456,11 +456,11 @@ End With
             ' Falls back to 10 lines per page when the chart reports no usable number.
             MPCWizMain.LinesPerPage = MPCWizFns.SmartStringToInt(CStr(.getlinesperpage), 10)
             .ResetEscapeKey()
-            MPCMain.bcanceltasks = False
+            MPCcyvovexmain.bcanceltasks = False
 		Catch 
             MPCWizFns.Logerrormessage("E2", "putoutpercentagebars")
 		End Try
-        MPCMain.numberofrows = MPCWizMain.objproject.Tasks.Count
+        MPCcyvovexmain.numberofrows = MPCWizMain.objproject.Tasks.Count
         ' Marks the final row in hidden column 1, and is skipped when no task will be drawn.
         If taskcount > 0 Then .putcell(taskcount, 1, "last task")
         
@@ -473,7 +473,7 @@ End With
 				
 				MPCWizMain.currenttask = MPCWizMain.currentrow
 				' Once cancelled, the loop ends and the rows already drawn stay on the chart.
-				If MPCMain.bcanceltasks = True Then
+				If MPCcyvovexmain.bcanceltasks = True Then
 					Exit For
 				End If
 				If cellrange Is Nothing Then
@@ -496,7 +496,7 @@ End With
 					
 					
 					MPCWizMain.TS = cellrange
-					MPCcyvovexaux.SetFixOutlineLevel(MPCWizMain.currentrow, cellrange.OutlineLevel)
+					MPCcyvovexmain.SetFixOutlineLevel(MPCWizMain.currentrow, cellrange.OutlineLevel)
 					MPCWizMain.hyperlinkstring = cellrange.HyperlinkAddress
 				End If
 			Catch exception5 As System.Exception
@@ -506,7 +506,7 @@ End With
 			End Try
 			
 			Try 
-                MPCWizFns.Refreshstatusform("Task:" & CStr(MPCWizMain.currentrow) & " of: " & CStr(MPCMain.numberofrows))
+                MPCWizFns.Refreshstatusform("Task:" & CStr(MPCWizMain.currentrow) & " of: " & CStr(MPCcyvovexmain.numberofrows))
 				
 				' Column 2 receives the whole-number percent.
 				tt = CInt(cellrange.PercentComplete)
@@ -541,19 +541,19 @@ End With
 			'begin by handling the page breaks
 			
 			Try 
-                MPCMain.errortext = "newpage"
+                MPCcyvovexmain.errortext = "newpage"
 				' The page number only ever moves forward. A LinesPerPage of 0 makes the division
 				' infinite, CInt then throws, and the catch logs E3.
 				temppagenumber = CInt(MPCWizMain.currentrow / MPCWizMain.LinesPerPage) + 1
-				If temppagenumber > MPCMain.currentpage Then
+				If temppagenumber > MPCcyvovexmain.currentpage Then
 					.setcurrentpage(temppagenumber)
-					MPCMain.currentpage = temppagenumber
+					MPCcyvovexmain.currentpage = temppagenumber
 				End If
 			Catch exception3 As System.Exception
                 MPCWizFns.Logerrormessage("E3", "putoutpercentagebars")
 			End Try
 		Next cellrange
-MPCMain.errortext = "finish"
+MPCcyvovexmain.errortext = "finish"
 End With
 
     End Sub

@@ -314,7 +314,7 @@ FoundIt:
                 Call Logthis("setcurrentpage in Milestones", "formatslides")
 
                 Call Logthis("4.3", "formatslidescurrentpresentation")
-                MPCRefreshmain.MilesSetStatusMessage("Copying page: " & Str(pp) & " Of " & Str(numberofpages))
+                MPCmilesrefreshmain.MilesSetStatusMessage("Copying page: " & Str(pp) & " Of " & Str(numberofpages))
                 Call Logthis("4.4", "formatslidescurrentpresentation")
                 'When pasting at end sometimes PowerPoint or Milestones gets busy and waiting loop lengths are needed.
 

@@ -19,11 +19,11 @@ Partial Module MPCResourceGraphs
 
         MPCWizMain.FNname = "TasksForEachResource"
         Dim mymilestones As Object
-        mymilestones = MPCMain.objmilestones
+        mymilestones = MPCcyvovexmain.objmilestones
         totaltasks = 0
         Dim c1 As Integer
         c1 = 0
-        MPCMain.errortext = "start"
+        MPCcyvovexmain.errortext = "start"
         Dim howmany As Integer
         Dim tempstring As String
         Dim Assigns As Microsoft.Office.Interop.MSProject.Assignments
@@ -36,7 +36,7 @@ Partial Module MPCResourceGraphs
         Try
             If intGanttLoc < 1 Then
                 MPCWizFns.ApplyAGanttView()
-                MPCMain.MicrosoftProjectObject.Application.SelectAll()
+                MPCcyvovexmain.MicrosoftProjectObject.Application.SelectAll()
             End If
             MPCWizMain.tasks = MPCWizMain.objproject.Application.ActiveSelection.Tasks
         Catch ex As Exception
@@ -49,7 +49,7 @@ Partial Module MPCResourceGraphs
             GoTo done
         End If
         mymilestones.setcolumnproperty(1, "Indent", 0)
-        MPCMain.resourcename = mymilestones.getresourcename()
+        MPCcyvovexmain.resourcename = mymilestones.getresourcename()
         Try
             MPCWizFns.ApplyAResourceView()
         Catch ex As Exception
@@ -63,7 +63,7 @@ Partial Module MPCResourceGraphs
             ' Only this template indents column 1; every other template keeps the indent of 0 set
             ' above.
             If MPCWizMain.ptemplatename = "tasksbyresource" Then mymilestones.setcolumnproperty(1, "indent", 0.14)
-            MPCMain.bGettingAssignmentData = True
+            MPCcyvovexmain.bGettingAssignmentData = True
         Catch ex As Exception
             MPCWizFns.Logerrormessage("E1", "TasksForEachResource")
         End Try
@@ -80,7 +80,7 @@ Partial Module MPCResourceGraphs
                     MPCWizMain.Checkforescapekey()
                     ' Cancelling jumps to cleanup, so rows already written are refreshed and kept,
                     ' but SetDateHeadings is not run.
-                    If MPCMain.bcanceltasks Then GoTo cleanup
+                    If MPCcyvovexmain.bcanceltasks Then GoTo cleanup
                     ' The empty branches act as filters. "overallocated" keeps only over-allocated
                     ' resources, and "singleresource" keeps only the one whose fixed-up name
                     ' matches the registry value (default "none").
@@ -149,8 +149,8 @@ Partial Module MPCResourceGraphs
                         mymilestones.setcolumnproperty(11, "ColumnHeadingLine1", "Cost")
 
                         For Each tempassign In Assigns
-                            MPCMain.taskuniqueid = tempassign.TaskUniqueID
-                            MPCMain.taskid = tempassign.TaskID
+                            MPCcyvovexmain.taskuniqueid = tempassign.TaskUniqueID
+                            MPCcyvovexmain.taskid = tempassign.TaskID
                             taskname = tempassign.TaskName
 
                             Dim taskbarleft As String
@@ -163,11 +163,11 @@ Partial Module MPCResourceGraphs
                             c1 = c1 + 1
                             ' The task is looked up by its ID in the plan, not by its unique ID.
                             MPCWizMain.TS = MPCWizMain.objproject.Tasks.Item(tempassign.TaskID)
-                            MPCMain.bGettingAssignmentData = False
+                            MPCcyvovexmain.bGettingAssignmentData = False
                             MPCWizMain.currenttask = c1
-                            MPCTasks.PutOutColumnValues((MPCWizMain.TS), c1)
+                            MPCcyvovexmain.PutOutColumnValues((MPCWizMain.TS), c1)
                             ' note VERY ANNOYING!  outputColumnValues RESETS the taskuniqueID to zero each time!
-                            MPCMain.taskuniqueid = tempassign.TaskUniqueID
+                            MPCcyvovexmain.taskuniqueid = tempassign.TaskUniqueID
                             wbsstring = MPCWizMain.TS.WBS
                             mymilestones.SetOutlineLevel(c1, 2)
                             mymilestones.putcell(c1, 7, " " & theres.Name)
@@ -229,7 +229,7 @@ cleanup:
         MPCcyvovexaux.Refreshmilestones()
         mymilestones.KeepScheduleOpen()
 done:
-        MPCMain.errortext = "finish"
+        MPCcyvovexmain.errortext = "finish"
         mymilestones = Nothing
     End Sub
 

@@ -13,7 +13,7 @@ Partial Module MPCResourceGraphs
         Dim taskuniqueid As Integer
         FNname = "overallocated"
         Dim objmilestones
-        objmilestones = MPCMain.objmilestones
+        objmilestones = MPCcyvovexmain.objmilestones
         tasks = objproject.Application.ActiveSelection.Tasks
         objmilestones.setmiscproperty("SummaryBarIgnoreFillToStatus", 0)
         resourcename = objmilestones.getresourcename()
@@ -71,7 +71,7 @@ Partial Module MPCResourceGraphs
                         k = currentrowint
                         For Each currentassignment In resourceassignment
                             taskname = currentassignment.TaskName
-                            MPCMain.taskid = currentassignment.TaskID
+                            MPCcyvovexmain.taskid = currentassignment.TaskID
                             taskuniqueid = currentassignment.TaskUniqueID
                             taskstart = currentassignment.Start
                             taskfinish = currentassignment.Finish
@@ -79,7 +79,7 @@ Partial Module MPCResourceGraphs
                             objmilestones.putcell(currentrowint, 1, taskname)
                             TS = currentassignment
                             x = 1
-                            wbsstring = GetWBSString(taskuniqueid, MPCMain.taskid)
+                            wbsstring = GetWBSString(taskuniqueid, MPCcyvovexmain.taskid)
                             objmilestones.putcell(currentrowint, 2, wbsstring)
 
                             ' Task rows sit at level 2 beneath their resource's level-1 row.
@@ -119,7 +119,7 @@ Partial Module MPCResourceGraphs
     End Sub
     Public Sub SetDateHeadings(ByRef totaltasks As Integer)
         Dim objmilestones
-        objmilestones = MPCMain.objmilestones
+        objmilestones = MPCcyvovexmain.objmilestones
         FNname = "setdateheadings"
         errortext = "start"
 
@@ -233,7 +233,7 @@ Partial Module MPCResourceGraphs
         GetResourceName = " "
         Try
             Dim objmilestones
-            objmilestones = MPCMain.objmilestones
+            objmilestones = MPCcyvovexmain.objmilestones
             resourcename = objmilestones.getresourcename
             objmilestones = Nothing
             errortext = "finish"

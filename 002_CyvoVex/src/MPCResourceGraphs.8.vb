@@ -13,7 +13,7 @@ Partial Module MPCResourceGraphs
         'UnStartedtasksbyResource
 
         Dim objmilestones As Object
-        objmilestones = MPCMain.objmilestones
+        objmilestones = MPCcyvovexmain.objmilestones
         Dim R As Integer
         Dim x As Integer
         Dim trow As Integer, TRES As Integer, TCOST As Integer
@@ -81,7 +81,7 @@ Partial Module MPCResourceGraphs
 
         Try
 
-            rproj = MPCMain.objmilestones
+            rproj = MPCcyvovexmain.objmilestones
             proj = MPCWizMain.objproject
             SetResourceValuesetAlignment()
 

@@ -14,7 +14,7 @@ Partial Module MPCResourceGraphs
         Dim repeatloop As Integer
         Dim numberoftasks As Integer
         'start it up
-        objmilestones = MPCMain.objmilestones
+        objmilestones = MPCcyvovexmain.objmilestones
         repeatloop = 0
         MPCWizMain.FNname = "resourcereport2"
         maxlevel = 0
@@ -34,7 +34,7 @@ Partial Module MPCResourceGraphs
         For Each objtask In MPCWizMain.objproject.Tasks
             MPCWizMain.Checkforescapekey()
             ' Cancelling jumps past the loop, but the schedule is still kept open.
-            If MPCMain.bcanceltasks = True Then GoTo check
+            If MPCcyvovexmain.bcanceltasks = True Then GoTo check
             If Not objtask Is Nothing Then
                 repeatloop = repeatloop + 1
                 celltext = "Task: " & repeatloop & " of: " & numberoftasks
@@ -93,7 +93,7 @@ Partial Module MPCResourceGraphs
         Next
         objmilestones = Nothing
 check:
-        With MPCMain.objmilestones
+        With MPCcyvovexmain.objmilestones
             .KeepScheduleOpen()
         End With
     End Sub

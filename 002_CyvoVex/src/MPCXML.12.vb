@@ -69,7 +69,7 @@ Partial Module MPCXml
                 If xmlISsummary(i) And MPCWizMain.WhichMain = "customtemplate" Then
                     skipSymbols = True
                 Else
-                    MPCcyvovexaux.SetFixOutlineLevel((MPCWizMain.currentrow), CShort(xmlOutlineLevel(i)))
+                    MPCcyvovexmain.SetFixOutlineLevel((MPCWizMain.currentrow), CShort(xmlOutlineLevel(i)))
 
                     symbolText = GetTaskValuexml(i, MPCWizMain.StartSymbolTextLine1)
                     symbolText = MPCWizFns.FormatSymbolText(symbolText, (MPCWizMain.StartSymbolTextLine1))
@@ -179,11 +179,11 @@ Partial Module MPCXml
                 objMiles.putcell(MPCWizMain.currentrow, 2, symbolText)
 
                 If xmlISsummary(i) Then
-                    MPCcyvovexaux.CheckEarlyLateDates(xmlFinishDate(i))
-                    MPCcyvovexaux.CheckEarlyLateDates(xmlStartDate(i))
+                    MPCcyvovexmain.CheckEarlyLateDates(xmlFinishDate(i))
+                    MPCcyvovexmain.CheckEarlyLateDates(xmlStartDate(i))
                 End If
 
-                MPCcyvovexaux.SetFixOutlineLevel((MPCWizMain.currentrow), CShort(xmlOutlineLevel(i)))
+                MPCcyvovexmain.SetFixOutlineLevel((MPCWizMain.currentrow), CShort(xmlOutlineLevel(i)))
 
                 ' Critical tasks get finish symbol 4, and other tasks get 3. When no finish text
                 ' field is chosen, the tag uses "name".

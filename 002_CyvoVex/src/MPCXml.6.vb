@@ -127,7 +127,7 @@ nextloopfirst:
             XMLnumberoftasks = XMLnumberoftasks - 1
             numberoftasks = MPCWizMain.currenttask
             ' The same count is shown as the total in the progress text.
-            Call MPCcyvovexaux.AllocTaskMemory(numberoftasks)
+            Call MPCcyvovexmain.AllocTaskMemory(numberoftasks)
 skipalloc:
             MPCWizMain.currenttask = 0
 

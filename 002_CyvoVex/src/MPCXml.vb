@@ -129,7 +129,7 @@ Partial Module MPCXml
         ' The component is held as Object, so every member below is resolved at run time. A
         ' misnamed member fails only when it is called.
         msproject = MPCMainA.objmilestones
-        dfi = MPCcyvovexaux.GetDateFormat()
+        dfi = MPCcyvovexmain.GetDateFormat()
         teststring = ""
         teststring2 = ""
         Try

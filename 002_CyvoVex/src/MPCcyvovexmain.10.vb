@@ -147,45 +147,6 @@ Partial Module MPCcyvovexmain
         End With
     End Sub
 
-    ''' <summary>
-    ''' Maps a version string to its major number by prefix. "9.1" gives 9, "12.0" gives 12, and
-    ''' anything unmatched, such as "15.0", "1" or "", keeps the default of 14.
-    ''' </summary>
-    Public Function Getintprojectversion(ByRef instring As String) As Integer
-        FNname = "getintprojectversion"
-        Call Logthis("1", "getintprojectversion")
-        Getintprojectversion = 14
-        Try
-
-
-            ' Single-digit majors are checked on the first character only and return at once.
-            Select Case Left(instring, 1)
-                Case "9"
-                    Getintprojectversion = 9
-                    Exit Function
-                Case "8"
-                    Getintprojectversion = 8
-                    Exit Function
-            End Select
-
-            Select Case Left(instring, 2)
-                Case "10"
-                    Getintprojectversion = 10
-                Case "11"
-                    Getintprojectversion = 11
-                Case "12"
-                    Getintprojectversion = 12
-                Case "13"
-                    Getintprojectversion = 13
-                Case "14"
-                    Getintprojectversion = 14
-            End Select
-
-
-        Catch ex As Exception
-            Logerrormessage("E1", "getintmsprojectversion")
-        End Try
-    End Function
 
 
     ''' <summary>

@@ -4,7 +4,6 @@ Imports System.Runtime.InteropServices
 
 Module MPCcyvovexmain
 
-    Public objmilestones As Object
 
     Public pageearliestday As Date
     Public pagelatestday As Date
@@ -51,10 +50,10 @@ Module MPCcyvovexmain
             ' there are none.
             If currentrow < 1 Then
                 Dim numoflines As Integer
-                numoflines = MPCWizMain.objmilestones.getnumberoflines
+                numoflines = MPCcyvovexmain.objmilestones.getnumberoflines
 
                 If numoflines < 1 Then
-                    MPCWizMain.objmilestones.DisplayMessageBox("No tasks in current selection.  Current Flag: " & SelectionFlag)
+                    MPCcyvovexmain.objmilestones.DisplayMessageBox("No tasks in current selection.  Current Flag: " & SelectionFlag)
                     CleanupAndEnd()
                 End If
             Else

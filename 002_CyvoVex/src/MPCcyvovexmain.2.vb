@@ -141,7 +141,7 @@ Notasks:
 
                 If ptasks Is Nothing Then
 
-                    MPCWizMain.objmilestones.DisplayMessageBox("No tasks in current selection.  Current Flag: " & SelectionFlag)
+                    MPCcyvovexmain.objmilestones.DisplayMessageBox("No tasks in current selection.  Current Flag: " & SelectionFlag)
                     CleanupAndEnd()
 
                 End If
@@ -159,7 +159,7 @@ Notasks:
                     Refreshstatusform("Scanning Tasks" & Str(currenttask))
                     ' Stops scanning once more than 20000 matching tasks are counted.
                     If currenttask > 20000 Then
-                        MPCWizMain.objmilestones.DisplayMessageBox("Microsoft Project File Exceeds 20000 Tasks")
+                        MPCcyvovexmain.objmilestones.DisplayMessageBox("Microsoft Project File Exceeds 20000 Tasks")
                         CleanupAndEnd()
                     End If
                 Next
@@ -174,7 +174,7 @@ Notasks:
 
             If currenttask < 1 Then
                 'No Tasks found in current selection
-                MPCWizMain.objmilestones.DisplayMessageBox("No tasks in current selection.  Current Flag: " & SelectionFlag)
+                MPCcyvovexmain.objmilestones.DisplayMessageBox("No tasks in current selection.  Current Flag: " & SelectionFlag)
                 CleanupAndEnd()
             End If
             'Make room for all of the tasks

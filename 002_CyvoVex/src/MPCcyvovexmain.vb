@@ -12,7 +12,6 @@ Partial Module MPCcyvovexmain
     Friend TaskTextField3_Linking As String
     Friend TaskNoteField_Linking As String
     Friend Project_File_Nickname As String
-    Friend Toolbox_Row As Integer
     Friend bupdatecolumns As Boolean
     Friend iAddSymbology As Integer
     Friend symbologytypeindex As Integer
@@ -106,20 +105,6 @@ Partial Module MPCcyvovexmain
     Private ParentPath As String
     Private UniqueID() As String
 
-    Friend Sub CloseProject()
-        FNname = "CloseProject"
-        Logthis("1", "CloseProject")
-        Try
-            FNname = "CloseProject"
-            errortext = "Start"
-            ' This releases only this module's reference to the open project. Later calls that
-            ' read objproject, such as Checkforbaddates, need it to be set again first.
-            objproject = Nothing
-            errortext = "Finish"
-        Catch ex As Exception  'error handling
-            Logerrormessage("E1", "CloseProject")
-        End Try
-    End Sub
     Friend Function GetDateFormat() As Integer
         FNname = "GetDateFormat"
         Logthis("1", "GetDateFormat")

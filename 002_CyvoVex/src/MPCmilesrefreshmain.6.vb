@@ -10,7 +10,7 @@ Partial Module MPCmilesrefreshmain
     ''' formatted task values, and rewrites all four together if any one differs.
     ''' </summary>
     Sub RefreshOneSymbolText(ByRef datematchtype As String, ByRef SymbolTextmatch As String, ByRef mlstask As Integer, ByRef nsym As Integer,
-ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As String, ByRef SymbolTextindividualtype3 As String, ByVal symbolnoteindividualtype As String, ByVal tsk)
+ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As String, ByRef SymbolTextindividualtype3 As String, ByVal symbolnoteindividualtype As String, ByVal tsk As Object)
         Dim scolname As String
         Try
 
@@ -96,7 +96,7 @@ ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As Str
         End Try
     End Sub
 
-    Sub RefreshOneSymbolNoteUsingFields(ByRef datematchtype As String, ByRef mlstask As Integer, ByRef nsym As Integer, ByVal tsk)
+    Sub RefreshOneSymbolNoteUsingFields(ByRef datematchtype As String, ByRef mlstask As Integer, ByRef nsym As Integer, ByVal tsk As Object)
         ' Note refresh is switched off entirely while this setting is 0.
         If refreshsymbolnotes = 0 Then Exit Sub
         Dim notetable, datatext, notefield, taggedvalue, currentnotefield, symbolnote As String
@@ -109,15 +109,15 @@ ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As Str
         ' Only "start" and "finish" are handled; any other type leaves the note untouched.
         Select Case datematchtype
             Case "start"
-                datatext = CyvoVex.FormRefreshscreen.CBstartnotetext.Text
+                datatext = CyvoVex.FormRefreshscreen.CBStartSymbolNote.Text
                 notefield = FixedUpText(datatext)
-                FormRefreshscreen.CBstartnotetext.Text = datatext
+                FormRefreshscreen.CBStartSymbolNote.Text = datatext
 
             Case "finish"
-                datatext = FormRefreshscreen.CBfinishnotetext.Text
+                datatext = FormRefreshscreen.CBFinishSymbolNote.Text
 
                 notefield = FixedUpText(datatext)
-                FormRefreshscreen.CBfinishnotetext.Text = datatext
+                FormRefreshscreen.CBFinishSymbolNote.Text = datatext
 
             Case Else
                 Exit Sub
@@ -138,7 +138,7 @@ ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As Str
         End If
     End Sub
 
-    Sub RefreshOneSymbolNote(ByRef mlstask As Integer, ByRef nsym As Integer, ByVal symbolnoteindividualtype As String, ByVal tsk)
+    Sub RefreshOneSymbolNote(ByRef mlstask As Integer, ByRef nsym As Integer, ByVal symbolnoteindividualtype As String, ByVal tsk As Object)
         ' Note refresh is switched off entirely while this setting is 0.
         If refreshsymbolnotes = 0 Then Exit Sub
         Dim notetable, datatext, notefield, taggedvalue, currentnotefield, symbolnote As String
@@ -152,7 +152,7 @@ ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As Str
 
         notetable = objmilestones.getsymbolproperty(mlstask, nsym, "SymbolNotes")
 
-        symbolnote = Taggedvalue(symbolnoteindividualtype, tsk)
+        symbolnote = MPCcyvovexmain.Taggedvalue(symbolnoteindividualtype, tsk)
         symbolnote = Fixupsymbolnote(symbolnote)
 
         If notetable <> symbolnote Then
@@ -161,7 +161,7 @@ ByRef SymbolTextindividualtype As String, ByRef SymbolTextindividualtype2 As Str
         End If
     End Sub
 
-    Sub RefreshOneSymbolTextUsingFields(ByRef datematchtype As String, ByRef SymbolTextmatch As String, ByRef mlstask As Integer, ByRef nsym As Integer, ByVal tsk)
+    Sub RefreshOneSymbolTextUsingFields(ByRef datematchtype As String, ByRef SymbolTextmatch As String, ByRef mlstask As Integer, ByRef nsym As Integer, ByVal tsk As Object)
 
         Dim SymbolText1, SymbolText2, SymbolText3, notefield As String
         Dim SymbolText4, SymbolText5, SymbolText6, startnote, finishnote As String

@@ -76,7 +76,7 @@ Partial Module MPCmilesrefreshmain
             objmilestones.SetAutomationDependencyMode("off")
         End If
         objmilestones.use20columns()
-        GetProjectInformation()
+        GetProjectInformation(objproject)
         bdynamicrollup = False
         If majortypestring = "codedsummary" And ptemplatename = "dynamicrollup" Then
             bdynamicrollup = True

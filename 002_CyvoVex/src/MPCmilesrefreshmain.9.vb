@@ -43,8 +43,8 @@ Partial Module MPCmilesrefreshmain
         Try
             ' Logarithmic view is switched off for the refresh and switched back on after it, only
             ' when it was on here. Keep the two steps paired.
-            iLogView = MPCWizMain.objmilestones.getlogarithmicview
-            If iLogView = 1 Then MPCWizMain.objmilestones.setlogarithmicview(0)
+            iLogView = MPCcyvovexmain.objmilestones.getlogarithmicview
+            If iLogView = 1 Then MPCcyvovexmain.objmilestones.setlogarithmicview(0)
         Catch ex As Exception
             logerrormessage("1", "MPCmilesrefreshmain")
 
@@ -237,7 +237,7 @@ Finished:
         Dim milesproblemcounter As Int32
         milesproblemcounter = 0
         If iLogView = 1 Then
-            MPCWizMain.objmilestones.setlogarithmicview(1)
+            MPCcyvovexmain.objmilestones.setlogarithmicview(1)
         End If
         If iReportExceptions = 1 Then
             Dim symboltaglength As Int32

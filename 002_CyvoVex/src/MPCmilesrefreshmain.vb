@@ -143,7 +143,7 @@ StartofRefreshNext:
         MPCWizMain.objmilestonestemp = MPCcyvovexmain.objmilestones
         Try
             MPCcyvovexmain.objmilestones.SetStatusMessage("0 %")
-            MPCWizMain.objmilestones = MPCcyvovexmain.objmilestones
+            MPCcyvovexmain.objmilestones = MPCcyvovexmain.objmilestones
             ' Each symbol's automationint is reset to 0 before the refresh starts.
             ClearAllAutomationIntegers()
         Catch ex
@@ -260,7 +260,7 @@ StartofRefreshNext:
             End Try
         End If
         Try
-            MPCWizMain.objmilestones = MPCcyvovexmain.objmilestones
+            MPCcyvovexmain.objmilestones = MPCcyvovexmain.objmilestones
             FormRefreshscreen.CHKRefreshSymbolText.Enabled = True
             FormRefreshscreen.CHKRefreshPC.Enabled = True
             iRefreshSymbolText = 1
@@ -419,23 +419,23 @@ StartofRefreshNext:
     End Sub
 
     ''' <summary>
-    ''' Sets automationint to 0 on every symbol of every line. MPCWizMain.objmilestones must already
+    ''' Sets automationint to 0 on every symbol of every line. MPCcyvovexmain.objmilestones must already
     ''' be set; RefreshMain assigns it before calling this.
     ''' </summary>
     Public Sub ClearAllAutomationIntegers()
         Dim numlines As Integer
         Dim numsymbols As Integer
-        numlines = MPCWizMain.objmilestones.getnumberoflines()
+        numlines = MPCcyvovexmain.objmilestones.getnumberoflines()
         Dim k As Integer
         Dim m As Integer
         ' Lines and symbols are numbered from 1. A chart with no lines, or a line with no symbols,
         ' leaves its loop with nothing done.
         For k = 1 To numlines
             If numlines > 0 Then
-                numsymbols = MPCWizMain.objmilestones.GetNumberOfSymbolsInLine(k)
+                numsymbols = MPCcyvovexmain.objmilestones.GetNumberOfSymbolsInLine(k)
                 If numsymbols > 0 Then
                     For m = 1 To numsymbols
-                        MPCWizMain.objmilestones.setsymbolproperty(k, m, "automationint", 0)
+                        MPCcyvovexmain.objmilestones.setsymbolproperty(k, m, "automationint", 0)
                     Next m
                 End If
             End If

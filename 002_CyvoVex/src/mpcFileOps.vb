@@ -734,13 +734,13 @@ URNOTOK:
         With MPCMainA.objmilestones
             ' refreshstringxxx is appended to, not reset, so the message also shows any text it
             ' already held.
-            MPCRefreshmain.refreshstringxxx = MPCRefreshmain.refreshstringxxx & vbCrLf & "Opening Microsoft Project File"
+            MPCmilesrefreshmain.refreshstringxxx = MPCmilesrefreshmain.refreshstringxxx & vbCrLf & "Opening Microsoft Project File"
             MPCMainA.refreshstring = " "
-            MPCRefreshmain.refreshstringxxx = MPCRefreshmain.refreshstringxxx & vbCrLf & MPCMainA.refreshstring
+            MPCmilesrefreshmain.refreshstringxxx = MPCmilesrefreshmain.refreshstringxxx & vbCrLf & MPCMainA.refreshstring
             MPCMainA.refreshstring = "If this message remains for more than a few seconds please check Microsoft Project to see if it needs help opening the file"
-            MPCRefreshmain.refreshstringxxx = MPCRefreshmain.refreshstringxxx & vbCrLf & MPCMainA.refreshstring
+            MPCmilesrefreshmain.refreshstringxxx = MPCmilesrefreshmain.refreshstringxxx & vbCrLf & MPCMainA.refreshstring
             MPCMainA.refreshstring = " "
-            .createmodelessmessage(MPCRefreshmain.refreshstringxxx)
+            .createmodelessmessage(MPCmilesrefreshmain.refreshstringxxx)
             '--first check if the file exists
             Try
 
@@ -1240,7 +1240,7 @@ next1:
                 MPCWizMain.pagedimensions = MPCWizFns.Getpagedimensionsfromsize(MPCWizMain.pagesizex, MPCWizMain.pagesizey)
                 MPCWizMain.Saveregistrysetting("pagedimensions", MPCWizMain.pagedimensions)
 
-                If MPCWizMain.WhichMain <> "customtemplate" Then MPCcyvovexaux.SetUpACurrentDate()
+                If MPCWizMain.WhichMain <> "customtemplate" Then MPCcyvovexmain.SetUpACurrentDate()
 
             End If
 TEMPLATELOADED:

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Controls, layout and Dispose come from the designer partial of this class.
 ''' </summary>
-Public Class ZZZTEST
+Public Class FormWizardCodedMain
 
 End Class

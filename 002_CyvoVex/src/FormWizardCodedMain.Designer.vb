@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ZZZTEST
+Partial Class FormWizardCodedMain
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -42,7 +42,7 @@ Partial Class ZZZTEST
         Me.CHKMatchingColors = New System.Windows.Forms.CheckBox()
         Me.CustomTypeLabel = New System.Windows.Forms.Label()
         Me.CHKUseCustomTemplate = New System.Windows.Forms.CheckBox()
-        Me.CBcustomtype = New System.Windows.Forms.ComboBox()
+        Me.CBcodedtype = New System.Windows.Forms.ComboBox()
         Me.FinishTextLabel = New System.Windows.Forms.Label()
         Me.Lengthlabel = New System.Windows.Forms.Label()
         Me.CBfinishSymbolText = New System.Windows.Forms.ComboBox()
@@ -318,16 +318,16 @@ Partial Class ZZZTEST
         Me.CHKUseCustomTemplate.UseVisualStyleBackColor = True
         Me.CHKUseCustomTemplate.Visible = False
         '
-        'CBcustomtype
+        'CBcodedtype
         '
-        Me.CBcustomtype.Font = New System.Drawing.Font("Segoe UI", 9.0!)
-        Me.CBcustomtype.FormattingEnabled = True
-        Me.CBcustomtype.Items.AddRange(New Object() {"Birds on the Wire", "Coded Finish Dates", "Coded Gantt Bars", "Coded Gantt Chart", "Dynamic Rollup", "Coded Presentation Timeline", "Coded Symbols", "Coded Symbols and Bars", "Coded Symbols With Slips", "Coded Symbols and Bars 2", "Coded Outlined"})
-        Me.CBcustomtype.Location = New System.Drawing.Point(645, 40)
-        Me.CBcustomtype.Name = "CBcustomtype"
-        Me.CBcustomtype.Size = New System.Drawing.Size(176, 23)
-        Me.CBcustomtype.TabIndex = 250
-        Me.CBcustomtype.Text = "Birds on the Wire"
+        Me.CBcodedtype.Font = New System.Drawing.Font("Segoe UI", 9.0!)
+        Me.CBcodedtype.FormattingEnabled = True
+        Me.CBcodedtype.Items.AddRange(New Object() {"Birds on the Wire", "Coded Finish Dates", "Coded Gantt Bars", "Coded Gantt Chart", "Dynamic Rollup", "Coded Presentation Timeline", "Coded Symbols", "Coded Symbols and Bars", "Coded Symbols With Slips", "Coded Symbols and Bars 2", "Coded Outlined"})
+        Me.CBcodedtype.Location = New System.Drawing.Point(645, 40)
+        Me.CBcodedtype.Name = "CBcodedtype"
+        Me.CBcodedtype.Size = New System.Drawing.Size(176, 23)
+        Me.CBcodedtype.TabIndex = 250
+        Me.CBcodedtype.Text = "Birds on the Wire"
         '
         'FinishTextLabel
         '
@@ -536,7 +536,7 @@ Partial Class ZZZTEST
         Me.Picture1.TabIndex = 264
         Me.Picture1.TabStop = False
         '
-        'ZZZTEST
+        'FormWizardCodedMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -562,7 +562,7 @@ Partial Class ZZZTEST
         Me.Controls.Add(Me.CHKMatchingColors)
         Me.Controls.Add(Me.CustomTypeLabel)
         Me.Controls.Add(Me.CHKUseCustomTemplate)
-        Me.Controls.Add(Me.CBcustomtype)
+        Me.Controls.Add(Me.CBcodedtype)
         Me.Controls.Add(Me.FinishTextLabel)
         Me.Controls.Add(Me.Lengthlabel)
         Me.Controls.Add(Me.CBfinishSymbolText)
@@ -577,8 +577,8 @@ Partial Class ZZZTEST
         Me.Controls.Add(Me.StatusDateFieldLabel)
         Me.Controls.Add(Me.ToolboxRowLabel)
         Me.Controls.Add(Me.CBStatusDateField)
-        Me.Name = "ZZZTEST"
-        Me.Text = "ZZZTEST"
+        Me.Name = "FormWizardCodedMain"
+        Me.Text = "FormWizardCodedMain"
         CType(Me.Updownlength, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Picture1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
@@ -606,7 +606,7 @@ Partial Class ZZZTEST
     Public WithEvents CHKMatchingColors As CheckBox
     Friend WithEvents CustomTypeLabel As Label
     Friend WithEvents CHKUseCustomTemplate As CheckBox
-    Friend WithEvents CBcustomtype As ComboBox
+    Friend WithEvents CBcodedtype As ComboBox
     Public WithEvents FinishTextLabel As Label
     Public WithEvents Lengthlabel As Label
     Public WithEvents CBfinishSymbolText As ComboBox

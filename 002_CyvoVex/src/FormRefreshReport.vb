@@ -1,4 +1,4 @@
-Public Class FrmRefreshReport
+Public Class FormRefreshReport
 
     Public TextToBePrinted As String
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class FrmRefreshReport
+Partial Class FormRefreshReport
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,7 +22,7 @@ Partial Class FrmRefreshReport
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmRefreshReport))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FormRefreshReport))
         Me.PrintDialog1 = New System.Windows.Forms.PrintDialog()
         Me.OK = New System.Windows.Forms.Button()
         Me.PrintReport = New System.Windows.Forms.Button()
@@ -66,7 +66,7 @@ Partial Class FrmRefreshReport
         Me.RefreshReportRTB.TabIndex = 2
         Me.RefreshReportRTB.Text = ""
         '
-        'FrmRefreshReport
+        'FormRefreshReport
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
@@ -83,7 +83,7 @@ Partial Class FrmRefreshReport
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "FrmRefreshReport"
+        Me.Name = "FormRefreshReport"
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show
         Me.Text = "Refresh Report"
         Me.TopMost = True
