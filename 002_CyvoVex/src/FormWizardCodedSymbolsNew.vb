@@ -78,12 +78,12 @@ Public Class FormWizardCodedSymbolsNew
         ' These read the MPCCodedFunctions fields. The unqualified codedsymbolsDropDownN names set
         ' in Setcodedsymbolsvars must be those same fields, or the registry values never reach the
         ' controls.
-        CBMilestoneLevel.Text = MPCCodedFunctions.codedsymbolsDropDown2
-        CBToolboxSymbolType.Text = MPCCodedFunctions.codedsymbolsDropDown3
-        CBSymbolColor.Text = MPCCodedFunctions.codedsymbolsDropDown4
-        CBSymbolSize.Text = MPCCodedFunctions.codedsymbolsDropDown5
-        CBSymbolDatePlacement.Text = MPCCodedFunctions.codedsymbolsDropDown6
-        CBSymbolTextPlacement.Text = MPCCodedFunctions.codedsymbolsDropDown7
+        CBMilestoneLevel.Text = pcwizmain.codedsymbolsDropDown2
+        CBToolboxSymbolType.Text = pcwizmain.codedsymbolsDropDown3
+        CBSymbolColor.Text = pcwizmain.codedsymbolsDropDown4
+        CBSymbolSize.Text = pcwizmain.codedsymbolsDropDown5
+        CBSymbolDatePlacement.Text = pcwizmain.codedsymbolsDropDown6
+        CBSymbolTextPlacement.Text = pcwizmain.codedsymbolsDropDown7
         TBcodedsymbolscolumnheading.Text = MPCWizMain.codedsymbolscolumnheading
         ' The check box is stored as its CheckState number: Unchecked 0, Checked 1, Indeterminate
         ' 2. Any nonzero value loads as checked.

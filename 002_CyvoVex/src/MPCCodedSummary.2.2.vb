@@ -140,7 +140,7 @@ Partial Module MPCCodedSummary
             oneuniqueid = ColumnValue(mtask, UniqueIdForDynamicRollup)
             msgstringsub = " PutOutTasksdynamicrollup-9, task: " & Str(arraynumber)
             fullcodetext = ColumnValue(mtask, CodeFieldforDynamicRollup)
-            symboltextcode = ColumnValue(mtask, symboltext2)
+            symboltextcode = ColumnValue(mtask, FinishSymbolTextLine1Field)
             ' Only the first CompareCodeLength characters of the code decide the row, and they are
             ' compared without regard to case. A length outside 3 to 20 becomes 5, so with that
             ' length "ABC-12" and "abc-19" both fall into row "ABC-1".

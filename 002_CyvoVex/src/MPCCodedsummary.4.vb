@@ -18,7 +18,6 @@ Partial Module MPCCodedsummary
         Dim AllToolboxRowsect() As String
         Dim dbldate As Double
         Dim thistaskid As Integer
-        Dim This_SymbolProperties As Symbolinfo
 		Dim thiscodeindex As Integer
 		Dim tasksummary As Boolean
 		Dim lastdisplayedtask As String

@@ -86,8 +86,8 @@ Partial Module MPCCodedsummaryXML
       Try
          thisprojectpointer = CInt(SmartStringToInt(objnumpointer.getnumberoflines, 10))
          ' Any code length outside 3 to 20 is replaced by 5.
-         If MPCCodedFunctions.Comparecodelength < 3 Or MPCCodedFunctions.Comparecodelength > 20 Then
-            MPCCodedFunctions.Comparecodelength = 5
+         If pcwizmain.Comparecodelength < 3 Or pcwizmain.Comparecodelength > 20 Then
+            pcwizmain.Comparecodelength = 5
          End If
          objnumpointer.setcurrentpage(1)
 
@@ -96,7 +96,7 @@ Partial Module MPCCodedsummaryXML
          maxstartmilestonesrow = 0
          For linecount = 1 To MPCXml.XMLnumberoftasks
             lineindexpointer = GetCodeIndexforTaskXML(linecount)
-            startmilestonesrow = MPCCodedFunctions.codedmilestonesrow(lineindexpointer)
+            startmilestonesrow = pcwizmain.codedmilestonesrow(lineindexpointer)
             If startmilestonesrow > maxstartmilestonesrow Then
                maxstartmilestonesrow = startmilestonesrow
             End If
@@ -200,7 +200,7 @@ Partial Module MPCCodedsummaryXML
                sectionstartprefix = GetSymbolTagString(sectionfinishtexts, "start", "", "", "", "")
                baselinefinishsymbol = GetSymbolTagString(sectionfinishtexts, "baselinefinish", "none", "none", "none", "none")
                baselinestartsymbol = GetSymbolTagString(sectionfinishtexts, "baselinestart", "none", "none", "none", "none")
-               statussymbol = GetSymbolTagString(sectionfinishtexts, MPCCodedFunctions.codedsymbolsandbarsStatusField, "none", "none", "none", "none")
+               statussymbol = GetSymbolTagString(sectionfinishtexts, pcwizmain.codedsymbolsandbarsStatusField, "none", "none", "none", "none")
 
                Call Setthecurrentpagefortask(startmilestonesrow)
                ' Each toolbox row owns two columns: start-type symbols go in the odd one and
@@ -215,12 +215,12 @@ Partial Module MPCCodedsummaryXML
                ' The status text is kept only when the status field is a date field. Cases 9 and
                ' 12 test it with SmarterIsDate.
                sectionfinishtexts1 = " "
-               If Isstatusdatefield(MPCCodedFunctions.codedsymbolsandbarsStatusField) Then
-                  sectionfinishtexts1 = MPCXml.GetTaskValuexml(tasklinecount, MPCCodedFunctions.codedsymbolsandbarsStatusField)
+               If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) Then
+                  sectionfinishtexts1 = MPCXml.GetTaskValuexml(tasklinecount, pcwizmain.codedsymbolsandbarsStatusField)
                Else
                   ' This is outside any Try, so a non-numeric value here ends the whole method
                   ' rather than being logged.
-                  percentage = CDbl(MPCXml.GetTaskValuexml(tasklinecount, MPCCodedFunctions.codedsymbolsandbarsStatusField))
+                  percentage = CDbl(MPCXml.GetTaskValuexml(tasklinecount, pcwizmain.codedsymbolsandbarsStatusField))
                End If
 
                ' This replaces the value parsed just above for every case below. A conversion
@@ -384,7 +384,7 @@ Partial Module MPCCodedsummaryXML
                         ' With a status-date field and both the actual start and the status text
                         ' as dates, three symbols are chained. The actual start (+1, 100) points
                         ' to the status symbol (+2, 0), which points to the finish (+3).
-                        If Isstatusdatefield(MPCCodedFunctions.codedsymbolsandbarsStatusField) = True Then
+                        If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) = True Then
                            If SmarterIsDate(MPCXml.xmlActualStartDate(tasklinecount)) And SmarterIsDate(sectionfinishtexts1) Then
                               objnumpointer.AddSymbol(startmilestonesrow, FormatTheDateString(MPCXml.xmlActualStartDate(tasklinecount)), ithiddentextcol, startmilestonestoolboxrow, totalnumberofsymbols + 2, 0, 0, 0, actualstartdatetexthour, actualstartdatetextminute, thislinetext, "", "", sectionstartprefix)
                               objnumpointer.setsymbolproperty(startmilestonesrow, totalnumberofsymbols + 1, "Percent1Override", 100)
@@ -512,7 +512,7 @@ Partial Module MPCCodedsummaryXML
 
                   Case 12 'start to actualstart
                      Try
-                        If Isstatusdatefield(MPCCodedFunctions.codedsymbolsandbarsStatusField) = True Then
+                        If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) = True Then
                            If SmarterIsDate(MPCXml.xmlActualStartDate(tasklinecount)) And SmarterIsDate(sectionfinishtexts1) Then
                               objnumpointer.AddSymbol(startmilestonesrow, FormatTheDateString(MPCXml.xmlActualStartDate(tasklinecount)), ithiddentextcol, startmilestonestoolboxrow, (totalnumberofsymbols + 2), 0, 0, 0, actualstartdatetexthour, actualstartdatetextminute, thislinetext, "", "", sectionstartprefix)
                               objnumpointer.setsymbolproperty(startmilestonesrow, totalnumberofsymbols + 1, "Percent1Override", 100)
@@ -545,7 +545,7 @@ Partial Module MPCCodedsummaryXML
                            objnumpointer.AddSymbol(startmilestonesrow, FormatTheDateString(MPCXml.xmlStartDate(tasklinecount)), ithiddentextcol, startmilestonestoolboxrow, totalnumberofsymbols + 2, 0, 0, 0, earlystartdatetexthour, earlystartdatetextminute, thislinetext, "", "", sectionstartprefix)
                            ' A status field named "none", in any letter case, leaves the start
                            ' without a percentage.
-                           If LCase(MPCCodedFunctions.codedsymbolsandbarsStatusField) <> "none" Then
+                           If LCase(pcwizmain.codedsymbolsandbarsStatusField) <> "none" Then
                               If percentage >= 0 And percentage <= 100 Then
                                  objnumpointer.setsymbolproperty(startmilestonesrow, (totalnumberofsymbols + 1), "Percent1Override", percentage)
                               End If

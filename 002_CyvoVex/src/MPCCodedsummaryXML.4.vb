@@ -51,14 +51,14 @@ Partial Module MPCCodedsummaryXML
                 If ntask > 5 Then Setthecurrentpagefortask(ntask)
 
 
-                targetstring = GetTaskValuexml(ntask, MPCCodedFunctions.codedsymbolsandbarsSymbology)
+                targetstring = GetTaskValuexml(ntask, pcwizmain.codedsymbolsandbarsSymbology)
 
 
                 ' A task whose symbology field is not numeric is skipped entirely. A non-numeric
                 ' toolbox field only falls back to row 1.
                 If Not IsNumeric(targetstring) Then GoTo getoutofloop
                 codedsymbolnumber = CInt(targetstring)
-                targetstring = GetTaskValuexml(ntask, MPCCodedFunctions.codedsymbolsandbarsToolbox)
+                targetstring = GetTaskValuexml(ntask, pcwizmain.codedsymbolsandbarsToolbox)
 
                 If Not IsNumeric(targetstring) Then
                     currentrow = 1
@@ -101,7 +101,7 @@ Partial Module MPCCodedsummaryXML
             ' then resumes after it.
             If xmlISsummary(ntask) = False Then ntask = ntask + 1
 
-            targetstring = GetTaskValuexml(ntask, MPCCodedFunctions.codedsymbolsandbarsSymbology)
+            targetstring = GetTaskValuexml(ntask, pcwizmain.codedsymbolsandbarsSymbology)
             specialcalendararray = Split(targetstring, ",")
 
             ' Each non-numeric entry is replaced by the first entry when that is numeric,
@@ -119,7 +119,7 @@ Partial Module MPCCodedsummaryXML
                 Next
             End If
 
-            targetstring = GetTaskValuexml(ntask, MPCCodedFunctions.codedsymbolsandbarsToolbox)
+            targetstring = GetTaskValuexml(ntask, pcwizmain.codedsymbolsandbarsToolbox)
             specialcalendararray2 = Split(targetstring, ",")
             toolboxupperbound = UBound(specialcalendararray2)
             If toolboxupperbound >= 0 Then

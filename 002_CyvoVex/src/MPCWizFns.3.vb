@@ -335,7 +335,7 @@ Partial Module MPCWizFns
 		If howlong < 0 Or howlong > 10 Then howlong = 5
 		howlong = howlong * 200
 		
-		If howlong > 0 Then Sleep(CUInt(howlong))
+		If howlong > 0 Then System.Threading.Thread.Sleep(howlong)
 	End Sub
 	Public Sub PutOutSpiPercentageBar(ByRef tsk As Microsoft.Office.Interop.MSProject.Task, ByRef taskno As Integer)
 

@@ -2,6 +2,8 @@ Imports System.IO
 Partial Module MPCWizMain
 
     ''' <summary>
+    ''' Keys are kept in lower case: the code spells one key in several cases, which Windows' registry
+    ''' ignores and Mono's does not.
     ''' Reads from the "milestones"/"cyvovex" section of the per-user VB settings store, falling
     ''' back to defaultvalue when the key is missing. Returns 0 if the stored text can't be
     ''' converted.
@@ -10,7 +12,7 @@ Partial Module MPCWizMain
         Dim savevalue As String
         FNname = "getregistrysetting"
         Getregistrysettinginteger = 0
-        savevalue = GetSetting("milestones", "cyvovex", keyname, defaultvalue)
+        savevalue = GetSetting("milestones", "cyvovex", LCase(keyname), defaultvalue)
         Try
             Getregistrysettinginteger = MPCWizFns.SmartStringToInt(savevalue, 1)
         Catch ex As System.Exception
@@ -21,7 +23,7 @@ Partial Module MPCWizMain
         Dim savevalue As String
         FNname = "getregistrysetting"
 
-        savevalue = GetSetting("milestones", "cyvovex", keyname, defaultvalue)
+        savevalue = GetSetting("milestones", "cyvovex", LCase(keyname), defaultvalue)
         Getregistrysetting = savevalue
     End Function
     Public Sub Saveregistrysetting(ByRef keyname As String, ByRef valtosave As String)
@@ -30,9 +32,9 @@ Partial Module MPCWizMain
             ' A Nothing or empty value is written as an empty string, so the key always exists
             ' after this call.
             If valtosave <> vbNullString Then
-                SaveSetting("milestones", "cyvovex", keyname, valtosave)
+                SaveSetting("milestones", "cyvovex", LCase(keyname), valtosave)
             Else
-                SaveSetting("milestones", "cyvovex", keyname, "")
+                SaveSetting("milestones", "cyvovex", LCase(keyname), "")
             End If
         Catch ex As System.Exception
             MPCWizFns.Logerrormessage("E1", "saveregistrysetting")

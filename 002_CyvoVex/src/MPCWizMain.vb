@@ -119,7 +119,7 @@ Partial Module MPCWizMain
     Private newformtoshow As System.Windows.Forms.Form
     Public bUsingGetObject As Boolean
     Public objprojectx As MSProject.Project
-    Public projectserverobject As MSProject.Project
+    Public projectserverobject As Object
     Public automationname As String
     Public iAntiAliasSetting As Integer
     Public applyshadowsandhighlights As Integer
@@ -317,7 +317,7 @@ Partial Module MPCWizMain
     Public pagesizey As Double
     Public pagedimensions As String
     Public projectstatusdate As String
-    Public objproject As MSProject.Project
+    Public objproject As Object
     Public objprojectnew As MSProject.Project
     Public outlineshading As Integer
     Private rc As Integer
@@ -358,7 +358,7 @@ Partial Module MPCWizMain
     Public title2override As String
     Public title3override As String
     Public tasks As MSProject.Tasks
-    Public TS As MSProject.Task
+    Public TS As Object
     Public templatefilename As String
     Public codedsymbolsShowBar As Integer
     Public taskshadingtype As Integer

@@ -286,7 +286,7 @@ Partial Module MPCcyvovexmain
 
 			' Which chart-type form was in use depends on whether the milestones came from XML.
 			If bIsFileXML = True Then
-				FormWizardXMLChartTypes.Hide()
+				FormWizardChartTypes.Hide()
 			Else
 				FormWizardChartTypes.Hide()
 			End If

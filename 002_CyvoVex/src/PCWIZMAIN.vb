@@ -150,13 +150,13 @@ Partial Module pcwizmain
     Public tasknamecodelist(300) As String
 
 
-    Public codedcolor(20) As Integer
-    Public codedtitle(20) As String
-    Public codedcode(20) As String
-    Public codedsymbology(20) As String
+    Public codedcolor(30) As Integer
+    Public codedtitle(30) As String
+    Public codedcode(30) As String
+    Public codedsymbology(30) As String
     Public codedsymbologydanny(20) As Integer
-    Public codedmilestonesrow(20) As Integer
-    Public codedtoolboxrow(20) As Integer
+    Public codedmilestonesrow(30) As Integer
+    Public codedtoolboxrow(30) As Integer
 
 
 

@@ -100,9 +100,9 @@ Partial Module pcwizfns
             Dim dat As System.Windows.Forms.IDataObject = My.Computer.Clipboard.GetDataObject
             ' If the clipboard holds no bitmap, the symbology picture keeps its old image.
             If dat.GetDataPresent(System.Windows.Forms.DataFormats.Bitmap) Then
-                frmChooseSymbology.Schedulepic.Image = CType(My.Computer.Clipboard.GetData(System.Windows.Forms.DataFormats.Bitmap), Image)
-                frmChooseSymbology.Schedulepic.Hide()
-                frmChooseSymbology.Schedulepic.Show()
+                FormWizardChooseSymbology.Schedulepic.Image = CType(My.Computer.Clipboard.GetData(System.Windows.Forms.DataFormats.Bitmap), Image)
+                FormWizardChooseSymbology.Schedulepic.Hide()
+                FormWizardChooseSymbology.Schedulepic.Show()
             End If
 
 

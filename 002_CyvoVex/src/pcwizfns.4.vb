@@ -41,15 +41,6 @@ Partial Module pcwizfns
         ReDim savedcode(91)
         MPCWizMain.fnname = "Filtergetsetget"
         logthis("1", "FilterGetSetGet")
-        Dim codedformobj As Form
-        Select Case pcwizmain.codedformname
-            Case "frmcodedoptions"
-                codedformobj = frmCodedOptions
-            Case "frmcodedoptionsselect"
-                codedformobj = frmCodedOptionsSelect
-            Case "frmCodedSelect2"
-                codedformobj = frmCodedSelect2
-        End Select
         Try
             Select Case getset
                 Case 1  'get
