@@ -97,6 +97,17 @@ Partial Module MPCWizFns
         Logthis2(" ")
     End Sub
 
+    ' The page picture that copybitmaptoclipboard put on the clipboard. Mono's clipboard gives no image
+    ' back to the program that put it there: the page is then read from the picture the chart object saves.
+    Function Clipboardpagepicture() As Image
+        Dim imp As Image = My.Computer.Clipboard.GetImage()
+        Dim picturefile As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "cyvovexpreview.png")
+        If imp Is Nothing Then
+            objmilestonestemp.saveemf(picturefile)
+            If System.IO.File.Exists(picturefile) Then imp = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(picturefile)))
+        End If
+        Return imp
+    End Function
     Sub Refreshpictures()
         FNname = "refreshpictures"
         Dim i As Integer
@@ -136,7 +147,7 @@ Partial Module MPCWizFns
         End Try
         Do
             Try
-                imp = My.Computer.Clipboard.GetImage()
+                imp = Clipboardpagepicture()
 
                 ' If the clipboard does not contain an image object, imp will be
                 ' set to nothing.
@@ -151,7 +162,7 @@ Partial Module MPCWizFns
                     Else
                         Waitloop(2)
                     End If
-                    imp = My.Computer.Clipboard.GetImage()
+                    imp = Clipboardpagepicture()
                     If waitlooplength < 1 Then
                         Waitloop(1)
                     Else
