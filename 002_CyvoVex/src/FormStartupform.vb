@@ -30,7 +30,14 @@ Public Class FormStartupform
         Dim ObjectType As Type
         ' GetTypeFromProgID returns Nothing when the ProgID is not registered, so this only checks
         ' registration and starts nothing.
-        ObjectType = Type.GetTypeFromProgID(appname)
+        Try
+            ObjectType = Type.GetTypeFromProgID(appname)
+        Catch ex As NotImplementedException
+            ' Mono keeps no ProgID registration: as its CreateObject does, look for a class with that ProgId
+            ' among the assemblies beside the program.
+            ObjectType = (From f In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.dll") From t In Reflection.Assembly.LoadFrom(f).GetExportedTypes()
+                          Where t.GetCustomAttributes(GetType(Runtime.InteropServices.ProgIdAttribute), False).Cast(Of Runtime.InteropServices.ProgIdAttribute)().Any(Function(a) String.Equals(a.Value, appname, StringComparison.OrdinalIgnoreCase)) Select t).FirstOrDefault()
+        End Try
         If ObjectType Is Nothing Then
             Return False
         Else

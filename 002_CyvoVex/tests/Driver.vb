@@ -2,16 +2,8 @@
 ' drives its windows with xdotool under Xvfb: Mono gives each control an X window named by its text.
 Public Module Driver
     Public ReadOnly Bin As String = AppDomain.CurrentDomain.BaseDirectory
-    Public ReadOnly Root As String = FindRoot()
-    Public ReadOnly SysFolder As String = Path.Combine(Root, "stubs", "Milestones", "sysfolder") & "/"
-
-    Private Function FindRoot() As String
-        Dim d As New DirectoryInfo(Bin)
-        While Not Directory.Exists(Path.Combine(d.FullName, "stubs"))
-            d = d.Parent
-        End While
-        Return d.FullName
-    End Function
+    ' The charting host's template folder (the stand-in's, copied beside the tests).
+    Public ReadOnly SysFolder As String = Path.Combine(Bin, "sysfolder") & "/"
 
     ' A new folder for one test's files.
     Public Function NewFolder() As String
