@@ -431,6 +431,16 @@ Public Class FormCodeDefinitions1
         Catch ex As Exception
             Logerrormessage("E1", "getcolorsettingsselect")
         End Try
+        ' The list of sets shows the saved names (ListOfCodedSets), as on the other code pages.
+        RefillListOfSets()
+    End Sub
+
+    Private Sub RefillListOfSets()
+        Dim i As Integer
+        CBListOfSets.Items.Clear()
+        For i = 1 To 49
+            If Len(ListOfCodedSets(i)) > 0 Then CBListOfSets.Items.Add(ListOfCodedSets(i))
+        Next
     End Sub
     Private Sub BTNColor6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNColor6.Click
         If ColorDialog1.ShowDialog() = DialogResult.OK Then
@@ -657,10 +667,11 @@ Public Class FormCodeDefinitions1
 
         End If
         ' 7 is the No answer. The name is captured only after Yes.
-        response = MsgBox("Are you sure you want to save these settings as " & CBListOfSets.Text & " ?", MsgBoxStyle.YesNo)
+        response = MsgBox("Are you sure you want to delete the settings " & CBListOfSets.Text & " ?", MsgBoxStyle.YesNo)
         If response = 7 Then Exit Sub
         selectedset = CBListOfSets.Text
-
+        Deletefilter(selectedset)
+        RefillListOfSets()
     End Sub
 
     Private Sub Addmorecodes_Click(sender As Object, e As EventArgs) Handles Addmorecodes.Click

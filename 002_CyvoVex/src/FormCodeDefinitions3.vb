@@ -568,12 +568,17 @@ Public Class FormCodeDefinitions3
             Exit Sub
         End If
 
-        ires = MsgBox("Are you sure you want to save these settings as " & CBListOfSets.Text & " ?", MsgBoxStyle.YesNo)
+        ires = MsgBox("Are you sure you want to delete the settings " & CBListOfSets.Text & " ?", MsgBoxStyle.YesNo)
 
         If ires = vbNo Then
             Exit Sub
         End If
         stempnamestring = CBListOfSets.Text
+        Deletefilter(stempnamestring)
+        CBListOfSets.Items.Clear()
+        For i As Integer = 1 To 49
+            If Len(ListOfCodedSets(i)) > 0 Then CBListOfSets.Items.Add(ListOfCodedSets(i))
+        Next
     End Sub
     ''' <summary>
     ''' This handler and ThisFormClosed both handle FormClosed, so a real close runs CleanupAndEnd

@@ -38,8 +38,8 @@ Public Class FormMainWindow
             For level = 0 To 20
                 CBOutlineLevel.Items.Add(CStr(level))
             Next
-            savedlevel = Getregistrysettinginteger("LowestOutlineLevel", "1")
-            If savedlevel < 0 Or savedlevel > 20 Then savedlevel = 1
+            savedlevel = Getregistrysettinginteger("LowestOutlineLevel", "20")
+            If savedlevel < 0 Or savedlevel > 20 Then savedlevel = 20
             CBOutlineLevel.SelectedIndex = savedlevel
             LowestOutlineLevel = savedlevel
 

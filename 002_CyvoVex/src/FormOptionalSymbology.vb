@@ -56,6 +56,8 @@ Public Class FormOptionalSymbology
         Dim boxnumber As Integer
 
         FNname = "FormOptionalSymbology_FillFieldLists"
+        ' The field names are made on first use, as on the other pages with field lists.
+        If bIsFileXML = False And bAllFieldsSet = False Then AddFieldNamesToAllFields()
         For n = 1 To 9
             If n <= 8 Then
                 box = FieldBox(n)
@@ -65,7 +67,7 @@ Public Class FormOptionalSymbology
             If box.Items.Count = 0 Then
                 box.Items.Add("none")
                 For i = 0 To UBound(datefieldlist)
-                    If Len(datefieldlist(i)) > 1 And Not box.Items.Contains(datefieldlist(i)) Then box.Items.Add(datefieldlist(i))
+                    If Len(datefieldlist(i)) > 1 AndAlso Not box.Items.Contains(datefieldlist(i)) Then box.Items.Add(datefieldlist(i))
                 Next
             End If
         Next

@@ -47,7 +47,7 @@ Public Class FormWizardCustomTemplate
                 For i = 0 To (nCustomTemplates - 1)
                     'since some template are missing for a particular version of the software we will make a temporary array that cleans up and it's empty for the ones we don't
                     nLen = Len(customtemplatex(i)) 'for backslash insert
-                    nPos = InStrRev(customtemplatex(i), "\")
+                    nPos = Math.Max(InStrRev(customtemplatex(i), "\"), InStrRev(customtemplatex(i), "/"))
                     tempstring = Microsoft.VisualBasic.Right((customtemplatex(i)), nLen - nPos)
 
                     Try

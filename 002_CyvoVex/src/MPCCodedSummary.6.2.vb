@@ -71,6 +71,10 @@ Partial Module MPCCodedSummary
         objmilestones.SetMiscProperty("UseOutlineLevelAttributes", 0)
 
         putdebugmessage("Number of MS Project Tasks: " & Str(tasks.Count))
+        ' Unless set for the timeline, its rows come from the wizard's code field and its text
+        ' from the wizard's symbol text field.
+        If Len(codedpresentationtimelineCodeField & "") = 0 Then codedpresentationtimelineCodeField = CodeFieldforDynamicRollup
+        If Len(codedpresentationtimelineSymbolTextField & "") = 0 Then codedpresentationtimelineSymbolTextField = FinishSymbolTextLine1
 
         objmilestones.setconnectorfilltostatus("on")
 
@@ -112,8 +116,8 @@ Partial Module MPCCodedSummary
                 oneuniqueid = ColumnValue(objtask, "uniqueid")
 
                 'get the symbol type
-                tasksymboltype = CInt(ColumnValue(objtask, codedpresentationtimelineSymbologyTypeField))
-                ' Symbol types above 4 are drawn as type 1, a single finish symbol.
+                tasksymboltype = SmartStringToInt(ColumnValue(objtask, codedpresentationtimelineSymbologyTypeField), 1)
+                ' Symbol types above 4 (and a field left empty) are drawn as type 1, a single finish symbol.
                 If tasksymboltype > 4 Then tasksymboltype = 1
 
                 fullcodetext = ColumnValue(objtask, codedpresentationtimelineCodeField)

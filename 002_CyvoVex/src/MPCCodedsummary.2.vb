@@ -286,11 +286,12 @@ Partial Module MPCCodedsummary
                         Logthis("6", "PutOutTasksCoded")
 
                         msgstringsub = " PutOutTaskscoded-10, task: " & Projtask
+                        ' A task with a blank code (such as the project summary) jumps past all row
+                        ' handling, so it adds no row and no data.
+                        If IsBlank(CodeText) Then GoTo 30
                         If Listmax > 0 Then
                             For i As Integer = 1 To Listmax
                                 Listmax2 = i
-                                ' Once rows exist, a task with a blank code jumps past all row
-                                ' handling, so it adds no row and no data.
                                 If IsBlank(CodeText) Then GoTo 30
                                 If CodeText = "" Then GoTo 30
                                 Logthis("3 - comparing: " & LCase(CodeText) & " and: " & LCase(CodedTypes(i)), "PutOutTasksCoded")

@@ -33,6 +33,14 @@ Partial Friend Module MPCCodedsummary
         FNname = "PutOutTasksCodedSymbols"
 
         FinishSymbolNoteField = Getregistrysetting("FinishSymbolNote", "name")
+        ' Fields the coded symbols page did not set in this run come from the settings, with that
+        ' page's defaults (FormWizardCodedSymbolsNew.Setcodedsymbolsvars).
+        If IsBlank(codedsymbolsDropDown2) Then codedsymbolsDropDown2 = Getregistrysetting("codedsymbolsDropDown2", "number1")
+        If IsBlank(codedsymbolsDropDown3) Then codedsymbolsDropDown3 = Getregistrysetting("codedsymbolsDropDown3", "number2")
+        If IsBlank(codedsymbolsDropDown4) Then codedsymbolsDropDown4 = Getregistrysetting("codedsymbolsDropDown4", "number3")
+        If IsBlank(codedsymbolsDropDown5) Then codedsymbolsDropDown5 = Getregistrysetting("codedsymbolsDropDown5", "number4")
+        If IsBlank(codedsymbolsDropDown6) Then codedsymbolsDropDown6 = Getregistrysetting("codedsymbolsDropDown6", "number5")
+        If IsBlank(codedsymbolsDropDown7) Then codedsymbolsDropDown7 = Getregistrysetting("codedsymbolsDropDown7", "number6")
 
         With objmilestones
             Try

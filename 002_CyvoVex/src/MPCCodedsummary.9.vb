@@ -251,6 +251,8 @@ Partial Module MPCCodedSummary
             Refreshstatusform("Task: " & CStr(s))
         Next tsk
         CodedJoinRows()
+        ' The heading chosen on the slips page, as the coded symbols chart puts it.
+        objmilestones.setcolumnproperty(1, "columnheadingline1", codedsymbolscolumnheading)
     End Sub
 
     ''' <summary>

@@ -266,6 +266,8 @@ Partial Module MPCCodedsummaryXML
 
             msgstringsub = " PutOutTaskscoded-10, task: " & Projtask
             Dim k As Integer
+            ' A task with a blank code (such as the project summary) opens no section.
+            If isBlank(CodeText) Then GoTo nextj
             If Listmax > 0 Then
 
                 For k = 1 To Listmax

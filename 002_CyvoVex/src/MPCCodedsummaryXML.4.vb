@@ -200,8 +200,27 @@ getoutofloop:
 
 	End Sub
 
+	''' <summary>
+	''' XML twin of GetCodeIndexforTask: the code definition (1 to 30) whose code equals the first
+	''' CompareCodeLength characters of the task's code field, ignoring case; 0 when none does or
+	''' the task has no code.
+	''' </summary>
 	Private Function GetCodeIndexforTaskXML(ByVal ntask As Object) As Integer
-		Return 0
+		Dim code1 As String
+		Dim intcode As Integer
+		FNname = "getcodeindexfortaskxml"
+		GetCodeIndexforTaskXML = 0
+		Try
+			CodeFieldforDynamicRollup = FixedUpText(Getregistrysetting("CodeFieldforDynamicRollup", "text1"))
+			code1 = Trim(GetTaskValuexml(CInt(ntask), CodeFieldforDynamicRollup) & "")
+			If code1 = "" Then Exit Function
+			If CompareCodeLength < Len(code1) Then code1 = Left(code1, CompareCodeLength)
+			For intcode = 1 To 30
+				If LCase(code1) = LCase(codedcode(intcode) & "") Then Return intcode
+			Next intcode
+		Catch ex As Exception
+			Logerrormessage("E1", "GetCodeIndexforTaskXML task " & CStr(ntask))
+		End Try
 	End Function
 
 

@@ -187,6 +187,8 @@ Partial Module MPCCodedsummaryXML
             Refreshstatusform("Task: " & CStr(j))
         Next j
         CodedJoinRows()
+        ' The heading chosen on the slips page, as the coded symbols chart puts it.
+        objmilestones.setcolumnproperty(1, "columnheadingline1", codedsymbolscolumnheading)
     End Sub
 
     ''' <summary>
@@ -215,6 +217,10 @@ Partial Module MPCCodedsummaryXML
                 .setmiscproperty("DependencyMode", 0)
                 .setmiscproperty("UseOutlineLevelAttributes", 0)
                 .setconnectorfilltostatus("on")
+                ' Unless set for the timeline, its rows come from the wizard's code field and its
+                ' text from the wizard's symbol text field.
+                If Len(codedpresentationtimelineCodeField & "") = 0 Then codedpresentationtimelineCodeField = CodeFieldforDynamicRollup
+                If Len(codedpresentationtimelineSymbolTextField & "") = 0 Then codedpresentationtimelineSymbolTextField = FinishSymbolTextLine1
                 ' The code field of this chart is the one its refresh rolls up by.
                 CodeFieldforDynamicRollup = codedpresentationtimelineCodeField
                 For j = 1 To XMLnumberoftasks

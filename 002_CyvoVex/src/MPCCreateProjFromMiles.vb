@@ -76,6 +76,7 @@ Module MPCCreateProjFromMiles
                 Logthis2("Using Master Schedule List")
                 For j = 0 To numberofworksheets - 1
                     Objmilestonesnew = Getmilestonesobjectfile2(schedules(j))
+                    Objmilestones1 = Objmilestonesnew ' the task and column routines read the schedule through Objmilestones1
                     objproject2 = objproject1.application.Projects.Add()
                     objproject2.application.appmaximize()
 
@@ -875,14 +876,15 @@ SkipTask:
                         objtask.BaselineFinish = CDate(taskbaselinefinishdate)
 
                     End If
-                    objtask.BaselineStart = CDate(taskbaselinestartdate)
-                    objtask.BaselineFinish = CDate(taskbaselinefinishdate)
 
                     objtask.OutlineLevel = Y1
                     If ISetExportPercentComplete = 1 Then
                         PercentComplete = CDbl(objmilestones1.GetPercentComplete(rownum))
                         If PercentComplete >= 0 And PercentComplete <= 100 Then objtask.PercentComplete = PercentComplete
                     End If
+                    ' Last: on a row without baseline symbols these raise, which must not skip the outline level.
+                    objtask.BaselineStart = CDate(taskbaselinestartdate)
+                    objtask.BaselineFinish = CDate(taskbaselinefinishdate)
                 Catch Exception_ As Exception
                 End Try
 
@@ -1124,6 +1126,9 @@ skiptask:
             FormExportToProject.Show()
         Catch Exception_ As Exception
             Dodebugmessage("1", "showtheform")
+            ' Without the form the program would wait for nothing: say so and end, as UpdateProjectfromMilestones does.
+            DoStandardMessageBox("Trouble getting Milestones object")
+            CleanupAndEnd()
         End Try
     End Sub
 
@@ -1163,7 +1168,10 @@ skiptask:
             DoStandardMessageBox("Trouble getting Milestones object")
             CleanupAndEnd()
         End If
-        objproject = GetObject(MSProjectFileName, Nothing)
+        Try
+            objproject = GetObject(MSProjectFileName, Nothing)
+        Catch ex As Exception ' a missing or unreadable file: the user is told below
+        End Try
         If objproject Is Nothing Then
             DoStandardMessageBox("Trouble getting Project object")
             CleanupAndEnd()
@@ -1289,6 +1297,8 @@ cont_for:
                     If whichMilestonesFieldtoUseforUpdate = "finish" Then UpdateText(tasktoupdate, datedata)
 
             End Select
+            ' One line of the report (Displayrefreshresults2) per date written.
+            If symboldatetype = "start" Or symboldatetype = "finish" Then refreshstringxxx = refreshstringxxx & projecttaskdate & " " & projecttaskname & ": " & symboldatetype & " " & MilestoneDatestring & vbCrLf
 
             'Update symbol notes in project
             If iUpdateSymbolNotes = 1 Then
@@ -1315,7 +1325,7 @@ cont_for:
             'update the field name here
             Case "name"
                 tasktoupdate.Name = texttouseforupdate
-            Case "notes"
+            Case "notes", "note" ' the form lists "Note"
                 tasktoupdate.Notes = texttouseforupdate
             Case "text1"
                 tasktoupdate.Text1 = texttouseforupdate

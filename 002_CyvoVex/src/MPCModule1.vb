@@ -8,6 +8,7 @@ Module MPCModule1
         Dim projectXML As String
         Dim bRunDefaultSetup As Boolean = False
         Dim bSkipClosingSteps As Boolean = False
+        Dim bEndAfterClosingSteps As Boolean = False
         
         BUsingCustomConstructTemplate = False
         
@@ -148,10 +149,12 @@ Module MPCModule1
                         End
                     End If
                     Try
-                        ' With no open project there is nothing to populate, so the schedule is
-                        ' kept open, Project is closed with a save prompt, and the process ends.
+                        ' With no open project there is nothing to populate, so the user is told,
+                        ' the schedule is kept open, Project is closed with a save prompt, and the
+                        ' process ends.
                         If MicrosoftProjectObject.ActiveProject Is Nothing Then
                            Logerrormessage("1.5", "mpcmain")
+                           DoStandardMessageBox("No active Microsoft Project schedule.  Unable to populate schedule.")
                            mycurrentobject.keepscheduleopen
                            MicrosoftProjectObject.Quit(MSProject.PjSaveType.pjPromptSave)
                            MicrosoftProjectObject = Nothing
@@ -199,6 +202,8 @@ Module MPCModule1
                 Case "generatetaskfile"
                     bSkipClosingSteps = True
                 Case "msprojectcustom"
+                    ' FormStartupform creates no chart object for this type: the program makes it here.
+                    If objCurrentMilestones Is Nothing Then objmilestonestemp = Getmilestonesobject() : objCurrentMilestones = objmilestonestemp
                     objCurrentMilestones.Activate()
                     customProjectTemplate = Getregistrysetting("customprojecttemplate", "  ")
                     ' get the custom project template from registry---using the var currently but this should be
@@ -211,6 +216,7 @@ Module MPCModule1
                     ' as it was.
                     If bIsFileXML = False Then
                         objproject = GetObject(MSProjectFileName)
+                        MicrosoftProjectObject = objproject.Application
                     End If
 
                     If invokedfrom = "msprojectcustom" Then
@@ -233,6 +239,10 @@ Module MPCModule1
                     objCurrentMilestones.KeepScheduleOpen()
 
                 Case Else
+                    ' FormStartupform creates no chart object for this type: the program makes the one
+                    ' kept open below, and the run ends after the closing steps.
+                    If objCurrentMilestones Is Nothing Then objCurrentMilestones = Getmilestonesobject()
+                    bEndAfterClosingSteps = True
                     bRunDefaultSetup = True
         End Select
 
@@ -272,6 +282,7 @@ Module MPCModule1
         errortext = "finish"
         ' Releases the reference taken at entry.
         objCurrentMilestones = Nothing
+        If bEndAfterClosingSteps Then CleanupAndEnd()
         
     End Sub
    

@@ -195,7 +195,7 @@ Sub Populatecolumn()
         mynicknamelist = objmilestones.GetProjectRefreshList
 
         Dim nickn2 As Integer
-        nickn2 = GetMasterRefreshListFromRegistry(mynicknamelist)
+        If Len(mynicknamelist) >= 10 Then nickn2 = GetMasterRefreshListFromRegistry(mynicknamelist)
 
         ' With no refresh list the nickname stays empty, and then rows are not filtered by
         ' nickname.

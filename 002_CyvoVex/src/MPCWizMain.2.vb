@@ -271,6 +271,14 @@ Partial Module MPCWizMain
                 tempstr1 = "1"
                 WhichSymbologyToolbox = Getregistrysettinginteger(registryname, tempstr1)
 
+                ' The symbol text lines (FormWizardAddText shows and saves them), as GetRegistrySettings reads them.
+                StartSymbolTextLine1 = Getregistrysetting("StartSymbolTextLine1", "name")
+                StartSymbolTextLine2 = Getregistrysetting("StartSymbolTextLine2", "none")
+                StartSymbolTextLine3 = Getregistrysetting("StartSymbolTextLine3", "none")
+                FinishSymbolTextLine1 = Getregistrysetting("FinishSymbolTextLine1", "name")
+                FinishSymbolTextLine2 = Getregistrysetting("FinishSymbolTextLine2", "none")
+                FinishSymbolTextLine3 = Getregistrysetting("FinishSymbolTextLine3", "none")
+
             Catch exbox As Exception
                 stemp = "E1"
                 Logerrormessage(stemp, "getsetregistrysettings")

@@ -54,6 +54,8 @@ Partial Module MPCWizMain
                         FormGetEnterpriseFieldsStatus.Show()
 
                         GetServerCustomEnterpriseTaskFields()
+                        ' The type lists give the main window's flag list the enterprise flags, as a reload does.
+                        Buildenterprisefieldtypelists()
 
                         ' A count of zero only shows a message; the run carries on and the
                         ' registry flag is still set below.
@@ -246,7 +248,8 @@ Partial Module MPCWizMain
         ShowPreview3()
 
         newformtoshow = FormWizardChartTypes
-        Shownewform(newformtoshow, newformtoshow)
+        ' The page is shown over the wizard's main page (Shownewform hides the form it leaves).
+        Shownewform(newformtoshow, FormMainWindow)
     End Sub
 
 

@@ -416,6 +416,8 @@ Partial Module MPCWizMain
 	Public Sub SetDateFields()
 		Try
 			FNname = "SetDateFields"
+			' The date field list is made on first use (the wizard's start does not make it).
+			If Len(datefieldlist(0)) < 1 Then Setupdatefields()
 			
 			Dim i As Integer
 			' Slots 0 to 91 are read, so datefieldlist needs at least 92 elements. Entries of zero

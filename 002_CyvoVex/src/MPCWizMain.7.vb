@@ -145,9 +145,9 @@ Partial Module MPCWizMain
             Dim tempfilenameonly As String
             tempdirectoryname = Tempfileinfo.DirectoryName
             tempfilenameonly = Tempfileinfo.Name
-            Killfilespec = tempdirectoryname & "\*.emf"
+            Killfilespec = IO.Path.Combine(tempdirectoryname, "*.emf")
             Kill(Killfilespec)
-            Killfilespec = tempdirectoryname & "\*bit*.bmp"
+            Killfilespec = IO.Path.Combine(tempdirectoryname, "*bit*.bmp")
             Kill(Killfilespec)
             ' Returns once both wildcard deletions succeed, so the per-name loops below run only
             ' when this block throws. Kill raises an error when no file matches, so with no .emf
@@ -295,7 +295,7 @@ cleanupperm:
                 'clear the error
                 Err.Clear()
                 'Returns the path of the Temp directory.
-                strTemp = Environ("TEMP") & "\"
+                strTemp = IO.Path.GetTempPath()
                 ' Eight random digits are appended. CShort rounds Rnd()*10, so 10 can occur, and
                 ' Mid keeps only its "1", e.g. TEMP\40719263.txt.
                 For digitIndex = 1 To 8

@@ -118,7 +118,7 @@ Partial Module MPCWizMain
     Public iCustomTitleOption As Integer
     Private newformtoshow As System.Windows.Forms.Form
     Public bUsingGetObject As Boolean
-    Public objprojectx As MSProject.Project
+    Public objprojectx As Object
     Public projectserverobject As Object
     Public automationname As String
     Public iAntiAliasSetting As Integer

@@ -28,6 +28,11 @@ Partial Module MPCXml
         End Try
 
         GetAllTextandNotesxml(ntask)
+        ' The chart's date range takes in each task drawn, as in the Project-file rows.
+        If MDateChkxml(xmlStartDate(ntask)) And MDateChkxml(xmlFinishDate(ntask)) Then
+            CheckEarlyLateDates(xmlStartDate(ntask))
+            CheckEarlyLateDates(xmlFinishDate(ntask))
+        End If
 
         Dim objmilestonesl As Object
         ' The calls below are late-bound because Option Strict is Off. A misspelt member name

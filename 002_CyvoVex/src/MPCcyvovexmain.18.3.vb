@@ -36,6 +36,8 @@ Partial Module MPCcyvovexmain
             If hasdates Then
                 startdate = CDate(tsk.Start)
                 finishdate = CDate(tsk.Finish)
+                CheckEarlyLateDates(startdate)
+                CheckEarlyLateDates(finishdate)
             End If
             hasbaseline = MDateChk(tsk.BaselineStart) And MDateChk(tsk.BaselineFinish)
             If hasbaseline Then
@@ -69,6 +71,10 @@ Partial Module MPCcyvovexmain
         If issummary And majortypestring = "summary" And ptemplatename = "costsummarywithgraph" And level < LowestOutlineLevel Then GoTo nextrow
         If issummary And ptemplatename = "schedulevariance" Then GoTo nextrow
         If Not hasdates Then GoTo nextrow
+        If ptemplatename = "ganttbars-customsymbology2" And iOptionalSymbology = 3 Then
+            PutOutOptionalSymbols(tsk, uid)
+            GoTo nextrow
+        End If
 
         k = 0
         Try
@@ -128,12 +134,41 @@ Partial Module MPCcyvovexmain
         Catch ex As Exception
             Logerrormessage("E2" & errortext, "PutOutSingleRowOfSymbology")
         End Try
+        If ptemplatename = "ganttbars-customsymbology2" Then PutOutOptionalSymbols(tsk, uid)
 
 nextrow:
         ' The colour row advances for every row, drawn or not.
         iCurrentColor = NextColorRow(iCurrentColor)
         errortext = "finish"
         o = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' The optional symbols of custom symbology 2 (FormOptionalSymbology), after the row's own
+    ''' symbols, or alone with "show these symbols only" (iOptionalSymbology 3): symbol n (1 to 8)
+    ''' at the date in the task field ganttoptionalsymbolsField(n), drawn with toolbox symbol 18 + n
+    ''' (the symbols FixUpOptionalSymbology sets up) and the text of field ganttoptionalSymbolText(n).
+    ''' </summary>
+    Private Sub PutOutOptionalSymbols(ByVal tsk As Object, ByVal uid As String)
+        Dim n As Integer
+        Dim field, textfield As String
+        Dim d As Date
+        Dim ok As Boolean
+        For n = 1 To 8
+            field = FixedUpText(ganttoptionalsymbolsField(n) & "")
+            If field = "" Or field = "none" Then Continue For
+            textfield = FixedUpText(ganttoptionalSymbolText(n) & "")
+            If textfield = "" Then textfield = "none"
+            Try
+                d = TaskFieldDate(tsk, field, ok)
+                If Not ok Then Continue For
+                objmilestones.AddSymbol(currenttask, FormatTheDateStringShort(d), 18 + n, 0, 0, 0, 0, 0, Hour(d), Minute(d),
+                                        GetSymbolNoteorText(textfield, tsk), "", "",
+                                        GetSymbolTagString(uid, field, "none", "none", "none", "none"))
+            Catch ex As Exception
+                Logerrormessage("E1 - symbol " & CStr(n), "PutOutOptionalSymbols")
+            End Try
+        Next n
     End Sub
 
     ''' <summary>

@@ -443,7 +443,7 @@ EndOfSub:
             End Try
 
             celltag = ""
-            If RefreshAllColumns = 1 Then
+            If RefreshAllColumns = 1 Or RefreshPC = 1 Then
 
 
                 Try    'get the cell tag of the column to get the data from
@@ -480,8 +480,8 @@ EndOfSub:
                     If Len(temamuattag) > 0 Then
                         displaystring = Taggedvalue(temamuattag, tsk)
 
-                        ' Percent-complete-only refreshes never reach this point, because the
-                        ' enclosing block needs RefreshAllColumns = 1.
+                        ' Percent-complete-only refreshes pass the nickname check above but leave
+                        ' the cell as it is.
                         If RefreshAllColumns = 1 Then
                             objmilestones.putcell(mlsmilestone, mlscolumn, displaystring)
                         End If

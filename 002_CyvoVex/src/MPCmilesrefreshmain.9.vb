@@ -129,7 +129,7 @@ Partial Module MPCmilesrefreshmain
                             If returnval = 2 Then
                                 End
                             Else
-                                If filecounter = numberofrefreshfiles - 1 Then End 'if it's the last file, end
+                                If filecounter = numberofrefreshfiles Then End 'if it's the last file, end
                             End If
                             Continue For
                         End Try

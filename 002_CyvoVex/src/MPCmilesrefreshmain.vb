@@ -178,7 +178,7 @@ StartofRefreshNext:
         End Try
 
         Writeoutdebugautomationint("2")
-        If ProjectInterfaceType <> "psrefreshmenu" And ProjectInterfaceType <> "refreshmultipserversellines" And ProjectInterfaceType <> "refreshmultipserver" And ProjectInterfaceType = "psrefreshmenusellines" Then
+        If ProjectInterfaceType <> "psrefreshmenu" And ProjectInterfaceType <> "refreshmultipserversellines" And ProjectInterfaceType <> "refreshmultipserver" And ProjectInterfaceType <> "psrefreshmenusellines" Then
             GetScheduleTagAndOpenFile()
         End If
 
@@ -285,6 +285,7 @@ StartofRefreshNext:
         iScanofScheduleshowsnicknames = CheckScheduleForNicknames()
         ' following code will not work because the actual symbol tags are stored in the data file....must account for nickname variations here....?????
         If ProjectInterfaceType = "refreshmulti" Or ProjectInterfaceType = "refreshmultipserver" Then
+            Saveregistrysetting("iAresymbolstaggedwithNickname", CStr(iScanofScheduleshowsnicknames))
             If iScanofScheduleshowsnicknames = 1 Then
                 iAresymbolstaggedwithNickname = 1
                 FormRefreshscreen.CHKMultifile.Enabled = False

@@ -689,7 +689,8 @@ namesdone:
                 If MPCMainA.MicrosoftProjectObject Is Nothing Then
                     ' An existing MicrosoftProjectObject is reused. Otherwise the class id is
                     ' tried first, and the ProgID only if that yields Nothing after the wait.
-                    MPCMainA.MicrosoftProjectObject = System.Activator.CreateInstance(System.Type.GetTypeFromCLSID(New System.Guid("36D27C48-A1E8-11D3-BA55-00C04F72F325")))
+                    ' Mono has no class ids: creating from one aborts it, so there the ProgID below is used.
+                    If Type.GetType("Mono.Runtime") Is Nothing Then MPCMainA.MicrosoftProjectObject = System.Activator.CreateInstance(System.Type.GetTypeFromCLSID(New System.Guid("36D27C48-A1E8-11D3-BA55-00C04F72F325")))
                     MPCWizFns.Waitloop(6)
                     If MPCMainA.MicrosoftProjectObject Is Nothing Then
                         Try
@@ -758,6 +759,7 @@ URNOTOK:
 
             Try
                 GetObjectForNamedFile = GetObject(MPCWizMain.MSProjectFileName)
+                MPCMainA.MicrosoftProjectObject = GetObjectForNamedFile.Application
                 mprojname = GetObjectForNamedFile.Name
                 GetObjectForNamedFile.Application.AppMaximize()
                 GetObjectForNamedFile.Application.DisplayAlerts = True
@@ -1244,7 +1246,7 @@ next1:
 
             End If
 TEMPLATELOADED:
-            MPCWizMain.objmilestonestemp.SetLastUsedMPPFile("MSProjectFileName")
+            MPCWizMain.objmilestonestemp.SetLastUsedMPPFile(MPCWizMain.MSProjectFileName)
             .ResetPageDateOverrides()
             .settoolboxproperty("combo", 32)
         End With

@@ -63,6 +63,33 @@ Public Module Driver
         Threading.Thread.Sleep(500)
     End Sub
 
+    ' Picks an item in the combo box that shows current (the first of the visible windows named so whose
+    ' text the arrow keys change): Down, then Up, moves through its list until it shows item.
+    Public Sub Choose(current As String, item As String)
+        Window(current)
+        Dim deadline As Date = Now.AddSeconds(90)
+        For Each box As String In Xdotool("search --onlyvisible --name """ & Text.RegularExpressions.Regex.Escape(current).Replace("""", "\""") & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            If Xdotool("getwindowname " & box).TrimEnd(vbLf) <> current OrElse Now > deadline Then Continue For
+            Xdotool("mousemove --window " & box & " 5 5")
+            Threading.Thread.Sleep(300)
+            Xdotool("click 1")
+            For Each key As String In {"Down", "Up"}
+                Dim shown As String = Xdotool("getwindowname " & box).TrimEnd(vbLf), before As String
+                Do
+                    If shown = item Then Return
+                    before = shown
+                    Xdotool("key " & key)
+                    Dim until As Date = Now.AddSeconds(2)
+                    Do
+                        Threading.Thread.Sleep(200)
+                        shown = Xdotool("getwindowname " & box).TrimEnd(vbLf)
+                    Loop While (shown = before OrElse shown = "") AndAlso Now < until
+                Loop Until shown = before OrElse shown = "" ' the end of the list, or no list
+            Next
+        Next
+        Throw New InvalidOperationException("no item """ & item & """ in a list showing """ & current & """")
+    End Sub
+
     ' Types text into the focused control.
     Public Sub Type(text As String)
         Xdotool("type --delay 50 """ & text.Replace("""", "\""") & """")

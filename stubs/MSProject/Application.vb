@@ -9,6 +9,12 @@
 ' Project outlives the programs that drive it; this stand-in lives in the program's process, so when
 ' the process ends it keeps each open project the program changed (not one opened read-only) as a
 ' user saving it would: back to its file, or a new project to <Documents>/<name>.xml.
+' Project may already be running with files open: the environment variable MSPROJECT_OPEN_FILES names
+' them (paths separated by the path separator, ":" here, ";" on Windows); they are open from the
+' first use of Project in the process, and the last is the active project. MSPROJECT_SELECTED_TASKS
+' gives the IDs (row numbers, separated by commas) of the tasks selected in it; a value with no number
+' (such as "none") selects no task. Otherwise a project made active with nothing selected has its first
+' task selected.
 <Global.System.Runtime.InteropServices.ProgId("MSProject.Application")>
 Public Class Application
     Friend Shared ReadOnly Open As New List(Of Project)
@@ -23,6 +29,17 @@ Public Class Application
 
     Shared Sub New()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() KeepChangedProjects()
+        Dim running As String = Environment.GetEnvironmentVariable("MSPROJECT_OPEN_FILES")
+        If String.IsNullOrEmpty(running) Then Return
+        For Each file In running.Split({IO.Path.PathSeparator}, StringSplitOptions.RemoveEmptyEntries)
+            Activate(Mspdi.ReadProject(file))
+        Next
+        Dim picked As String = Environment.GetEnvironmentVariable("MSPROJECT_SELECTED_TASKS")
+        If picked Is Nothing OrElse active Is Nothing Then Return
+        active.Selected.Clear()
+        For Each id In picked.Split(","c).Where(AddressOf IsNumeric)
+            active.Selected.Add(active.Rows(CInt(id) - 1)) ' a blank row is Nothing, as in Project
+        Next
     End Sub
 
     Friend Shared Sub Activate(p As Project)
@@ -215,8 +232,12 @@ Public Class Application
         Return CType(Mspdi.FieldConstant(field, active), PjField)
     End Function
 
-    ''' <summary>The field's name, or its alias where the active project gives one.</summary>
+    ''' <summary>The field's name, or its alias where the active project gives one. In an enterprise
+    ''' project, an enterprise field constant that names no field of its server is "Unavailable".</summary>
     Public Function FieldConstantToFieldName(Field As Object) As String
+        If active IsNot Nothing AndAlso active.Type <> PjProjectType.pjProjectTypeNonEnterprise AndAlso CInt(Field) >= Mspdi.EnterpriseFirst AndAlso CInt(Field) <= Mspdi.EnterpriseLast Then
+            Return If(active.EnterpriseFields.ContainsKey(CInt(Field)), active.EnterpriseFields(CInt(Field)), "Unavailable")
+        End If
         Dim name As String = Mspdi.FieldOfConstant(CInt(Field), active)
         If name Is Nothing Then Throw New ArgumentException("No field has the constant " & CStr(Field))
         If active IsNot Nothing Then
@@ -464,9 +485,10 @@ Public Class Selection
         Me.owner = owner
     End Sub
 
+    ''' <summary>Nothing when no task is selected, as in Project.</summary>
     Public ReadOnly Property Tasks As Tasks
         Get
-            Return New Tasks(owner, owner.Selected.ToList())
+            Return If(owner.Selected.Count = 0, Nothing, New Tasks(owner, owner.Selected.ToList()))
         End Get
     End Property
 End Class

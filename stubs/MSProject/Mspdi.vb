@@ -6,6 +6,8 @@
 ' 1-10 as Baseline1Start ...). Custom fields (Text1-30, Number1-20, Flag1-20, Date1-10, Start1-10,
 ' Finish1-10) are ExtendedAttribute elements: FieldID plus Value. A file's ExtendedAttributes
 ' definitions (FieldID, FieldName, Alias) name its FieldIDs; without them FieldIDs below apply.
+' Definitions with FieldIDs in Project's range of enterprise task fields (EnterpriseFirst-EnterpriseLast)
+' are a project server's enterprise custom fields, named by their Alias or FieldName.
 ' Durations and work are minutes in memory and PT#H#M#S in the file.
 Public Module Mspdi
     Friend ReadOnly Ns As XNamespace = "http://schemas.microsoft.com/project"
@@ -19,6 +21,7 @@ Public Module Mspdi
     ' FieldIDs of the custom task fields: Text1-Text5 with the Start and Finish fields between them as
     ' Microsoft documents them, Date1-Date10 likewise; the others in blocks of their own.
     Friend ReadOnly FieldIDs As Dictionary(Of String, Integer) = MakeFieldIDs()
+    Friend Const EnterpriseFirst As Integer = 188776448, EnterpriseLast As Integer = 188841983
 
     ' Every other task field that has a property gets a constant after these (FieldConstant).
     Private Const OtherFieldBase As Integer = 188760000
@@ -55,6 +58,7 @@ Public Module Mspdi
         For Each x In root.Elements(Ns + "ExtendedAttributes").Elements(Ns + "ExtendedAttribute")
             Dim field As String = CustomField(CStr(x.Element(Ns + "FieldName")))
             Dim id As Integer? = CType(x.Element(Ns + "FieldID"), Integer?)
+            If id >= EnterpriseFirst AndAlso id <= EnterpriseLast Then p.EnterpriseFields(id.Value) = If(CStr(x.Element(Ns + "Alias")), CStr(x.Element(Ns + "FieldName")))
             If field Is Nothing Then Continue For
             If id.HasValue Then p.CustomIDs(id.Value) = field
             Dim aliasName As String = CStr(x.Element(Ns + "Alias"))
@@ -121,10 +125,11 @@ Public Module Mspdi
 
         Dim used = p.AllTasks().SelectMany(Function(t) t.Values.Keys).Where(Function(k) FieldIDs.ContainsKey(k)).
             Distinct(StringComparer.OrdinalIgnoreCase).OrderBy(Function(k) p.FieldIdOf(k)).ToList()
-        If used.Count > 0 Then
+        If used.Count > 0 OrElse p.EnterpriseFields.Count > 0 Then
             root.Add(New XElement(Ns + "ExtendedAttributes", used.Select(Function(k) New XElement(Ns + "ExtendedAttribute",
                 New XElement(Ns + "FieldID", p.FieldIdOf(k)), New XElement(Ns + "FieldName", CustomField(k)),
-                p.Aliases.Where(Function(a) a.Value = CustomField(k)).Select(Function(a) New XElement(Ns + "Alias", a.Key)).FirstOrDefault()))))
+                p.Aliases.Where(Function(a) a.Value = CustomField(k)).Select(Function(a) New XElement(Ns + "Alias", a.Key)).FirstOrDefault())),
+                p.EnterpriseFields.Select(Function(e) New XElement(Ns + "ExtendedAttribute", New XElement(Ns + "FieldID", e.Key), New XElement(Ns + "FieldName", e.Value)))))
         End If
 
         root.Add(New XElement(Ns + "Calendars", New XElement(Ns + "Calendar", New XElement(Ns + "UID", 1),

@@ -9,6 +9,7 @@ Public Class Project
     Friend ReadOnly AssignmentList As New List(Of Assignment)
     Friend ReadOnly CustomIDs As New Dictionary(Of Integer, String)  ' FieldID -> custom field, from the file
     Friend ReadOnly Aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+    Friend ReadOnly EnterpriseFields As New Dictionary(Of Integer, String) ' FieldID -> name, from a project server's file
     Friend ReadOnly WorkingDays As Boolean() = {False, True, True, True, True, True, False} ' Sunday to Saturday
     Friend ReadOnly Selected As New List(Of Task)
     Friend ReadOnly Tables As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase) ' table -> its fields
@@ -83,6 +84,19 @@ Public Class Project
         End While
         Dim perDay As Double = MinutesPerDay()
         Return days * perDay + Math.Max(-perDay, Math.Min(perDay, (toDate.TimeOfDay - fromDate.TimeOfDay).TotalMinutes))
+    End Function
+
+    ' The moment a span of working time from a start ends (the inverse of WorkingMinutes).
+    Friend Function AfterWorkingMinutes(fromDate As Date, minutes As Double) As Date
+        Dim perDay As Double = MinutesPerDay()
+        Dim days As Integer = CInt(Math.Floor(Math.Max(0, minutes) / perDay))
+        Dim d As Date = fromDate.Date
+        Dim left As Integer = days
+        While left > 0
+            If WorkingDays(d.DayOfWeek) Then left -= 1
+            d = d.AddDays(1)
+        End While
+        Return d + fromDate.TimeOfDay + TimeSpan.FromMinutes(Math.Max(0, minutes) - days * perDay)
     End Function
 
     Friend Function DateValue(name As String) As Object
@@ -167,9 +181,11 @@ Public Class Project
         End Set
     End Property
 
+    ''' <summary>A project whose file carries a project server's enterprise fields is an enterprise
+    ''' project, checked out to the user.</summary>
     Public ReadOnly Property Type As PjProjectType
         Get
-            Return PjProjectType.pjProjectTypeNonEnterprise ' no project here comes from a project server
+            Return If(EnterpriseFields.Count > 0, CType(2, PjProjectType), PjProjectType.pjProjectTypeNonEnterprise) ' 2: enterprise, checked out
         End Get
     End Property
 

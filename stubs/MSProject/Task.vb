@@ -2,7 +2,8 @@
 ' held in memory. A field the project file carries is answered as read (or as last set); one it does
 ' not carry is derived from the tasks: a summary task rolls up its outline children, a date that
 ' was never set reads "NA" as in Project, and the earned-value figures follow from the baseline,
-' the percent complete and the status date. There is no scheduling.
+' the percent complete and the status date. There is no scheduling: a new start moves the task's
+' finish, keeping its working time, as in Project, and a new finish sets its duration.
 Partial Public Class Task
     Friend ReadOnly Values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
     Friend ReadOnly PredecessorUIDs As New List(Of Integer)
@@ -240,7 +241,10 @@ Partial Public Class Task
             Return Owner.ProjectStart
         End Get
         Set(value As Object)
+            ' As in Project, a new start moves a task, keeping its working time.
+            Dim length As Double = CDbl(Duration)
             Store("Start", value)
+            If Not Summary AndAlso Values.ContainsKey("Start") Then Values("Finish") = Owner.AfterWorkingMinutes(CDate(Values("Start")), length)
         End Set
     End Property
 
@@ -253,6 +257,7 @@ Partial Public Class Task
         End Get
         Set(value As Object)
             Store("Finish", value)
+            Values.Remove("Duration") ' the duration follows the new finish
         End Set
     End Property
 

@@ -1,7 +1,9 @@
 ' Stand-in for MilesProjD (not in the sources; no registry serves it). CyvoVex already holds the work
 ' this assembly did: its three members hand the project and the chart object to the running program's
-' own routines (MakeMPchart builds the chart; RefreshASingleMilestonesSchedule and
-' RefreshFromOneorMoreProjectSchedules refresh it), so no chart or refresh logic is written twice.
+' own routines (MakeMPchart builds the chart; RefreshFromOneorMoreProjectSchedules refreshes it from the
+' project handed in or from the schedule's refresh list, as the run without the options screen does),
+' so no chart or refresh logic is written twice. A refresh leaves its report (the program's
+' refreshstringxxx) in the setting refreshreportstring, where the callers read it.
 Namespace MilesprojD
     Public Class MiilesProjMain
 
@@ -10,7 +12,7 @@ Namespace MilesprojD
         End Sub
 
         Public Sub RefreshSingle(ByVal projectapp As Object, ByVal project As Object, ByVal milestones As Object)
-            Run("RefreshASingleMilestonesSchedule", project, milestones)
+            Run("RefreshFromOneorMoreProjectSchedules", project, milestones)
         End Sub
 
         Public Sub RefreshmultiFromCyvovex(ByVal projectapp As Object, ByVal milestones As Object)
@@ -36,6 +38,8 @@ Namespace MilesprojD
             Catch ex As TargetInvocationException
                 Throw ex.InnerException
             End Try
+            Dim report As FieldInfo = found.DeclaringType.GetField("refreshstringxxx", BindingFlags.Public Or BindingFlags.Static)
+            If report IsNot Nothing Then Microsoft.VisualBasic.Interaction.SaveSetting("milestones", "cyvovex", "refreshreportstring", CStr(report.GetValue(Nothing)))
         End Sub
     End Class
 End Namespace

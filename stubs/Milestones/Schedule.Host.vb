@@ -17,13 +17,13 @@ Namespace ChartHost
             FileName = If(HostPaths.IsTemplate(found), Nothing, found)
         End Sub
 
-        ' As loadfile; 1 when loaded, 0 when the file is missing or not a schedule.
+        ' As loadfile; 1 when loaded, 0 when the name is empty or the file is missing or not a schedule.
         Public Function loadfilerc(schedulefile As String) As Integer
             Try
                 loadfile(schedulefile)
                 Return 1
             Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException OrElse
-                                      TypeOf ex Is Xml.XmlException OrElse TypeOf ex Is InvalidDataException
+                                      TypeOf ex Is Xml.XmlException OrElse TypeOf ex Is InvalidDataException OrElse TypeOf ex Is ArgumentException
                 AddLogEntry("loadfilerc " & schedulefile & ": " & ex.Message)
                 Return 0
             End Try

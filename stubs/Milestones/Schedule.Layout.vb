@@ -294,15 +294,15 @@ Namespace ChartHost
             Return If(ToDate(value).HasValue, DateText(ToDate(value)), Text(value))
         End Function
 
-        ' The chart's date range: as set, else the range of its symbols.
+        ' The chart's date range: as set, else the range of its symbols, else (an empty schedule) its current date.
         Public Function getstartdate() As String
             Dim times = AllSymbolTimes()
-            Return Kept("startdate", If(times.Any(), DateText(times.Min()), ""))
+            Return Kept("startdate", If(times.Any(), DateText(times.Min()), getcurrentdate()))
         End Function
 
         Public Function getenddate() As String
             Dim times = AllSymbolTimes()
-            Return Kept("enddate", If(times.Any(), DateText(times.Max()), ""))
+            Return Kept("enddate", If(times.Any(), DateText(times.Max()), getcurrentdate()))
         End Function
 
         Private Function AllSymbolTimes() As List(Of Date)

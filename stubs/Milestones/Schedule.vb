@@ -5,7 +5,7 @@
 ' No scheduling engine and no renderer: pictures are blank images of the right size.
 ' Where the schedule is written (by KeepScheduleOpen):
 '  - a schedule opened from a file (GetObject, loadfile, loadfilerc) goes back to that file, unless the
-'    file lies in the host's template folder (setting sysfolder);
+'    file lies in the host's template folder (setting sysfolder) or is a custom template (setting customtemplates);
 '  - a new schedule (CreateObject, a template, LoadFileAsTemplate/LoadFileAsTemplateRC) goes to the file
 '    named by the environment variable MILESTONES_SCHEDULE_FILE, else to chart-schedule.xml in the temp folder.
 ' This part: task lines, cells and symbols. Indices are as the callers use them: rows, columns and

@@ -149,8 +149,11 @@ Namespace ChartHost
             Return found
         End Function
 
-        ' The host's template folder (setting sysfolder): files loaded from there are templates.
+        ' The host's template folder (setting sysfolder): files loaded from there are templates, and so are
+        ' the schedules the host lists as custom templates (setting customtemplates, "file|file|").
         Function IsTemplate(fileName As String) As Boolean
+            Dim custom As String() = GetSetting("milestones", "cyvovex", "customtemplates", "").Split("|"c)
+            If custom.Any(Function(c) c.Trim() <> "" AndAlso Path.GetFullPath(Resolve(c)) = Path.GetFullPath(fileName)) Then Return True
             Dim sys As String = GetSetting("milestones", "cyvovex", "sysfolder", "")
             If sys.Trim() = "" Then Return False
             Dim folder As String = Path.GetFullPath(Resolve(sys)).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar

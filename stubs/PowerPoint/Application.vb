@@ -4,8 +4,11 @@
 ' runs once per machine, every Application object of a process shares the same presentations.
 ' Presentations are kept in a plain XML format of this stand-in's own (see Presentation.vb); nothing
 ' is drawn. PowerPoint outlives the programs that drive it; this stand-in lives in the program's
-' process, so when the process ends it keeps each presentation the program changed (not one opened
-' read-only) as a user saving it would: back to its file, or a new one to <Documents>/<name>.xml.
+' process, so when the process ends it keeps each presentation the program changed (its slides, or the
+' slide its window shows; not one opened read-only) as a user saving it would: back to its file, or a
+' new one to <Documents>/<name>.xml.
+' PowerPoint starts with no presentation open, or, when the environment variable POWERPOINT_PRESENTATION
+' names a presentation file, with that one open (the active one) at the slide it was left at.
 <Global.System.Runtime.InteropServices.ProgId("PowerPoint.Application")>
 Public Class Application
     Friend Shared ReadOnly Open As New List(Of Presentation)
@@ -14,6 +17,8 @@ Public Class Application
 
     Shared Sub New()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() KeepChangedPresentations()
+        Dim startFile As String = Environment.GetEnvironmentVariable("POWERPOINT_PRESENTATION")
+        If Not String.IsNullOrEmpty(startFile) Then MakeActive(Presentation.Read(IO.Path.GetFullPath(startFile)))
     End Sub
 
     Friend Shared Sub MakeActive(p As Presentation)

@@ -1,13 +1,14 @@
 ' Plain stand-in for PowerPoint (the program is not on these machines): a presentation in memory, its
 ' slides and the pictures on them. Its file is a plain XML format of this stand-in's own, not .pptx:
-'   <presentation slideWidth="960" slideHeight="540">
+'   <presentation slideWidth="960" slideHeight="540" shownSlide="2">
 '     <slide layout="12">
 '       <picture file="C:\page1.emf" linked="0" left="10" top="10" width="600" height="400"
 '                lockAspectRatio="-1">base64 of the picture, when it is saved with the document</picture>
 '     </slide>
 '   </presentation>
 ' Sizes are points. A picture added at its own size (-1) takes the size an EMF header gives (its
-' frame), or the pixels and resolution of another image.
+' frame), or the pixels and resolution of another image. shownSlide is the slide its window shows
+' (the first when it is left out): a presentation opens at the slide it was left at.
 Public Class Presentation
     Friend ReadOnly SlideList As New List(Of Slide)
     Friend FileName As String
@@ -38,7 +39,7 @@ Public Class Presentation
             Next
             p.SlideList.Add(slide)
         Next
-        p.Shown = p.SlideList.FirstOrDefault()
+        p.Shown = If(root.Attribute("shownSlide") Is Nothing, p.SlideList.FirstOrDefault(), p.SlideList(CInt(root.Attribute("shownSlide")) - 1))
         p.Changed = False
         Return p
     End Function
@@ -49,6 +50,7 @@ Public Class Presentation
 
     Friend Sub Write()
         Dim root As New XElement("presentation", New XAttribute("slideWidth", Width), New XAttribute("slideHeight", Height),
+            If(Shown Is Nothing, Nothing, New XAttribute("shownSlide", Shown.SlideIndex)),
             SlideList.Select(Function(s) New XElement("slide", New XAttribute("layout", CInt(s.Layout)),
                 s.ShapeList.Select(Function(p) New XElement("picture", New XAttribute("file", p.File), New XAttribute("linked", If(p.Picture Is Nothing, 1, 0)),
                     New XAttribute("left", p.Left), New XAttribute("top", p.Top), New XAttribute("width", p.Width), New XAttribute("height", p.Height),
@@ -149,8 +151,10 @@ Public Class Slide
         End Get
     End Property
 
-    ''' <summary>Shows the slide in its presentation's window, which becomes the active one.</summary>
+    ''' <summary>Shows the slide in its presentation's window, which becomes the active one; the
+    ''' presentation is kept at that slide.</summary>
     Public Sub [Select]()
+        If Owner.Shown IsNot Me Then Owner.Changed = True
         Owner.Shown = Me
         Application.MakeActive(Owner)
     End Sub

@@ -1,0 +1,181 @@
+' Building a chart from a Microsoft Project XML file through the charting host's XML reader
+' (projectxml=yes), copying a chart to PowerPoint, and opening a presentation at a slide.
+' data/xml-build-from-xer.xml is the XER converter's output for a hand-made XER file (project BRIDGE:
+' two WBS groups, three activities, one a milestone); data/plan.xml is made by hand.
+Public Class XmlAndPowerPointTests
+    Private Const XmlPicker As String = "Open a Microsoft Project XML file"
+
+    ' Where the PowerPoint stand-in keeps a new presentation (the Documents folder, $HOME under Mono).
+    Private Shared ReadOnly NewDeck As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Presentation1.xml")
+
+    ' Types the file's name into the host's XML file picker and opens it.
+    Private Shared Sub PickXmlFile(file As String)
+        Xdotool("windowfocus " & Window(XmlPicker))
+        Type(file)
+        Answer(XmlPicker)
+    End Sub
+
+    ' The task a chart line shows: the first text on its symbols.
+    Private Shared Function LineName(line As XElement) As String
+        Return line.Elements("symbol").Elements("p").Where(Function(p) CStr(p.Attribute("k")) = "symboltext" AndAlso p.Value <> "").Select(Function(p) p.Value).FirstOrDefault()
+    End Function
+
+    Private Shared Function Prop(chart As XDocument, key As String) As String
+        Return chart.Root.Element("props").Elements("p").Single(Function(p) CStr(p.Attribute("k")) = key).Value
+    End Function
+
+    ' Each slide's pictures must fit the slide and stand in its middle.
+    Private Shared Sub AssertPicturesFit(deck As XElement, slides As IEnumerable(Of XElement))
+        Dim width As Double = CDbl(deck.Attribute("slideWidth")), height As Double = CDbl(deck.Attribute("slideHeight"))
+        For Each picture In slides.Select(Function(s) s.Elements("picture").Single())
+            Assert.Equal("0", CStr(picture.Attribute("linked")))
+            Assert.NotEqual("", picture.Value)
+            Assert.InRange(CDbl(picture.Attribute("width")), 1, width)
+            Assert.InRange(CDbl(picture.Attribute("height")), 1, height)
+            Assert.InRange(2 * CDbl(picture.Attribute("left")) + CDbl(picture.Attribute("width")), width - 2, width + 2)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AnXmlProjectTheConverterWroteBuildsAChartWithItsTasksOnTheLines()
+        Dim folder As String = NewFolder()
+        Dim chartFile As String = Path.Combine(folder, "chart.xml")
+        Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
+        Try
+            PickXmlFile(DataFile("xml-build-from-xer.xml", folder))
+            Click("Built-in templates")
+            Click("finish")
+            Answer("Schedule") ' Import Complete
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Dim chart As XDocument = Schedule(chartFile)
+        Dim lines As XElement() = chart.Root.Elements("line").ToArray()
+        Assert.Equal({"Design", "Survey site", "Design approved", "Build", "Pour footings"}, lines.Select(AddressOf LineName))
+        Dim milestone As XElement = lines(2).Elements("symbol").Single(Function(s) s.Elements("p").Any(Function(p) CStr(p.Attribute("k")) = "symboltype" AndAlso p.Value = "7"))
+        Assert.Equal(#2/16/2024#, Date.Parse(milestone.Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "date").Value))
+        ' The chart's date range takes in every task.
+        Assert.True(Date.Parse(Prop(chart, "startdate")) <= #2/1/2024#)
+        Assert.True(Date.Parse(Prop(chart, "enddate")) >= #3/22/2024#)
+    End Sub
+
+    <Fact>
+    Public Sub CancellingTheXmlFilePickerEndsTheProgramWithoutAChart()
+        Dim folder As String = NewFolder()
+        Dim chartFile As String = Path.Combine(folder, "chart.xml")
+        Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
+        Try
+            Window(XmlPicker)
+            Click("Cancel")
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Assert.False(File.Exists(chartFile))
+    End Sub
+
+    <Fact>
+    Public Sub AnXmlProjectBuiltWithPowerPointGivesTheChartAndASlideForEachPage()
+        Dim folder As String = NewFolder()
+        Dim chartFile As String = Path.Combine(folder, "chart.xml")
+        File.Delete(NewDeck)
+        Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes", "powerpoint=yes")
+        Try
+            PickXmlFile(DataFile("plan.xml", folder))
+            Click("Built-in templates")
+            Click("finish")
+            Answer("Milestones Professional") ' Yes: a new presentation
+            Answer("Schedule") ' Copy to PowerPoint complete
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Dim chart As XDocument = Schedule(chartFile)
+        Dim lines As XElement() = chart.Root.Elements("line").ToArray()
+        Assert.Equal({"Site build", "Survey", "Permits approved", "Foundations", "Frame", "Frame inspected", "Electrical", "Plumbing", "Fit-out", "Handover", "Snagging"},
+                     lines.Select(AddressOf LineName))
+        Dim pages As Integer = CInt(Math.Ceiling(lines.Length / CInt(Prop(chart, "linesperpage"))))
+        Dim deck As XElement = XDocument.Load(NewDeck).Root
+        Assert.Equal(pages, deck.Elements("slide").Count())
+        AssertPicturesFit(deck, deck.Elements("slide"))
+    End Sub
+
+    <Fact>
+    Public Sub ATwoPageScheduleCopiedToANewPresentationGivesTwoSlidesWithThePagesPictures()
+        Dim folder As String = NewFolder()
+        File.Delete(NewDeck)
+        Dim program As Process = Start(Path.Combine(folder, "unused.xml"), "projectinterfacetype=copytopowerpointfrommilestones",
+                                       "milestonesfilename=" & DataFile("copy-to-powerpoint-schedule.xml", folder))
+        Try
+            Answer("Milestones Professional") ' Yes: a new presentation
+            Answer("Schedule") ' Copy to PowerPoint complete
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Dim deck As XElement = XDocument.Load(NewDeck).Root
+        Dim slides As XElement() = deck.Elements("slide").ToArray()
+        Assert.Equal(2, slides.Length)
+        AssertPicturesFit(deck, slides)
+        Assert.NotEqual(CStr(slides(0).Element("picture").Attribute("file")), CStr(slides(1).Element("picture").Attribute("file")))
+    End Sub
+
+    <Fact>
+    Public Sub CopiedIntoAnOpenPresentationThePagesLandAfterTheSlideItShows()
+        Dim folder As String = NewFolder()
+        Dim deckFile As String = DataFile("powerpoint-deck.xml", folder) ' three slides, showing slide 2
+        Environment.SetEnvironmentVariable("POWERPOINT_PRESENTATION", deckFile)
+        Dim program As Process
+        Try
+            program = Start(Path.Combine(folder, "unused.xml"), "projectinterfacetype=copytopowerpointfrommilestones",
+                            "milestonesfilename=" & DataFile("copy-to-powerpoint-schedule.xml", folder))
+        Finally
+            Environment.SetEnvironmentVariable("POWERPOINT_PRESENTATION", Nothing)
+        End Try
+        Try
+            Window("Milestones Professional")
+            Click("No") ' after the selected slide
+            Answer("Schedule")
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Dim deck As XElement = XDocument.Load(deckFile).Root
+        Dim slides As XElement() = deck.Elements("slide").ToArray()
+        Assert.Equal({"/decks/title.png", "/decks/plan.png", Nothing, Nothing, "/decks/questions.png"},
+                     slides.Select(Function(s) If(CStr(s.Element("picture").Attribute("linked")) = "1", CStr(s.Element("picture").Attribute("file")), Nothing)))
+        AssertPicturesFit(deck, slides.Skip(2).Take(2))
+    End Sub
+
+    <Fact>
+    Public Sub OpenPowerPointShowsTheAskedSlideOfThePresentation()
+        Dim folder As String = NewFolder()
+        Dim deckFile As String = DataFile("powerpoint-deck.xml", folder) ' three slides, showing slide 2
+        Dim program As Process = Start(Path.Combine(folder, "unused.xml"), "projectinterfacetype=openpowerpoint", "pptfile=" & deckFile, "pptpage=3")
+        Try
+            WaitExit(program, 60)
+        Finally
+            [Stop](program)
+        End Try
+        Dim deck As XElement = XDocument.Load(deckFile).Root
+        Assert.Equal("3", CStr(deck.Attribute("shownSlide")))
+        Assert.Equal(3, deck.Elements("slide").Count())
+    End Sub
+
+    <Fact>
+    Public Sub ACopyFromAScheduleFileThatIsNotThereEndsWithTheProgramsMessage()
+        Dim folder As String = NewFolder()
+        File.Delete(NewDeck)
+        Dim program As Process = Start(Path.Combine(folder, "unused.xml"), "projectinterfacetype=copytopowerpointfrommilestones",
+                                       "milestonesfilename=" & Path.Combine(folder, "missing.xml"))
+        Try
+            Answer("Message from Milestones") ' Trouble creating connection to Milestones Object
+            WaitExit(program, 60)
+        Finally
+            [Stop](program)
+        End Try
+        Assert.Equal(0, program.ExitCode)
+        Assert.False(File.Exists(NewDeck))
+    End Sub
+End Class
