@@ -143,13 +143,17 @@ Public Class LinkAndOtherJobsTests
         Assert.Equal("K-77,finish , , , , none", Value(symbol, "symboltag"))
     End Sub
 
-    ' The chart refuses a symbol the line lacks; the program logs it and ends, leaving the line as it was.
+    ' The chart refuses a symbol the line lacks; the program logs it in the chart's log and ends, leaving
+    ' the line as it was (it shows no message for this).
     <Fact>
-    Public Sub LinkSymbolPastTheLinesSymbolsLeavesTheLineAsItWas()
+    Public Sub LinkSymbolPastTheLinesSymbolsLogsItAndLeavesTheLineAsItWas()
         Dim folder As String = NewFolder()
         Dim schedule As String = DataFile("link-schedule.xml", folder)
+        Dim log As String = Path.Combine(Path.GetTempPath(), "chart-host.log")
+        Dim logged As Long = If(File.Exists(log), New FileInfo(log).Length, 0)
         RunToEnd(StartWithProject(folder, "3", "projectinterfacetype=linksymbol", "refreshmilestonesfilename=" & schedule, "milestonesrow=2",
                                   "milestonessymbol=3"))
+        Assert.Contains("in function: linksymbols E3", File.ReadAllText(log).Substring(CInt(logged)))
         Dim symbol As XElement = Assert.Single(Lines(schedule)(1).Elements("symbol"))
         Assert.Equal("2/20/2026", Value(symbol, "date"))
         Assert.Equal("", Value(symbol, "symboltag"))
