@@ -27,7 +27,6 @@ Public Module Driver
         Dim args As String() = {Path.Combine(Bin, "hoststart.exe"), Path.Combine(Bin, "CyvoVex.exe"), "automationname=milestones", "sysfolder=" & SysFolder}
         Dim info As New ProcessStartInfo("mono", String.Join(" ", args.Concat(settings).Select(Function(a) """" & a & """"))) With {.UseShellExecute = False}
         info.EnvironmentVariables("MILESTONES_SCHEDULE_FILE") = scheduleFile
-        info.EnvironmentVariables("MONO_IOMAP") = "all"
         Return Process.Start(info)
     End Function
 
