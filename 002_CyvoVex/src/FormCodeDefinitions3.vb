@@ -184,10 +184,10 @@ Public Class FormCodeDefinitions3
     ''' which copies the arrays and ListOfCodedSets into the controls.
     ''' </summary>
     Private Sub FormCodedOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' ColorDialog keeps at most 16 custom colours, so only entries 0 to 15 of this array reach
-        ' the dialog. Entry 0 is never filled and stays 0.
-        Dim custc(33) As Integer
-        For i = 1 To 25
+        ' ColorDialog keeps at most 16 custom colours, entries 0 to 15. Entry 0 is never filled
+        ' and stays 0.
+        Dim custc(15) As Integer
+        For i = 1 To 15
             custc(i) = CInt(objmilestonestemp.getMilestonesColor(i))
         Next
         ColorDialog1.CustomColors = custc

@@ -670,7 +670,7 @@ Partial Public Class FormRefreshscreen
                 handlerefreshMain(objproject.Application, objproject, objmilestonestemp)
             Else
                 If InStr(ProjectInterfaceType, "multi") = 0 And InStr(ProjectInterfaceType, "psrefresh") = 0 Then
-                    MSProjectFileName = Getregistrysetting("msprojectfilename", "")
+                    MSProjectFileName = Getregistrysetting("refreshmsprojectfilename", "")
                     ' A stored name of 5 characters or fewer, including the empty default, counts
                     ' as no file and ends without refreshing.
                     If Len(MSProjectFileName) > 5 Then

@@ -44,7 +44,7 @@ Partial Class FormUpdateProjectFromMilestones
         Me.CBRefreshwith.Cursor = System.Windows.Forms.Cursors.Default
         Me.CBRefreshwith.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CBRefreshwith.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.CBRefreshwith.Items.AddRange(New Object() {"UniqueID", "WBS", "Text1", "Text2", "Text3", "Text4", "Text5", "Text6", "Text7", "Text8", "Text9", "Text10", "Text11", "Text12", "Test13", "Text14", "Text15", "Text16", "Text17", "Text18", "Text19", "Text20", "Text21", "Text22", "Text23", "Text24", "Text25", "Text26", "Text27", "Text28", "Text29", "Text30"})
+        Me.CBRefreshwith.Items.AddRange(New Object() {"UniqueID", "WBS", "Text1", "Text2", "Text3", "Text4", "Text5", "Text6", "Text7", "Text8", "Text9", "Text10", "Text11", "Text12", "Text13", "Text14", "Text15", "Text16", "Text17", "Text18", "Text19", "Text20", "Text21", "Text22", "Text23", "Text24", "Text25", "Text26", "Text27", "Text28", "Text29", "Text30"})
         Me.CBRefreshwith.Location = New System.Drawing.Point(70, 83)
         Me.CBRefreshwith.Name = "CBRefreshwith"
         Me.CBRefreshwith.RightToLeft = System.Windows.Forms.RightToLeft.No

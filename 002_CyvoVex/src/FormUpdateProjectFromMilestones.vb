@@ -11,6 +11,7 @@ Public Class FormUpdateProjectFromMilestones
     Private Sub UpdateProjectFromMilestones_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Always starts unchecked, so updating notes must be chosen again each time.
         CBUpdateNote.CheckState = 0
+        CBRefreshwith.Text = Getregistrysetting("projectrefreshvariable", "Unique ID")
     End Sub
 
     Private Sub UpdatewithStartDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBUpdatewithStartDate.CheckedChanged
@@ -69,6 +70,9 @@ Public Class FormUpdateProjectFromMilestones
         iUpdateSymbolNotes = Getcheckboxvalue(CBUpdateNote, "iupdatesymbolnotes")
         ' The combo box is editable, so Text may be typed rather than picked from the list.
         whichProjectFieldtoUpdate = FixedUpText(CBProjectFieldtoUpdate.Text)
+        ' UpdateProjectfromMilestones finds the tasks by the field saved here.
+        projectrefreshvariable = FixedUpText(CBRefreshwith.Text)
+        Call Setcommonuniqueid(projectrefreshvariable)
         DoStandardMessageBox("Be sure to save your Project file before beginning this process.  Press OK when ready.")
         UpdateProjectfromMilestones()
     End Sub

@@ -418,7 +418,7 @@ Public Class FormWizardScheduleLayoutOptions
         HtmlHelp(Me.Handle.ToInt32, helpfilename, HH_HELP_CONTEXT, rname)
     End Sub
 
-    Private Sub SetBestFit_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub SetBestFit_CheckedChanged(sender As Object, e As EventArgs) Handles CHKSetBestFit.CheckedChanged
         If CHKSetBestFit.CheckState = System.Windows.Forms.CheckState.Checked Then
             UpdownLinesPerPage.Enabled = False
             CHKreducerows.Enabled = True

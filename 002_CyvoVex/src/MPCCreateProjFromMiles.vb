@@ -697,9 +697,8 @@ SkipTask:
                 taskbaselinefinishdate = CStr(objmilestones1.gettaskbaselineenddate(rownum))
                 objtask.Start = CDate(taskstartdate)
                 objtask.Finish = CDate(taskfinishdate)
-                ' Baseline dates are copied only when the task's existing BaselineStart reads as a
-                ' date.
-                If IsDate(objtask.BaselineStart) Then
+                ' Baseline dates are copied only when the row's baseline start reads as a date.
+                If IsDate(taskbaselinestartdate) Then
                     objtask.BaselineStart = CDate(taskbaselinestartdate)
                     objtask.BaselineFinish = CDate(taskbaselinefinishdate)
                 End If

@@ -1690,9 +1690,9 @@ Partial Module MPCcyvovexmain
             objMilestonestemp.KeepScheduleOpen()
             msppvalue = getregistrysetting("PowerPoint", "no")
 
-            ' The PowerPoint setting is compared case-insensitively. The copy path ends with
-            ' CleanupAndEnd; the normal path ends with Cleanupwithmessage.
-            If LCase(msppvalue) = "yes" Then
+            ' The PowerPoint setting is compared case-insensitively; a buildppt start (Mpcmain) copies
+            ' too. The copy path ends with CleanupAndEnd; the normal path ends with Cleanupwithmessage.
+            If LCase(msppvalue) = "yes" Or bProjectToPowerPoint Then
                 bProjectToPowerPoint = True
 
                 ' When no tasks were counted, a shorter message without a task count is logged.

@@ -26,14 +26,16 @@ Module MPCMilestoneGraphs
             ' A count below 1 ends the run before any row is added.
             If t < 1 Then Exit Sub
 
-            For f As Integer = 1 To t
-                msummarylevel = MPCWizFns.SmartStringToInt(CStr(milestoneobject.milesxmlgetoutlinelevel(f)), 1)
-                millestaskname = CStr(milestoneobject.milesxmlgetname(f))
+            ' Xmlreadfile keeps the host's task f + 1 at slot f; the host's task 1, the project's
+            ' summary, has no slot.
+            For f As Integer = 1 To t - 1
+                msummarylevel = MPCWizFns.SmartStringToInt(CStr(milestoneobject.milesxmlgetoutlinelevel(f + 1)), 1)
+                millestaskname = CStr(milestoneobject.milesxmlgetname(f + 1))
                 If Len(millestaskname) < 1 Then
                     GoTo nextf
                 End If
-                mfinishdate = CStr(milestoneobject.milesxmlgetfinish(f))
-                mstartdate = CStr(milestoneobject.milesxmlgetstart(f))
+                mfinishdate = CStr(milestoneobject.milesxmlgetfinish(f + 1))
+                mstartdate = CStr(milestoneobject.milesxmlgetstart(f + 1))
                 summarystring = "0"
                 ' Raising the level to at least 1 keeps top-level tasks in the chart.
                 If MPCWizMain.useroutlinelevel < 1 Then MPCWizMain.useroutlinelevel = 1

@@ -66,6 +66,23 @@ Module MPCModule1
                 Dim xxxx As String
             
                 xxxx = Getregistrysetting("MSProjectFilename", "none")
+                ' FormStartupform makes the chart object and opens the project only for build and
+                ' buildfromproject: the program makes the chart object here.
+                If objCurrentMilestones Is Nothing Then objmilestonestemp = Getmilestonesobject() : objmilestones = objmilestonestemp : objCurrentMilestones = objmilestonestemp
+                ' The chart is copied to slides when it is built (MakeMPchart, or the closing steps).
+                If ProjectInterfaceType = "buildppt" Then
+                    bProjectToPowerPoint = True
+                End If
+                Select Case invokedfrom
+                    Case "milestones", "project", "mpcwiz"
+                        ' A screen opens below: the wizard's Finish builds from the project the
+                        ' settings name, opened here, and ends the run.
+                        If Not bIsFileXML Then MSProjectFileName = xxxx : objproject = GetObjectForNamedFile()
+                        bSkipClosingSteps = True
+                    Case Else
+                        ' No screen opens: the run ends after the closing steps.
+                        bEndAfterClosingSteps = True
+                End Select
                 ' Callers other than the wizard are sent back to it, with invokedfrom saved as
                 ' mpcwiz for the next launch.
                 Select Case invokedfrom
@@ -84,10 +101,6 @@ Module MPCModule1
                         Backtowizard()
                         
                     Case "mpcwiz"
-                    If ProjectInterfaceType = "buildppt" Then
-                        bProjectToPowerPoint = True
-                    End If
-                    
                         FormMainWindow.Show()
                 End Select
                 ' Every build variant falls through to the default chart settings below.

@@ -17,15 +17,6 @@ Public Class BuildWizardCodedTests
         Threading.Thread.Sleep(800)
     End Sub
 
-    ' Clicks at x, y of the window named name: text boxes have no name of their own, so they are
-    ' reached from the label beside them.
-    Private Sub ClickAt(name As String, x As Integer, y As Integer)
-        Xdotool("mousemove --window " & Window(name) & " " & x & " " & y)
-        Threading.Thread.Sleep(300)
-        Xdotool("click 1")
-        Threading.Thread.Sleep(500)
-    End Sub
-
     ' Moves the drop-down list named by the text it first showed "downs" entries down. The
     ' symbology list starts with no entry chosen, so its first Down picks its first entry.
     Private Sub Pick(list As String, downs As Integer)
@@ -215,26 +206,7 @@ Public Class BuildWizardCodedTests
             Click("Coded (swimlane) charts")
             Window("Create a swimlane schedule")
             Pick("Birds on the Wire", 8) ' coded symbols with slips
-            ' Codes are compared on up to 8 characters ("Services").
-            ClickAt("Field length", 23, 29)
-            Keys("ctrl+a")
-            Slowly("8")
-            Keys("Tab")
-            Click("Set Code Names and Colors")
-            Window("Set up swimlane codes")
-            ClickAt("For this code:", 13, 28)
-            Slowly("Civil")
-            Keys("Tab")
-            Slowly("Admin")
-            Keys("Tab")
-            Slowly("Services")
-            ClickAt("Use this title:", 7, 28)
-            Slowly("Civil works")
-            Keys("Tab")
-            Slowly("Administration")
-            Keys("Tab")
-            Slowly("Building services")
-            Click("ok")
+            SetCodeNames()
             Click("NEXT >")
             Window("Project to Milestones Wizard - Coded Symbols with Slips")
             ClickAt("Column Heading", 13, 29)
@@ -256,6 +228,42 @@ Public Class BuildWizardCodedTests
         Assert.Equal({"05/09/2025 Electrical", "05/14/2025 Plumbing", "05/28/2025 Fit-out"}, TextedSymbols(lines(2)).OrderBy(Function(s) CDate(s.Substring(0, 10))).ToArray())
         Dim heading As XElement = Schedule(chart).Root.Elements("table").First(Function(t) CStr(t.Attribute("name")) = "column").Elements("item").First(Function(c) CStr(c.Attribute("id")) = "1")
         Assert.Equal("Discipline", Prop(heading, "columnheadingline1"))
+    End Sub
+
+    ' The rollup and Gantt types set their codes' names on the third code definitions screen.
+    <Fact>
+    Public Sub CodedGanttBarsTitleTheLinesWithTheCodeNamesSet()
+        Dim folder As String = NewFolder()
+        Dim chart As String = Path.Combine(folder, "chart.xml")
+        Dim program As Process = StartOnPlan(folder)
+        Try
+            Click("Coded (swimlane) charts")
+            Window("Create a swimlane schedule")
+            Pick("Birds on the Wire", 2) ' coded Gantt bars
+            SetCodeNames()
+            Finish(program, "FINISH")
+        Finally
+            [Stop](program)
+        End Try
+        Assert.Equal({"Civil works", "Administration", "Building services"}, TitledLines(chart).Select(Function(l) Cell(l, 1)).ToArray())
+    End Sub
+
+    ' On the coded page: codes compared on up to 8 characters ("Services"), and the names of the three
+    ' codes of plan.xml's Text1 set on their code definitions screen.
+    Private Sub SetCodeNames()
+        ClickAt("Field length", 23, 29)
+        Keys("ctrl+a")
+        Slowly("8")
+        Keys("Tab")
+        Click("Set Code Names and Colors")
+        Dim codes As String() = {"Civil", "Admin", "Services"}, titles As String() = {"Civil works", "Administration", "Building services"}
+        For i As Integer = 0 To 2 ' the screens' rows lie 26 or 27 pixels apart
+            ClickAt("For this code:", 13, 28 + 53 * i \ 2)
+            Slowly(codes(i))
+            ClickAt("Use this title:", 7, 28 + 53 * i \ 2)
+            Slowly(titles(i))
+        Next
+        Click("ok")
     End Sub
 
     ' The coded page's own first type, finished at once: the timeline groups by the chosen code field.

@@ -82,7 +82,10 @@ Public Class BuildWizardTests
             Click("next >>")
             Window("Start text and notes") ' symbol text: the task names
             Click("next >>")
-            Window("Show the Legend") ' layout: letter size, with the legend
+            Window("Show the Legend") ' layout: letter size, with the legend; 8 rows a page, not best fit
+            Click("Best fit for rows")
+            ClickAt("Rows per page:", 40, 30) ' the rows box lies under its label
+            Xdotool("key End BackSpace BackSpace BackSpace 8 Tab")
             Click("next >>")
             Window("Pick a theme")
             Choose("none", "Aqua")
@@ -124,6 +127,7 @@ Public Class BuildWizardTests
         Assert.Equal("basicgantt", Setting("ptemplatename"))
         Assert.Equal("Site build plan", Setting("title1override"))
         Assert.Equal("1", Setting("ganttshowdependencies"))
+        Assert.Equal({"0", "8"}, {Setting("ibestfit"), Setting("linesperpage")})
     End Sub
 
     <Fact>

@@ -56,6 +56,15 @@ Public Module Driver
         Threading.Thread.Sleep(500)
     End Sub
 
+    ' Clicks at x, y of the window named name: text boxes have no name of their own, so they are
+    ' reached from the label beside them.
+    Public Sub ClickAt(name As String, x As Integer, y As Integer)
+        Xdotool("mousemove --window " & Window(name) & " " & x & " " & y)
+        Threading.Thread.Sleep(300)
+        Xdotool("click 1")
+        Threading.Thread.Sleep(500)
+    End Sub
+
     ' Answers the message box or dialog whose title is title with a key (Return: its default button).
     Public Sub Answer(title As String, Optional key As String = "Return")
         Xdotool("windowfocus " & Window(title) & " key " & key)

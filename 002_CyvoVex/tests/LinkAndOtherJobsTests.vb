@@ -206,15 +206,35 @@ Public Class LinkAndOtherJobsTests
 
     ' ---- back to the wizard, from the schedule ----
 
+    ' buildppt: the wizard's chart types again (built-in templates chosen in an earlier run), whose
+    ' Finish builds the chart from the project the settings name (at outline level 1: its summary task)
+    ' and copies it to slides; started with no caller named, the run copies and ends.
     <Fact>
-    Public Sub BuildFromTheScheduleShowsTheWizardsChartTypesAgain()
-        RunToEnd(Start(Path.Combine(NewFolder(), "chart.xml"), "projectinterfacetype=buildppt", "invokedfrom=milestones", "minorstring=finishdates"),
+    Public Sub BuildFromTheScheduleShowsTheWizardsChartTypesAgainAndFinishCopiesTheChart()
+        Dim folder As String = NewFolder()
+        Dim chart As String = Path.Combine(folder, "chart.xml")
+        Dim deck As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Presentation1.xml")
+        File.Delete(deck)
+        RunToEnd(Start(chart, "projectinterfacetype=buildppt", "invokedfrom=milestones", "minorstring=finishdates", "whichmain=builtin",
+                       "msprojectfilename=" & DataFile("plan.xml", folder)),
                  Sub()
                      Window("Project to Milestones Wizard - Try a built-in template")
                      Window("Finish Dates")
-                     Click("cancel")
+                     Click("finish")
+                     Answer("Schedule") ' Import Complete
+                     Answer("Milestones Professional") ' Yes: a new presentation
+                     Answer("Schedule") ' Copy to PowerPoint complete
                  End Sub)
         Assert.Equal("mpcwiz", Setting("invokedfrom"))
+        Assert.Equal("Site build", Value(Lines(chart).Single().Element("cells"), "1"))
+        Assert.NotEmpty(XDocument.Load(deck).Root.Elements("slide"))
+        File.Delete(deck)
+        RunToEnd(Start(Path.Combine(folder, "other.xml"), "projectinterfacetype=buildppt"),
+                 Sub()
+                     Answer("Milestones Professional")
+                     Answer("Schedule")
+                 End Sub)
+        Assert.True(File.Exists(deck))
     End Sub
 
     ' ---- enterprise (project server) fields ----

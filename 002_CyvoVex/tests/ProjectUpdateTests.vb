@@ -23,22 +23,27 @@ Public Class ProjectUpdateTests
     End Sub
 
     ' Only symbols tagged with the chosen date give their text; symbol notes stay out unless asked for.
+    ' The schedule is tagged by WBS, chosen under "Update Using:".
     <Fact>
     Public Sub UpdateTakesTextOnlyFromSymbolsTaggedWithTheChosenDate()
-        Dim project As String = Update("Note", "Finish Date", notes:=False)
+        Dim project As String = Update("Note", "Finish Date", notes:=False, byWbs:=True)
         Dim survey As XElement = Task(project, "Survey")
         Assert.Equal({"Survey done", Nothing, "2025-03-05T00:00:00"}, {Field(survey, "Notes"), Field(survey, Text2), Field(survey, "Start")})
         Dim inspected As XElement = Task(project, "Frame inspected")
         Assert.Equal({Nothing, "2025-05-02T00:00:00"}, {Field(inspected, "Notes"), Field(inspected, "Start")})
     End Sub
 
-    ' Runs the update of a copy of plan.xml from update-schedule.xml as a user does; the saved project file.
-    Private Function Update(fieldToUpdate As String, dateKind As String, notes As Boolean) As String
+    ' Runs the update of a copy of plan.xml from update-schedule.xml (its tags by unique ID, or by WBS)
+    ' as a user does; the saved project file.
+    Private Function Update(fieldToUpdate As String, dateKind As String, notes As Boolean, Optional byWbs As Boolean = False) As String
         Dim folder As String = NewFolder()
         Dim project As String = DataFile("plan.xml", folder)
+        Dim schedule As String = DataFile("update-schedule.xml", folder)
+        If byWbs Then File.WriteAllText(schedule, File.ReadAllText(schedule).Replace(">2,", ">1.1,").Replace(">6,", ">1.5,"))
         Dim program As Process = Start(Path.Combine(folder, "chart.xml"), "projectinterfacetype=updateprojectfrommilestones",
-                                       "exportmilestonesfilename=" & DataFile("update-schedule.xml", folder), "exportupdateprojectfilename=" & project)
+                                       "exportmilestonesfilename=" & schedule, "exportupdateprojectfilename=" & project)
         Try
+            If byWbs Then Choose("UniqueID", "WBS") : Xdotool("key Return") ' its list closed
             ClickAt("Project Field to Update:", 40, 35) ' the field's box lies under its label
             Type(fieldToUpdate)
             Click("Update Project field with symbol text from symbol tagged with " & dateKind)
@@ -88,6 +93,7 @@ Public Class ProjectUpdateTests
         Dim lease As XElement = Task(project, "Lease signed"), pack As XElement = Task(project, "Pack and move")
         Assert.Equal({"2025-03-20T00:00:00", "2025-03-20T00:00:00", "Ben"}, {Field(lease, "Start"), Field(lease, "Finish"), Field(lease, Text2)})
         Assert.Equal({"2025-03-24T00:00:00", "2025-04-18T00:00:00", "25"}, {Field(pack, "Start"), Field(pack, "Finish"), Field(pack, "PercentComplete")})
+        Assert.Equal({"2025-03-17T00:00:00", "2025-04-11T00:00:00"}, {Field(pack.Element(Ns + "Baseline"), "Start"), Field(pack.Element(Ns + "Baseline"), "Finish")})
         Dim packId As String = Field(pack, "UID")
         Assert.Equal({packId & ",start,name", packId & ",finish,name", packId & ",baselinestart,name", packId & ",baselinefinish,name"},
                      Symbols(schedule, 3).Select(Function(s) SymbolValue(s, "symboltag")))
@@ -179,14 +185,6 @@ Public Class ProjectUpdateTests
     End Sub
 
     ' ---- helpers ----
-
-    ' Clicks at a point given from the top left of the control whose text is name.
-    Private Shared Sub ClickAt(name As String, x As Integer, y As Integer)
-        Xdotool("mousemove --window " & Window(name) & " " & x & " " & y)
-        Threading.Thread.Sleep(300)
-        Xdotool("click 1")
-        Threading.Thread.Sleep(500)
-    End Sub
 
     ' Answers the program's next message box (not the one answered before, which may still be closing).
     Private Shared Function AnswerMessage(Optional previous As String = Nothing) As String

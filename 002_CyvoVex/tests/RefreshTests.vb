@@ -5,8 +5,7 @@ Public Class RefreshTests
 
     ' A refresh of the schedule from the project, as the host starts it from its menu.
     Private Shared Function StartRefresh(schedule As String, project As String, ParamArray settings As String()) As Process
-        Return Start(schedule, {"projectinterfacetype=refresh", "refreshmilestonesfilename=" & schedule, "refreshmsprojectfilename=" & project,
-                                "msprojectfilename=" & project}.Concat(settings).ToArray())
+        Return Start(schedule, {"projectinterfacetype=refresh", "refreshmilestonesfilename=" & schedule, "refreshmsprojectfilename=" & project}.Concat(settings).ToArray())
     End Function
 
     ' A refresh of the schedule from the files of its refresh list.

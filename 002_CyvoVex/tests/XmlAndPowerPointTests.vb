@@ -60,6 +60,28 @@ Public Class XmlAndPowerPointTests
         Assert.True(Date.Parse(Prop(chart, "enddate")) >= #3/22/2024#)
     End Sub
 
+    ' Milestone / Finish Dates from an XML file: each task's line shows its name and its own finish.
+    <Fact>
+    Public Sub AnXmlProjectsFinishDatesChartPutsEachTasksSymbolOnItsOwnLine()
+        Dim folder As String = NewFolder()
+        Dim chartFile As String = Path.Combine(folder, "chart.xml")
+        Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
+        Try
+            PickXmlFile(DataFile("xml-build-from-xer.xml", folder))
+            Click("Built-in templates")
+            Choose("Gantt", "Milestone") ' Finish Dates
+            Click("finish")
+            Answer("Schedule") ' Import Complete
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Dim lines As XElement() = Schedule(chartFile).Root.Elements("line").ToArray()
+        Assert.Equal({"Design 2/16/2024", "Survey site 2/9/2024", "Design approved 2/16/2024", "Build 3/22/2024", "Pour footings 3/22/2024"},
+                     lines.Select(Function(l) l.Element("cells").Elements("p").First(Function(p) CStr(p.Attribute("k")) = "1").Value & " " &
+                                              l.Elements("symbol").Max(Function(s) Date.Parse(s.Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "date").Value)).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture)))
+    End Sub
+
     <Fact>
     Public Sub CancellingTheXmlFilePickerEndsTheProgramWithoutAChart()
         Dim folder As String = NewFolder()

@@ -347,7 +347,7 @@ Public Class Application
         End If
         For i = 1 To rows.Count
             Dim t As Task = rows((here + i + rows.Count) Mod rows.Count)
-            If Passes(t.FieldText(fieldName), comparison, CStr(Value), exact) Then
+            If Passes(t.FieldText(fieldName), comparison, CStr(Value), exact, Mspdi.KindOf(fieldName) = "S"c) Then
                 p.Selected.Clear()
                 p.Selected.Add(t)
                 Return True
@@ -368,7 +368,7 @@ Public Class Application
         Throw New ArgumentException("Not a comparison: " & test)
     End Function
 
-    Private Shared Function Passes(field As String, comparison As Integer, value As String, exact As Boolean) As Boolean
+    Private Shared Function Passes(field As String, comparison As Integer, value As String, exact As Boolean, text As Boolean) As Boolean
         Dim how As CompareMethod = If(exact, CompareMethod.Binary, CompareMethod.Text)
         Select Case comparison
             Case 7 : Return InStr(field, value, how) > 0
@@ -376,10 +376,10 @@ Public Class Application
             Case 10 : Return field.Split(","c).Any(Function(part) StrComp(Trim(part), value, how) = 0)
             Case 0, 8
                 Dim bounds As String() = value.Split({","c, ";"c}, 2)
-                Dim inside As Boolean = Compare(field, Trim(bounds(0)), how) >= 0 AndAlso Compare(field, Trim(bounds(bounds.Length - 1)), how) <= 0
+                Dim inside As Boolean = Compare(field, Trim(bounds(0)), how, text) >= 0 AndAlso Compare(field, Trim(bounds(bounds.Length - 1)), how, text) <= 0
                 Return inside = (comparison = 0)
         End Select
-        Dim order As Integer = Compare(field, value, how)
+        Dim order As Integer = Compare(field, value, how, text)
         Select Case comparison
             Case 1 : Return order > 0
             Case 2 : Return order < 0
@@ -391,10 +391,10 @@ Public Class Application
         End Select
     End Function
 
-    ' Numbers as numbers, dates as dates, anything else as text.
-    Private Shared Function Compare(a As String, b As String, how As CompareMethod) As Integer
-        If IsNumeric(a) AndAlso IsNumeric(b) Then Return CDbl(a).CompareTo(CDbl(b))
-        If IsDate(a) AndAlso IsDate(b) Then Return CDate(a).CompareTo(CDate(b))
+    ' Numbers as numbers, dates as dates, anything else, and a text field's values ("1.10" is not "1.1"), as text.
+    Private Shared Function Compare(a As String, b As String, how As CompareMethod, text As Boolean) As Integer
+        If Not text AndAlso IsNumeric(a) AndAlso IsNumeric(b) Then Return CDbl(a).CompareTo(CDbl(b))
+        If Not text AndAlso IsDate(a) AndAlso IsDate(b) Then Return CDate(a).CompareTo(CDate(b))
         Return StrComp(a, b, how)
     End Function
 
