@@ -233,20 +233,26 @@ Public Class BuildWizardCodedTests
     ' The rollup and Gantt types set their codes' names on the third code definitions screen.
     <Fact>
     Public Sub CodedGanttBarsTitleTheLinesWithTheCodeNamesSet()
+        Dim chart As String = FinishOnTheCodedPage(2, setCodeNames:=True) ' coded Gantt bars
+        Assert.Equal({"Civil works", "Administration", "Building services"}, TitledLines(chart).Select(Function(l) Cell(l, 1)).ToArray())
+    End Sub
+
+    ' Starts on plan.xml and opens the coded page; picks the type "downs" entries below Birds on the
+    ' Wire (0: Birds on the Wire), sets the code names if asked and finishes there; the chart's file.
+    Private Function FinishOnTheCodedPage(downs As Integer, Optional setCodeNames As Boolean = False) As String
         Dim folder As String = NewFolder()
-        Dim chart As String = Path.Combine(folder, "chart.xml")
         Dim program As Process = StartOnPlan(folder)
         Try
             Click("Coded (swimlane) charts")
             Window("Create a swimlane schedule")
-            Pick("Birds on the Wire", 2) ' coded Gantt bars
-            SetCodeNames()
+            If downs > 0 Then Pick("Birds on the Wire", downs)
+            If setCodeNames Then Me.SetCodeNames()
             Finish(program, "FINISH")
         Finally
             [Stop](program)
         End Try
-        Assert.Equal({"Civil works", "Administration", "Building services"}, TitledLines(chart).Select(Function(l) Cell(l, 1)).ToArray())
-    End Sub
+        Return Path.Combine(folder, "chart.xml")
+    End Function
 
     ' On the coded page: codes compared on up to 8 characters ("Services"), and the names of the three
     ' codes of plan.xml's Text1 set on their code definitions screen.
@@ -269,17 +275,7 @@ Public Class BuildWizardCodedTests
     ' The coded page's own first type, finished at once: the timeline groups by the chosen code field.
     <Fact>
     Public Sub BirdsOnTheWireGroupsTasksByTheCodeField()
-        Dim folder As String = NewFolder()
-        Dim chart As String = Path.Combine(folder, "chart.xml")
-        Dim program As Process = StartOnPlan(folder)
-        Try
-            Click("Coded (swimlane) charts")
-            Window("Create a swimlane schedule")
-            Finish(program, "FINISH")
-        Finally
-            [Stop](program)
-        End Try
-
+        Dim chart As String = FinishOnTheCodedPage(0)
         Dim lines As List(Of XElement) = TitledLines(chart)
         Assert.Equal({"Civil", "Admin", "Services"}, lines.Select(Function(l) Cell(l, 1)).ToArray())
         Assert.Equal({"03/07/2025 Survey", "04/04/2025 Foundations", "04/25/2025 Frame", "05/29/2025 Snagging"}, TextedSymbols(lines(0)))
@@ -290,18 +286,7 @@ Public Class BuildWizardCodedTests
     ' which has no code, opens none.
     <Fact>
     Public Sub CodedFinishDatesGiveTasksWithoutACodeNoLine()
-        Dim folder As String = NewFolder()
-        Dim chart As String = Path.Combine(folder, "chart.xml")
-        Dim program As Process = StartOnPlan(folder)
-        Try
-            Click("Coded (swimlane) charts")
-            Window("Create a swimlane schedule")
-            Pick("Birds on the Wire", 1) ' coded finish dates
-            Finish(program, "FINISH")
-        Finally
-            [Stop](program)
-        End Try
-
+        Dim chart As String = FinishOnTheCodedPage(1) ' coded finish dates
         Dim lines As List(Of XElement) = Schedule(chart).Root.Elements("line").Where(Function(l) l.Elements("symbol").Any()).ToList()
         Assert.Equal({"civi", "admi", "serv"}, lines.Select(Function(l) Cell(l, 1)).ToArray())
         Assert.Equal({"03/14/2025 Permits approved", "04/28/2025 Frame inspected", "05/30/2025 Handover"}, TextedSymbols(lines(1)))

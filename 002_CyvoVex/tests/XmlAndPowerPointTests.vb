@@ -36,21 +36,28 @@ Public Class XmlAndPowerPointTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub AnXmlProjectTheConverterWroteBuildsAChartWithItsTasksOnTheLines()
+    ' Builds a built-in chart (the first a new user sees, or the category's first) from the XER
+    ' converter's output, picked in the host's XML file picker; the saved schedule.
+    Private Shared Function BuildFromTheConvertedXer(Optional category As String = Nothing) As XDocument
         Dim folder As String = NewFolder()
         Dim chartFile As String = Path.Combine(folder, "chart.xml")
         Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
         Try
             PickXmlFile(DataFile("xml-build-from-xer.xml", folder))
             Click("Built-in templates")
+            If category IsNot Nothing Then Choose("Gantt", category)
             Click("finish")
             Answer("Schedule") ' Import Complete
             WaitExit(program)
         Finally
             [Stop](program)
         End Try
-        Dim chart As XDocument = Schedule(chartFile)
+        Return Schedule(chartFile)
+    End Function
+
+    <Fact>
+    Public Sub AnXmlProjectTheConverterWroteBuildsAChartWithItsTasksOnTheLines()
+        Dim chart As XDocument = BuildFromTheConvertedXer()
         Dim lines As XElement() = chart.Root.Elements("line").ToArray()
         Assert.Equal({"Design", "Survey site", "Design approved", "Build", "Pour footings"}, lines.Select(AddressOf LineName))
         Dim milestone As XElement = lines(2).Elements("symbol").Single(Function(s) s.Elements("p").Any(Function(p) CStr(p.Attribute("k")) = "symboltype" AndAlso p.Value = "7"))
@@ -63,20 +70,7 @@ Public Class XmlAndPowerPointTests
     ' Milestone / Finish Dates from an XML file: each task's line shows its name and its own finish.
     <Fact>
     Public Sub AnXmlProjectsFinishDatesChartPutsEachTasksSymbolOnItsOwnLine()
-        Dim folder As String = NewFolder()
-        Dim chartFile As String = Path.Combine(folder, "chart.xml")
-        Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
-        Try
-            PickXmlFile(DataFile("xml-build-from-xer.xml", folder))
-            Click("Built-in templates")
-            Choose("Gantt", "Milestone") ' Finish Dates
-            Click("finish")
-            Answer("Schedule") ' Import Complete
-            WaitExit(program)
-        Finally
-            [Stop](program)
-        End Try
-        Dim lines As XElement() = Schedule(chartFile).Root.Elements("line").ToArray()
+        Dim lines As XElement() = BuildFromTheConvertedXer("Milestone").Root.Elements("line").ToArray() ' Finish Dates
         Assert.Equal({"Design 2/16/2024", "Survey site 2/9/2024", "Design approved 2/16/2024", "Build 3/22/2024", "Pour footings 3/22/2024"},
                      lines.Select(Function(l) l.Element("cells").Elements("p").First(Function(p) CStr(p.Attribute("k")) = "1").Value & " " &
                                               l.Elements("symbol").Max(Function(s) Date.Parse(s.Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "date").Value)).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture)))
