@@ -138,7 +138,7 @@ Public Class FormAppendTaskOptions
         Else
             iAppendMergeMode = 0
         End If
-        If iAppendMergeMode = 1 And LCase(AppendSymbologyRowNumberfield) = "none" Then
+        If iAppendMergeMode = 1 And LCase(Replace(CBMilestonesRowToAppend.Text, " ", "")) = "none" Then
             MsgBox("Please select a Microsoft Project field to use for Add/Merge on rows specified.")
             Exit Sub
         End If
