@@ -166,36 +166,36 @@ Partial Public Class FormCodeDefinitions2
                 ' The toolbox row number picks the preview bitmap name, so a row outside
                 ' ComboBitmapNames' bounds or a missing file throws. Image.FromFile keeps the file
                 ' locked while the image is alive.
-                PICComboRow1.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(1)))
-                PICComboRow2.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(2)))
-                PICComboRow3.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(3)))
-                PICComboRow4.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(4)))
-                PICComboRow5.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(5)))
-                PICComboRow6.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(6)))
-                PICComboRow7.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(7)))
-                PICComboRow8.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(8)))
-                PICComboRow9.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(9)))
-                PICComboRow10.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(10)))
-                PICComboRow11.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(11)))
-                PICComboRow12.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(12)))
-                PICComboRow13.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(13)))
-                PICComboRow14.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(14)))
-                PICComboRow15.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(15)))
-                FormCodeDefinitions2More.PICComboRow16.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(16)))
-                FormCodeDefinitions2More.PICComboRow17.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(17)))
-                FormCodeDefinitions2More.PICComboRow18.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(18)))
-                FormCodeDefinitions2More.PICComboRow19.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(19)))
-                FormCodeDefinitions2More.PICComboRow20.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(20)))
-                FormCodeDefinitions2More.PICComboRow21.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(21)))
-                FormCodeDefinitions2More.PICComboRow22.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(22)))
-                FormCodeDefinitions2More.PICComboRow23.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(23)))
-                FormCodeDefinitions2More.PICComboRow24.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(24)))
-                FormCodeDefinitions2More.PICComboRow25.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(25)))
-                FormCodeDefinitions2More.PICComboRow26.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(26)))
-                FormCodeDefinitions2More.PICComboRow27.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(27)))
-                FormCodeDefinitions2More.PICComboRow28.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(28)))
-                FormCodeDefinitions2More.PICComboRow29.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(29)))
-                FormCodeDefinitions2More.PICComboRow30.Image = Image.FromFile(MPCWizMain.ComboBitmapNames(codedtoolboxrow(30)))
+                ReplacePreviewImage(PICComboRow1, MPCWizMain.ComboBitmapNames(codedtoolboxrow(1)))
+                ReplacePreviewImage(PICComboRow2, MPCWizMain.ComboBitmapNames(codedtoolboxrow(2)))
+                ReplacePreviewImage(PICComboRow3, MPCWizMain.ComboBitmapNames(codedtoolboxrow(3)))
+                ReplacePreviewImage(PICComboRow4, MPCWizMain.ComboBitmapNames(codedtoolboxrow(4)))
+                ReplacePreviewImage(PICComboRow5, MPCWizMain.ComboBitmapNames(codedtoolboxrow(5)))
+                ReplacePreviewImage(PICComboRow6, MPCWizMain.ComboBitmapNames(codedtoolboxrow(6)))
+                ReplacePreviewImage(PICComboRow7, MPCWizMain.ComboBitmapNames(codedtoolboxrow(7)))
+                ReplacePreviewImage(PICComboRow8, MPCWizMain.ComboBitmapNames(codedtoolboxrow(8)))
+                ReplacePreviewImage(PICComboRow9, MPCWizMain.ComboBitmapNames(codedtoolboxrow(9)))
+                ReplacePreviewImage(PICComboRow10, MPCWizMain.ComboBitmapNames(codedtoolboxrow(10)))
+                ReplacePreviewImage(PICComboRow11, MPCWizMain.ComboBitmapNames(codedtoolboxrow(11)))
+                ReplacePreviewImage(PICComboRow12, MPCWizMain.ComboBitmapNames(codedtoolboxrow(12)))
+                ReplacePreviewImage(PICComboRow13, MPCWizMain.ComboBitmapNames(codedtoolboxrow(13)))
+                ReplacePreviewImage(PICComboRow14, MPCWizMain.ComboBitmapNames(codedtoolboxrow(14)))
+                ReplacePreviewImage(PICComboRow15, MPCWizMain.ComboBitmapNames(codedtoolboxrow(15)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow16, MPCWizMain.ComboBitmapNames(codedtoolboxrow(16)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow17, MPCWizMain.ComboBitmapNames(codedtoolboxrow(17)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow18, MPCWizMain.ComboBitmapNames(codedtoolboxrow(18)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow19, MPCWizMain.ComboBitmapNames(codedtoolboxrow(19)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow20, MPCWizMain.ComboBitmapNames(codedtoolboxrow(20)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow21, MPCWizMain.ComboBitmapNames(codedtoolboxrow(21)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow22, MPCWizMain.ComboBitmapNames(codedtoolboxrow(22)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow23, MPCWizMain.ComboBitmapNames(codedtoolboxrow(23)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow24, MPCWizMain.ComboBitmapNames(codedtoolboxrow(24)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow25, MPCWizMain.ComboBitmapNames(codedtoolboxrow(25)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow26, MPCWizMain.ComboBitmapNames(codedtoolboxrow(26)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow27, MPCWizMain.ComboBitmapNames(codedtoolboxrow(27)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow28, MPCWizMain.ComboBitmapNames(codedtoolboxrow(28)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow29, MPCWizMain.ComboBitmapNames(codedtoolboxrow(29)))
+                ReplacePreviewImage(FormCodeDefinitions2More.PICComboRow30, MPCWizMain.ComboBitmapNames(codedtoolboxrow(30)))
             End If
             ' next deal with existing code set list
             CBListOfSets.Items.Clear()
@@ -214,6 +214,13 @@ Partial Public Class FormCodeDefinitions2
             ' hold a mix of new and old values.
             Logerrormessage(MyString, "Setcontrolsforcodedselect2")
         End Try
+    End Sub
+
+    ' Loads the preview bitmap into the picture box and disposes the image it replaces.
+    Private Sub ReplacePreviewImage(ByVal Pic As System.Windows.Forms.PictureBox, ByVal FileName As String)
+        Dim OldImage As Image = Pic.Image
+        Pic.Image = Image.FromFile(FileName)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
     '*************************************************************************
