@@ -176,7 +176,7 @@ Partial Public Class FormCodeDefinitions2
             ' The spinner's Decimal value is used as the index into ComboBitmapNames, so a value
             ' of 3 loads ComboBitmapNames(3). If the index is out of range or the file cannot be
             ' read, the exception is caught and the picture keeps its previous image.
-            PICComboRow1.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow1, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox1_ValueChanged")
@@ -188,11 +188,11 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox2.Value
-            PICComboRow2.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow2, ComboBitmapNames(Toolbox_Row))
             ' Row 1's preview is reloaded here too, so changing row 2 also redraws picture 1 from
             ' its own spinner, and Toolbox_Row ends up holding row 1's value rather than row 2's.
             Toolbox_Row = UPDOWNToolbox1.Value
-            PICComboRow1.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow1, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox2_ValueChanged")
@@ -204,7 +204,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox3.Value
-            PICComboRow3.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow3, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox3_ValueChanged")
@@ -216,7 +216,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox4.Value
-            PICComboRow4.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow4, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox4_ValueChanged")
@@ -228,7 +228,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox5.Value
-            PICComboRow5.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow5, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox5_ValueChanged")
@@ -240,7 +240,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox6.Value
-            PICComboRow6.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow6, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox6_ValueChanged")
@@ -252,7 +252,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox7.Value
-            PICComboRow7.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow7, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox7_ValueChanged")
@@ -264,7 +264,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox8.Value
-            PICComboRow8.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow8, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox8_ValueChanged")
@@ -276,7 +276,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox9.Value
-            PICComboRow9.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow9, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox9_ValueChanged")
@@ -288,7 +288,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox10.Value
-            PICComboRow10.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow10, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox10_ValueChanged")
@@ -300,7 +300,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox11.Value
-            PICComboRow11.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow11, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox11_ValueChanged")
@@ -312,7 +312,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox12.Value
-            PICComboRow12.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow12, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox12_ValueChanged")
@@ -324,7 +324,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox13.Value
-            PICComboRow13.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow13, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox13_ValueChanged")
@@ -336,7 +336,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox14.Value
-            PICComboRow14.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow14, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox14_ValueChanged")
@@ -348,11 +348,17 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox15.Value
-            PICComboRow15.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            LoadRowImage(PICComboRow15, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox15_ValueChanged")
         End Try
+    End Sub
+
+    Private Sub LoadRowImage(pic As System.Windows.Forms.PictureBox, fileName As String)
+        Dim oldImage As Image = pic.Image
+        pic.Image = Image.FromFile(fileName)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
