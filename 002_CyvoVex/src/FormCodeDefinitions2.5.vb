@@ -10,8 +10,9 @@ Partial Public Class FormCodeDefinitions2
     End Sub
 
     ''' <summary>
-    ''' Asks for confirmation, then blanks the code boxes here and the code and title boxes 16 to 30
-    ''' on the other form, and only then the saved settings.
+    ''' Asks for confirmation, then blanks the code boxes here, the code boxes 16 to 30 on the
+    ''' extra codes form and the code and title boxes 16 to 30 on the other form, and only then the
+    ''' saved settings.
     ''' </summary>
     Private Sub HANDLECLEAR()
         Dim response As Integer
@@ -34,8 +35,24 @@ Partial Public Class FormCodeDefinitions2
         TBcodedcode13.Text = ""
         TBcodedcode14.Text = ""
         TBcodedcode15.Text = ""
-        ' Codes and titles 16 to 30 are held on the default instance of FormCodeDefinitions1More,
-        ' so that form is changed even when it is not shown.
+        ' Codes 16 to 30 are held on the default instances of FormCodeDefinitions2More and
+        ' FormCodeDefinitions1More, and titles 16 to 30 on FormCodeDefinitions1More, so those forms
+        ' are changed even when not shown.
+        FormCodeDefinitions2More.TBcodedcode16.Text = ""
+        FormCodeDefinitions2More.TBcodedcode17.Text = ""
+        FormCodeDefinitions2More.TBcodedcode18.Text = ""
+        FormCodeDefinitions2More.TBcodedcode19.Text = ""
+        FormCodeDefinitions2More.TBcodedcode20.Text = ""
+        FormCodeDefinitions2More.TBcodedcode21.Text = ""
+        FormCodeDefinitions2More.TBcodedcode22.Text = ""
+        FormCodeDefinitions2More.TBcodedcode23.Text = ""
+        FormCodeDefinitions2More.TBcodedcode24.Text = ""
+        FormCodeDefinitions2More.TBcodedcode25.Text = ""
+        FormCodeDefinitions2More.TBcodedcode26.Text = ""
+        FormCodeDefinitions2More.TBcodedcode27.Text = ""
+        FormCodeDefinitions2More.TBcodedcode28.Text = ""
+        FormCodeDefinitions2More.TBcodedcode29.Text = ""
+        FormCodeDefinitions2More.TBcodedcode30.Text = ""
         FormCodeDefinitions1More.TBcodedcode16.Text = ""
         FormCodeDefinitions1More.TBcodedcode17.Text = ""
         FormCodeDefinitions1More.TBcodedcode18.Text = ""
