@@ -161,7 +161,7 @@ Public Class FormCodeDefinitions2More
             ' 32 on every toolbox spinner. So ComboBitmapNames must hold a file name at every
             ' index up to 32. For example, a value of 5 loads the file named at
             ' ComboBitmapNames(5) into PICComboRow16.
-            PICComboRow16.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow16, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             ' Any failure, such as a missing or unreadable file, is only logged with the code E1
             ' and the handler name. The assignment never happens, so the picture keeps whatever
@@ -176,7 +176,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox17.Value)
-            PICComboRow17.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow17, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox17_ValueChanged")
         End Try
@@ -188,7 +188,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox18.Value)
-            PICComboRow18.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow18, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox18_ValueChanged")
         End Try
@@ -200,7 +200,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox19.Value)
-            PICComboRow19.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow19, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox19_ValueChanged")
         End Try
@@ -212,7 +212,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox20.Value)
-            PICComboRow20.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow20, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox20_ValueChanged")
         End Try
@@ -224,7 +224,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox21.Value)
-            PICComboRow21.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow21, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox21_ValueChanged")
         End Try
@@ -236,7 +236,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox22.Value)
-            PICComboRow22.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow22, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox22_ValueChanged")
         End Try
@@ -248,7 +248,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox23.Value)
-            PICComboRow23.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow23, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox23_ValueChanged")
         End Try
@@ -260,7 +260,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox24.Value)
-            PICComboRow24.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow24, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox24_ValueChanged")
         End Try
@@ -272,7 +272,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox25.Value)
-            PICComboRow25.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow25, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox25_ValueChanged")
         End Try
@@ -287,7 +287,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox26.Value)
-            PICComboRow26.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow26, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox26_ValueChanged")
         End Try
@@ -299,7 +299,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox27.Value)
-            PICComboRow27.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow27, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox27_ValueChanged")
         End Try
@@ -311,7 +311,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox28.Value)
-            PICComboRow28.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow28, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox28_ValueChanged")
         End Try
@@ -323,7 +323,7 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox29.Value)
-            PICComboRow29.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow29, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox29_ValueChanged")
         End Try
@@ -335,10 +335,20 @@ Public Class FormCodeDefinitions2More
             ' find combo icon file
 
             Toolbox_Row = Convert.ToInt32(UPDOWNToolbox30.Value)
-            PICComboRow30.Image = Image.FromFile(ComboBitmapNames(Toolbox_Row))
+            SetComboPicture(PICComboRow30, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox30_ValueChanged")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the file into the picture and then disposes the image it showed before.
+    ''' </summary>
+    Private Sub SetComboPicture(pic As PictureBox, fileName As String)
+        Dim newImage As Image = Image.FromFile(fileName)
+        Dim oldImage As Image = pic.Image
+        pic.Image = newImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
