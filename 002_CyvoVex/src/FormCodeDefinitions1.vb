@@ -683,10 +683,11 @@ Public Class FormCodeDefinitions1
 
     ''' <summary>
     ''' Cancel does not copy the controls into the arrays. A hidden form is not reloaded on its next
-    ''' Show, because Load runs only the first time, so edits made before cancelling are still
-    ''' visible if the page is shown again.
+    ''' Show, because Load runs only the first time, so both pages are refilled from the arrays here
+    ''' and the edits are dropped.
     ''' </summary>
     Private Sub HandleCancel()
+        SetControlsForCodeDefinitions1()
         Me.Hide()
         FormWizardCodedMain.Show()
 

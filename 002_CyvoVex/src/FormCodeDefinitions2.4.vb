@@ -159,8 +159,9 @@ Partial Public Class FormCodeDefinitions2
     End Function
 
     Private Sub HandleCancel()
-        ' The form is hidden rather than closed, so this instance keeps its control values if it
-        ' is shown again.
+        ' The form is hidden rather than closed and Load does not run again, so the controls are
+        ' refilled from the arrays here and the edits are dropped.
+        SetControlsForCodeDefinition2()
         Me.Hide()
         FormWizardCodedMain.Show()
 

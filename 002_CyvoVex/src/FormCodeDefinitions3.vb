@@ -359,11 +359,11 @@ Public Class FormCodeDefinitions3
         End If
     End Sub
     ''' <summary>
-    ''' Nothing is copied into the arrays or the registry. The edits stay in the hidden form's
-    ''' controls, and Load does not run again on a later Show, so it will not refill them from the
-    ''' arrays.
+    ''' Nothing is copied into the arrays or the registry. Load does not run again on a later Show,
+    ''' so the controls of both screens are refilled from the arrays here and the edits are dropped.
     ''' </summary>
     Private Sub HandleCancel()
+        SetcontrolsforCodedDefinition3()
         Me.Hide()
         FormWizardCodedMain.Show()
     End Sub
@@ -476,43 +476,41 @@ Public Class FormCodeDefinitions3
 
         Dim tempstring As String = ""
         Try
-            ' RGB(255, 255, 255) is &H00FFFFFF, so Color.FromArgb reads an alpha byte of 0 and the
-            ' button gets fully transparent white. GetCodeDefinitions3FromControls then stores
-            ' 16777215 for it, not the -1 that opaque white would give.
-            BTNColor1.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor2.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor3.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor4.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor5.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor6.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor7.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor8.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor9.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor10.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor11.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor12.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor13.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor14.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            BTNColor15.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor16.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor17.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor18.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor19.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor20.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor21.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor22.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor23.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor24.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor25.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor26.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor27.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor28.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor29.BackColor = Color.FromArgb(RGB(255, 255, 255))
-            FormCodeDefinitions3More.BTNColor30.BackColor = Color.FromArgb(RGB(255, 255, 255))
+            ' Color.White is opaque white, so GetCodeDefinitions3FromControls stores -1 for it.
+            BTNColor1.BackColor = Color.White
+            BTNColor2.BackColor = Color.White
+            BTNColor3.BackColor = Color.White
+            BTNColor4.BackColor = Color.White
+            BTNColor5.BackColor = Color.White
+            BTNColor6.BackColor = Color.White
+            BTNColor7.BackColor = Color.White
+            BTNColor8.BackColor = Color.White
+            BTNColor9.BackColor = Color.White
+            BTNColor10.BackColor = Color.White
+            BTNColor11.BackColor = Color.White
+            BTNColor12.BackColor = Color.White
+            BTNColor13.BackColor = Color.White
+            BTNColor14.BackColor = Color.White
+            BTNColor15.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor16.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor17.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor18.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor19.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor20.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor21.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor22.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor23.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor24.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor25.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor26.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor27.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor28.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor29.BackColor = Color.White
+            FormCodeDefinitions3More.BTNColor30.BackColor = Color.White
 
             For i = 1 To 30
                 s = "codedcolor" & CStr(i)
-                m = "tempstring"
+                m = s
                 Saveregistrysetting(m, "0")
                 codedcode(i) = ""
                 codedtitle(i) = ""
