@@ -120,38 +120,39 @@ Partial Public Class FormCustomConstructs
                     Symbol7Type.Text = symboltype
             End Select
         Next i
-        ' Every image load and every date field step shares this one Try. A failing load, such as
-        ' a missing file or an index outside a name table, silently skips everything after it,
-        ' including the visibility changes and the DateField texts.
+        ' Every image load and every date field step shares this one Try. A load whose file is
+        ' missing or unreadable keeps the button's previous picture and the later steps still run.
+        ' An index outside a name table silently skips everything after it, including the
+        ' visibility changes and the DateField texts.
         Try
             ' Button 1 carries its picture as BackgroundImage, while buttons 2 to 7 use Image.
-            BTNSymbol1.BackgroundImage = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(1)))
-            BTNSymbol2.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(2)))
-            BTNSymbol3.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(3)))
-            BTNSymbol4.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(4)))
-            BTNSymbol5.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(5)))
-            BTNSymbol6.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(6)))
-            BTNSymbol7.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(7)))
+            BTNSymbol1.BackgroundImage = LoadImageUnlocked(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(1)), BTNSymbol1.BackgroundImage)
+            BTNSymbol2.Image = LoadImageUnlocked(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(2)), BTNSymbol2.Image)
+            BTNSymbol3.Image = LoadImageUnlocked(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(3)), BTNSymbol3.Image)
+            BTNSymbol4.Image = LoadImageUnlocked(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(4)), BTNSymbol4.Image)
+            BTNSymbol5.Image = LoadImageUnlocked(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(5)), BTNSymbol5.Image)
+            BTNSymbol6.Image = LoadImageUnlocked(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(6)), BTNSymbol6.Image)
+            BTNSymbol7.Image = LoadImageUnlocked(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(7)), BTNSymbol7.Image)
             ' Now, update connectors if there are custom connectors defined from the toolbox. Otherwise, use default connectors
             If MPCWizMain.CCBarType(1) > 0 And MPCWizMain.CCBarType(1) < 32 Then
                 ' Only bar types 1 to 31 load a picture. Type 0 is cleared below, and any other
                 ' value leaves the button's current image as it was.
-                BTNBar1.Image = Image.FromFile(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(1)))
+                BTNBar1.Image = LoadImageUnlocked(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(1)), BTNBar1.Image)
             End If
             If MPCWizMain.CCBarType(2) > 0 And MPCWizMain.CCBarType(2) < 32 Then
-                BTNBar2.Image = Image.FromFile(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(2)))
+                BTNBar2.Image = LoadImageUnlocked(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(2)), BTNBar2.Image)
             End If
             If MPCWizMain.CCBarType(3) > 0 And MPCWizMain.CCBarType(3) < 32 Then
-                BTNBar3.Image = Image.FromFile(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(3)))
+                BTNBar3.Image = LoadImageUnlocked(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(3)), BTNBar3.Image)
             End If
             If MPCWizMain.CCBarType(4) > 0 And MPCWizMain.CCBarType(4) < 32 Then
-                BTNBar4.Image = Image.FromFile(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(4)))
+                BTNBar4.Image = LoadImageUnlocked(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(4)), BTNBar4.Image)
             End If
             If MPCWizMain.CCBarType(5) > 0 And MPCWizMain.CCBarType(5) < 32 Then
-                BTNBar5.Image = Image.FromFile(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(5)))
+                BTNBar5.Image = LoadImageUnlocked(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(5)), BTNBar5.Image)
             End If
             If MPCWizMain.CCBarType(6) > 0 And MPCWizMain.CCBarType(6) < 32 Then
-                BTNBar6.Image = Image.FromFile(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(6)))
+                BTNBar6.Image = LoadImageUnlocked(MPCWizMain.ConnectorBitmapNames(MPCWizMain.CCBarType(6)), BTNBar6.Image)
             End If
             'If this date field has not been set then clear the bar image, symbol image and the corresponding date field
             If MPCWizMain.CCBarType(1) = 0 Then
@@ -184,7 +185,7 @@ Partial Public Class FormCustomConstructs
             ' bar 1. It leaves CCBarType(1) alone and never hides the symbol 1 fields.
             If LCase(MPCWizMain.CCDateField(1)) = "none" Then
                 BTNBar1.Image = Nothing
-                BTNSymbol1.Image = Nothing
+                BTNSymbol1.BackgroundImage = Nothing
                 DateField1.Text = "none"
             Else
                 DateField1.Text = MPCWizMain.GetFullUpperCaseText(Trim(MPCWizMain.CCDateField(1)), MPCWizMain.CCDateField(1))
@@ -380,6 +381,19 @@ Partial Public Class FormCustomConstructs
         End Try
 
     End Sub
+
+    Private Function LoadImageUnlocked(path As String, previous As Image) As Image
+        Try
+            Using fs As New System.IO.FileStream(path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                Using img As Image = Image.FromStream(fs)
+                    LoadImageUnlocked = New Bitmap(img)
+                End Using
+            End Using
+        Catch ex As Exception
+            Return previous
+        End Try
+        If previous IsNot Nothing Then previous.Dispose()
+    End Function
 
     ''' <summary>
     ''' Runs the same cancel routine as WIZCANCELBUTTON.
