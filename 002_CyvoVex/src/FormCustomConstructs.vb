@@ -24,7 +24,7 @@ Partial Public Class FormCustomConstructs
         IBWidthBar = BTNBar1.Width
 
         ' Bitmap names are requested two pixels under the symbol button height (a 40-pixel button
-        ' gives 38); the template path at 131 passes the full height.
+        ' gives 38); the template path requests the same height.
         Getcustomsymbolandconnectorbitmapnames(IBHeightS - 2)
 
         Getcustomconstructsettings()
@@ -78,7 +78,7 @@ Partial Public Class FormCustomConstructs
                 IBWidthBar = BTNBar1.Width
 
 
-                Getcustomsymbolandconnectorbitmapnames(IBHeightS)
+                Getcustomsymbolandconnectorbitmapnames(IBHeightS - 2)
 
 
                 Refreshpictures()
