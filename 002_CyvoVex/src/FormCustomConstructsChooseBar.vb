@@ -11,6 +11,7 @@ Public Class FormCustomConstructsChooseBar
     Private Sub UPDOWNToolbox1_ValueChanged(sender As Object, e As EventArgs) Handles UPDOWNToolbox1.ValueChanged
         Try
             Dim whichbar As Integer = Convert.ToInt32(Me.UPDOWNToolbox1.Value)
+            Dim previous As Image = Me.BTNBar1.Image
             ' Position 0 of the updown stands for no connector.
             If whichbar = 0 Then
                 Me.BTNBar1.Image = Me.noconnector.Image
@@ -21,9 +22,20 @@ Public Class FormCustomConstructsChooseBar
                 ' stays.
                 Me.BTNBar1.Image = Image.FromFile(ConnectorBitmapNames(whichbar))
             End If
+            ReleasePreview(previous)
         Catch ex As System.Exception
             logerrormessage("E1", "codedselect2Toolbox1_ValueChanged")
         End Try
+    End Sub
+
+    Private Sub ReleasePreview(ByVal previous As Image)
+        If previous Is Nothing OrElse previous Is Me.BTNBar1.Image OrElse previous Is Me.noconnector.Image Then Return
+        For Each shown As Image In New Image() {FormCustomConstructs.BTNBar1.Image, FormCustomConstructs.BTNBar2.Image,
+                                                 FormCustomConstructs.BTNBar3.Image, FormCustomConstructs.BTNBar4.Image,
+                                                 FormCustomConstructs.BTNBar5.Image, FormCustomConstructs.BTNBar6.Image}
+            If shown Is previous Then Return
+        Next
+        previous.Dispose()
     End Sub
     Private Sub FormCustomConstructsChooseBar_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Closing the dialog also brings the parent construct form back into view.
@@ -74,6 +86,7 @@ Public Class FormCustomConstructsChooseBar
                     barnumber = 1
                     Me.UPDOWNToolbox1.Value = 1
                 End If
+                Me.UPDOWNToolbox1.Value = barnumber
                 BTNBar1.Image = Image.FromFile(ConnectorBitmapNames(barnumber))
             End If
 
