@@ -131,10 +131,6 @@ Partial Public Class FormCustomConstructs
             Else
                 FormCustomConstructsChooseSymbol.CHKSetPercentComplete.Checked = False
             End If
-            ' The shape number indexes SymbolBitmapNames. If the index is out of range or the file
-            ' fails to load, the Catch below stops the method, and the controls after this line
-            ' are left unchanged.
-            FormCustomConstructsChooseSymbol.SymbolImage.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(MPCWizMain.WhichCustomConstructSymbol)))
             ' NumericUpDown.Value throws if the shape lies outside the control's Minimum and
             ' Maximum, which also ends the method.
             FormCustomConstructsChooseSymbol.UpdownCustomSymbolShape.Value = CDec(MPCWizMain.CCSymShape(MPCWizMain.WhichCustomConstructSymbol))
@@ -152,6 +148,10 @@ Partial Public Class FormCustomConstructs
                 FormCustomConstructsChooseSymbol.UpDownOverrideLevel.Value = CDec(MPCWizMain.CCLevel(MPCWizMain.WhichCustomConstructSymbol))
                 FormCustomConstructsChooseSymbol.Setlevellabel(MPCWizMain.CCLevel(MPCWizMain.WhichCustomConstructSymbol))
             End If
+            ' The picture is loaded last, so a missing bitmap file leaves only the picture unchanged.
+            Dim oldimage As Image = FormCustomConstructsChooseSymbol.SymbolImage.Image
+            FormCustomConstructsChooseSymbol.SymbolImage.Image = Image.FromFile(MPCWizMain.SymbolBitmapNames(MPCWizMain.CCSymShape(MPCWizMain.WhichCustomConstructSymbol)))
+            If oldimage IsNot Nothing Then oldimage.Dispose()
         Catch e As Exception
         End Try
 

@@ -69,7 +69,7 @@ Public Class FormCustomConstructsChooseSymbol
 
         Setupdatefields()
         CBDateField.Items.Clear()
-        If LCase(datefieldlist(0) <> "none") Then
+        If LCase(datefieldlist(0)) <> "none" Then
             CBDateField.Items.Add("none")
         End If
         ' Entries 0 to 91 are read, so datefieldlist must hold at least 92 entries. Entries of
@@ -153,7 +153,9 @@ Public Class FormCustomConstructsChooseSymbol
             ' The up-down limits the shape to 1..64. This number indexes SymbolBitmapNames and is
             ' also passed as the toolbox number.
             mtoolnumber = Convert.ToInt32(UpdownCustomSymbolShape.Value)
+            Dim oldimage As System.Drawing.Image = SymbolImage.Image
             SymbolImage.Image = System.Drawing.Bitmap.FromFile(SymbolBitmapNames(mtoolnumber))
+            If oldimage IsNot Nothing Then oldimage.Dispose()
 
             mnewtype = CCMilestonesObject.gettoolboxsymbolproperty(mtoolnumber, "Usage")
 
