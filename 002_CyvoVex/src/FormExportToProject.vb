@@ -58,9 +58,9 @@ Public Class FormExportToProject
 
         End If
 
-        ' This second read of igenerateallschedules runs last, so it alone decides
-        ' CBTagSchedule.Enabled on load and overrides the value set from iBreakupindmilestones
-        ' above.
+        ' This second read of igenerateallschedules runs last, so when set it disables
+        ' CBTagSchedule on load; otherwise the rule from iBreakupindmilestones
+        ' above still holds.
         KeyName = "igenerateallschedules"
         Val = "0"
         MPCMainA.IGenerateallschedules = MPCWizMain.Getregistrysettinginteger(KeyName, Val)
@@ -69,7 +69,7 @@ Public Class FormExportToProject
             CBTagSchedule.Enabled = False
         Else
             CBGenerateMultiple.Checked = False
-            CBTagSchedule.Enabled = True
+            CBTagSchedule.Enabled = Not CBBreakUpAllIndMilestones.Checked
 
         End If
 
