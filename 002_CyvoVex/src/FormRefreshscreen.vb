@@ -291,10 +291,8 @@ Partial Public Class FormRefreshscreen
             SetIndividualPercentComplete = 1
             CHKSetIndividualPercentComplete.CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
-        ' RefreshNotes and CHKRefreshSymbolText have handlers that do not test
-        ' bRefreshScreenInitialized. If these calls change a box, those handlers run during Load.
-        ' Checking symbol text that way resets refreshSymbolTexttype to 1 and selects the
-        ' tagged-only radio.
+        ' RefreshNotes has a handler that does not test bRefreshScreenInitialized. If this call
+        ' changes that box, the handler runs during Load.
         refreshsymbolnotes = SetCheckBoxValue(RefreshNotes, "refreshnotes")
         iRefreshSymbolText = SetCheckBoxValue(CHKRefreshSymbolText, "iRefreshSymbolText")
         ResetDates = SetCheckBoxValue(CHKResetDates, "resetdates")
@@ -398,6 +396,7 @@ Partial Public Class FormRefreshscreen
     ''' before. Unchecking sets type 0.
     ''' </summary>
     Private Sub RefreshSymbolText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHKRefreshSymbolText.CheckedChanged
+        If bRefreshScreenInitialized = False Then Exit Sub
         If CHKRefreshSymbolText.CheckState = CheckState.Checked Then
             refreshSymbolTexttype = 1
             RBUpdateonlysymbolswithSymbolTexttags.Checked = True
