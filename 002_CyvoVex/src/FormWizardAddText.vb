@@ -557,6 +557,7 @@ Public Class FormWizardAddText
             HandleFinishx(objproject, objmilestonestemp)
         Catch ex As Exception
             Logerrormessage("E1", "charttext_Finish_Click")
+            Me.Show()
         End Try
     End Sub
     Private Sub handlehelp()
