@@ -97,8 +97,8 @@ Public Class FormWizardChartTitle
         End If
 
 
-        ' Any value other than 1 selects the project title.
-        If MPCWizMain.iOverrideTitle = 1 Then
+        ' Any value other than 1 selects the project title, except for XML input.
+        If MPCWizMain.iOverrideTitle = 1 Or MPCMainA.bIsFileXML Then
             RBEntered.Checked = True
         Else
             RBFromProject.Checked = True
@@ -178,7 +178,7 @@ Public Class FormWizardChartTitle
 
             Try
 
-                MPCWizMain.title1override = TBtitle1override.Text
+                If RBEntered.Checked Then MPCWizMain.title1override = TBtitle1override.Text
                 ' Entered mode writes all three lines to the registry on every call, and the KeyUp
                 ' handlers call this after each key release.
                 If RBEntered.Checked Then
