@@ -304,10 +304,11 @@ Partial Public Class FormWizardChartTypes
                 CBMinorType.Text = GetFullUpperCaseText(ptemplatename, "Basic Gantt")
 
                 ' A "custom" category is shown as Gantt / Basic Gantt, and ptemplatename is
-                ' switched to "basicgantt". majortypestring keeps the value "custom".
+                ' switched to "basicgantt". majortypestring is switched to "gantt".
                 If majortypestring = "custom" Then
                     CBMajorType.Text = "Gantt"
                     CBMinorType.Text = "Basic Gantt"
+                    majortypestring = "gantt"
                     ptemplatename = "basicgantt"
                 End If
                 ' Coded templates are not offered on this step. Any name containing "coded" is
@@ -1096,6 +1097,7 @@ Partial Public Class FormWizardChartTypes
                     CurrentHelpString = "All columns and graphed values are from Microsoft Project.  Graphed are Baseline Cost, EV, PV and AC. " & ChrW(160) & "EV is BCWP and PV is BCWS. " & ChrW(160) & "Values are TimeScaled. "
                 Case "multipleprojectstodolist"
                     CBMinorType.Text = "Multiple Projects To Do List"
+                    HelpTopicName = "Microsoft_Project_Import_-_Built_in_Status_templates.htm"
                     CurrentHelpString = "Help for this format.  and so on and so on blah blah blah"
                 Case "multiplebaselines"
                     CBMinorType.Text = "Multiple Baselines"
