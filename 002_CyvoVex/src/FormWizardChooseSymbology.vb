@@ -196,9 +196,8 @@ Public Class FormWizardChooseSymbology
         ' If the value was not already 1, this raises ValueChanged. That can run Showsymbologypic
         ' while WizardSymbologyType still holds the previous type.
         Updownsymbologyset.Value = 1
-        ' This holds the display text until the wizard load replaces it with the registry key.
-        ' Outside wizard mode the display text stays.
-        WizardSymbologyType = CBsymbology.Text
+        ' This holds the registry key form of the selected text in every mode.
+        WizardSymbologyType = FixedUpText(CBsymbology.Text)
         bNeedtoShowPreview = True
 
         SetControlsForWizard()
@@ -268,7 +267,7 @@ Public Class FormWizardChooseSymbology
                 Updownsymbologyset.Hide()
                 Label1.Hide()
                 BTNOptionalSymbols.Hide()
-            Case "milestones-finishdates"
+            Case "milestones-finishdates", "finishdates"
                 CBsymbology.Text = "Milestones - Finish Dates"
                 ganttwizardfilename = "FinishDates.mlq"
                 ' WizardSymbologyType becomes "finishdates" here, and that form, not the Case key,
