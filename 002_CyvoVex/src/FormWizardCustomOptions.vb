@@ -117,7 +117,7 @@ Public Class FormWizardCustomOptions
                sargument = "title3override"
                Saveregistrysetting(sargument, title3override)
             End If
-         Else
+         ElseIf RBfromproject.Checked = True Then
             objtemp.settitle1(TBFromProject1.Text)
             objtemp.settitle2(TBFromProject2.Text)
             objtemp.settitle3("")
