@@ -70,9 +70,9 @@ Public Class FormWizardCustomTemplate
                 Next
 
 
-                ' From here nCustomTemplates equals nRealCustomTemplates. With three templates
-                ' found it becomes 2, and index 1 is used below.
-                nCustomTemplates = nRealCustomTemplates
+                ' From here nCustomTemplates equals the number of templates found. With three
+                ' templates found it becomes 3, and index 2 is used below.
+                nCustomTemplates = nRealCustomTemplates + 1
 
 
                 customptemplatename = customtemplatex(nCustomTemplates - 1)
@@ -116,15 +116,18 @@ Public Class FormWizardCustomTemplate
             bCustom1Initialized = True 'set this flag; start watching for combo changes
             Refreshpictures()
             If nCustomTemplates > 0 Then
-                lastcustomtemplate = customtemplatex(nCustomTemplates - 1)
+                lastcustomtemplate = customtemplatex(If(Len(customtemplatex(nCustomTemplates - 1)) > 5, nCustomTemplates - 1, 0))
+                tempstring = Microsoft.VisualBasic.Right(lastcustomtemplate, Len(lastcustomtemplate) - Math.Max(InStrRev(lastcustomtemplate, "\"), InStrRev(lastcustomtemplate, "/")))
+            Else
+                tempstring = ""
             End If
-            ' tempstring still holds the file name of the last entry in customtemplatestring from
-            ' the loop, whether or not that file existed.
+            ' tempstring holds the file name of the template that was loaded.
             CBcustomtemplate.Text = tempstring
 
         Catch ex2 As Exception
             ' Any error above skips setcustomvalues and the template name restore. Both paths
             ' still refresh the preview and set the flag.
+            Logerrormessage("E3", "frmCustom1_Load")
             GoTo Skip
         End Try
 
