@@ -10,7 +10,7 @@ Partial Public Class FormRefreshscreen
     ''' passed by reference.
     ''' </summary>
     <DllImport("HHCtrl.ocx", CharSet:=CharSet.Ansi, SetLastError:=True, EntryPoint:="HtmlHelpA", ExactSpelling:=True)>
-    Private Shared Function HtmlHelp(ByVal hWndCaller As Integer, <MarshalAs(UnmanagedType.VBByRefStr)> ByRef pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
+    Private Shared Function HtmlHelp(ByVal hWndCaller As Integer, <MarshalAs(UnmanagedType.VBByRefStr)> ByRef pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
     End Function
     ''' <summary>
     ''' Command codes for the HtmlHelp uCommand argument. With HH_HELP_CONTEXT, dwData carries a

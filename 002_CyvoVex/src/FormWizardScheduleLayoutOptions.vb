@@ -2,6 +2,8 @@ Public Class FormWizardScheduleLayoutOptions
 
     Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
 
+    Private Declare Function HtmlHelpContext Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
+
     Private Const HH_DISPLAY_TOPIC As Integer = &H0
 
     Private Const HH_HELP_CONTEXT As Integer = &HF      '15
@@ -156,7 +158,7 @@ Public Class FormWizardScheduleLayoutOptions
         iShowLegend = Getcheckboxvalue(CHKLegend, "showlegend")
         If iShowLegend = 1 Then
 
-            objmilestonestemp.SetLegendHeight(0.8)
+            objmilestonestemp.SetLegendHeight(0.7)
 
 
         Else
@@ -290,10 +292,10 @@ Public Class FormWizardScheduleLayoutOptions
         Next i
 
         ' Widens the page when the listed columns plus a 3 inch margin do not fit. For example, if
-        ' columns sum to 9.6, CInt rounds that to 10 and the width becomes 13 instead of 11.
+        ' columns sum to 9.6, it is rounded up to 10 and the width becomes 13 instead of 11.
         If fffirst + 3.0 > pind Then
             Dim ppage As Integer
-            ppage = CInt(fffirst) + 3
+            ppage = CInt(Math.Ceiling(fffirst)) + 3
             TBpagesizex.Text = CStr(ppage)
             pind = CDbl(ppage)
         End If
@@ -415,7 +417,7 @@ Public Class FormWizardScheduleLayoutOptions
 
         Dim rname As Double
         rname = 7
-        HtmlHelp(Me.Handle.ToInt32, helpfilename, HH_HELP_CONTEXT, rname)
+        HtmlHelpContext(Me.Handle.ToInt32, helpfilename, HH_HELP_CONTEXT, CInt(rname))
     End Sub
 
     Private Sub SetBestFit_CheckedChanged(sender As Object, e As EventArgs) Handles CHKSetBestFit.CheckedChanged

@@ -14,7 +14,7 @@ Partial Public Class FormWizardStoplights
 
     Private ReadOnly bspecialdropdownset As Boolean
 
-    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (hWndCaller As Integer, ByVal pszFile As String, uCommand As Integer, ByRef dwData As Double) As Integer
+    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (hWndCaller As Integer, ByVal pszFile As String, uCommand As Integer, ByVal dwData As Integer) As Integer
 
     Private Sub Back_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs)
     End Sub

@@ -11,7 +11,7 @@ Friend Partial Class MPCCreateProjFromMilesForm
 	''' </summary>
 	Private isinitializing As Boolean
 	
-	Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
+	Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
 	''' <summary>
 	''' With HH_HELP_CONTEXT the last HtmlHelp argument is read as a context number within
 	''' helpfilename.

@@ -5,7 +5,7 @@ Friend Class frmCodedSymbols
     Private Const HH_DISPLAY_TOPIC As Int32 = 0
     Private Const HH_HELP_CONTEXT As Int32 = 15
 
-    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
+    Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
     Public Sub Back_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnBack.Click
         GetCodedSymbolsVals()
         shownewform(frmCoded, Me)

@@ -13,7 +13,7 @@ Friend Class frmFinalOptions
 	Dim ScrollSaved As Integer
 
 
-	Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
+	Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
 
 	''' <summary>
 	''' Settings are saved before leaving, so the earlier step and a later return here see them. XML
@@ -226,7 +226,7 @@ Friend Class frmFinalOptions
         End If
         iShowLegend = getcheckboxvalue(chkLegend, "showlegend")
         If iShowLegend = 1 Then
-            objmilestonestemp.SetLegendHeight(0.8)
+            objmilestonestemp.SetLegendHeight(0.7)
         Else
             objmilestonestemp.SetLegendHeight(0)
         End If
@@ -360,9 +360,9 @@ Friend Class frmFinalOptions
 		Next x
 		' Widens the page to fit columns 1 to 5 and 11 to 15 plus a 3 unit margin. For example,
 		' widths summing to 12.4 on Letter give 12.4 + 3 = 15.4 > 11, so the width becomes
-		' CInt(12.4) + 3 = 15 and the width text box is overwritten with it.
+		' 13 + 3 = 16 (the sum rounded up) and the width text box is overwritten with it.
 		If narrowestwidth + 3 > pagesizexinpoints Then
-			inewstringwidth = CInt(narrowestwidth) + 3
+			inewstringwidth = CInt(Math.Ceiling(narrowestwidth)) + 3
 			tbpagesizex.Text = CStr(inewstringwidth)
 			pagesizexinpoints = inewstringwidth
 		End If

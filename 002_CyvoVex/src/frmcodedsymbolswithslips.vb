@@ -6,7 +6,7 @@ Imports System.Runtime.InteropServices
 Friend Class frmcodedsymbolswithslips
 	Inherits System.Windows.Forms.Form
 	
-	Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByRef pszFile As String, ByVal uCommand As Integer, ByRef dwData As Double) As Integer
+	Private Declare Function HtmlHelp Lib "HHCtrl.ocx" Alias "HtmlHelpA" (ByVal hWndCaller As Integer, ByRef pszFile As String, ByVal uCommand As Integer, ByVal dwData As Integer) As Integer
 
     Private Const HH_DISPLAY_TOPIC As Integer = &H0
     Private Const HH_HELP_CONTEXT As Integer = &HF
