@@ -126,6 +126,7 @@ Partial Module MPCCodedsummaryXML
                 Else
                     status = GetTaskValuexml(ntask, codedsymbolsandbarsStatusField)
                 End If
+                MilestonePercent_Renamed = Val(status)
                 '
                 Select Case symbologytype
                     Case 1
@@ -138,7 +139,7 @@ Partial Module MPCCodedsummaryXML
                     Case 2
                         .AddSymbol(absoluterow, FormatTheDateString(xmlStartDate(ntask)), Symbol_one, Toolbox_Row, 0, 0, 0, 0, realstarthour, realstartminute, Starttext1, Starttext2, Starttext3, realstartsymbol)
                         .setsymbolproperty(absoluterow, x + 1, "Percent1Override", MilestonePercent_Renamed)
-                        AddNoteToLastSymbolOnRow(MilestonesObject, absoluterow, FinishSymbolNoteString)
+                        AddNoteToLastSymbolOnRow(MilestonesObject, absoluterow, StartSymbolNoteString)
                     Case 3
                         .AddSymbol(absoluterow, FormatTheDateString(xmlStartDate(ntask)), Symbol_one, Toolbox_Row, 0, 0, 0, 0, realstarthour, realstartminute, Starttext1, Starttext2, Starttext3, realstartsymbol)
                         AddNoteToLastSymbolOnRow(MilestonesObject, absoluterow, StartSymbolNoteString)
@@ -378,8 +379,8 @@ Partial Module MPCCodedsummaryXML
                             AddNoteToLastSymbolOnRow(MilestonesObject, absoluterow, StartSymbolNoteString)
                             .AddSymbol(absoluterow, FormatTheDateString(xmlBaselineFinishDate(ntask)), Symbol_two + 2, Toolbox_Row + 1, 0, 1, 0, 1, basefinishhour, basefinishminute, Finishtext1, Finishtext2, Finishtext3, baselinefinishtext)
                             AddNoteToLastSymbolOnRow(MilestonesObject, absoluterow, FinishSymbolNoteString)
-                            .setsymbolproperty(absoluterow, x + 3, "Percent1Override", 100)
-                            .setsymbolproperty(absoluterow, x + 4, "Percent1Override", 100)
+                            .setsymbolproperty(absoluterow, SmartStringToInt(.getnumberofsymbolsinline(absoluterow), 0) - 1, "Percent1Override", 100)
+                            .setsymbolproperty(absoluterow, SmartStringToInt(.getnumberofsymbolsinline(absoluterow), 0), "Percent1Override", 100)
                         End If
 
                 End Select
