@@ -222,9 +222,9 @@ writemilesindx:
                 ' empty or "na" value is replaced by whatever the next task supplies.
                 If slcode(matchline) = (vbNullString) Or LCase(slcode(matchline)) = "na" Then
                     slcode(matchline) = baselinestartdate
-                    If slfinish(matchline) = (vbNullString) Then slfinish(matchline) = oneuniqueid
+                    slfinish(matchline) = oneuniqueid
                 Else
-                    If baselinestartdate < slcode(matchline) And Not baselinestartdate = (vbNullString) And Not LCase(baselinestartdate) = "na" Then
+                    If Not baselinestartdate = (vbNullString) AndAlso Not LCase(baselinestartdate) = "na" AndAlso CDate(baselinestartdate) < CDate(slcode(matchline)) Then
                         slcode(matchline) = baselinestartdate
                         slfinish(matchline) = oneuniqueid
                         If baselinestartdate < earliestdateall Then earliestdateall = baselinestartdate
@@ -234,11 +234,11 @@ writemilesindx:
                     slbaselinefinish(matchline) = baselinefinishdate
                     slbaselineuid(matchline) = oneuniqueid
                 Else
-                    If baselinefinishdate > slbaselinefinish(matchline) And Not baselinefinishdate = (vbNullString) And Not LCase(baselinefinishdate) = "na" Then
+                    If Not baselinefinishdate = (vbNullString) AndAlso Not LCase(baselinefinishdate) = "na" AndAlso CDate(baselinefinishdate) > CDate(slbaselinefinish(matchline)) Then
                         slbaselinefinish(matchline) = baselinefinishdate
+                        slbaselineuid(matchline) = oneuniqueid
                         If baselinefinishdate > latestdateall Then
                             latestdateall = baselinefinishdate
-                            slbaselineuid(matchline) = oneuniqueid
                         End If
                     End If
                 End If
@@ -371,9 +371,9 @@ dontwritemilestones:
                                 tcolor = 1
                             ElseIf bfinish = vbNullString Or LCase(bfinish) = "na" Then
                                 tcolor = 4
-                            ElseIf mdate < bfinish Then
+                            ElseIf CDate(mdate) < CDate(bfinish) Then
                                 tcolor = 2
-                            ElseIf mdate > bfinish Then
+                            ElseIf CDate(mdate) > CDate(bfinish) Then
                                 tcolor = 3
                             End If
 
