@@ -97,7 +97,7 @@ gotcolumn:
 
                 taskcount = taskcount + 1
                 checkforescapekey()
-                tasklabel = ColumnValue(taskid, codedsymbolsDropDown1)
+                tasklabel = ColumnValue(taskid, rownameX)
                 tasklevel = ColumnValue(taskid, codedsymbolsDropDown3)
                 If tasklevel = "" Then
                     tasklevel = 1
@@ -114,7 +114,7 @@ gotcolumn:
                 End If
 
                 SymbolText = ColumnValue(taskid, symboltext1)
-                level = ColumnValue(taskid, codedsymbolsDropDown2)
+                level = ColumnValue(taskid, If(codedsymbolsDropDown2 = "none", "number1", codedsymbolsDropDown2))
                 nhour = 12
                 nMinute = 0
 
@@ -178,7 +178,7 @@ gotcolumn:
 
                     ' When the baseline compares greater than the finish, the finish is joined to
                     ' the baseline symbol added after it.
-                    If baselinefinish > milestonescomplete Then
+                    If CDate(baselinefinish) > CDate(milestonescomplete) Then
                         objmilestones.AddSymbol(parent, VB6.Format(milestonescomplete, dateformatstring), 4, 4, longlength + 2, 0, 0, 0, nhour, nMinute, SymbolText, "", "", tag1)
                         tag1 = Trim(struid & ",baselinefinish")
                         objmilestones.AddSymbol(parent, VB6.Format(baselinefinish, dateformatstring), 5, 0, 0, 0, 0, 0, nhour, nMinute, SymbolText, "", "", tag1)
