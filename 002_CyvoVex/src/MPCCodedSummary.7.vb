@@ -20,7 +20,7 @@ Partial Module MPCCodedSummary
 		If UBound(rollupnames1) < 0 Then
 			Exit Sub
 		End If
-		names1 = Split(rollupnames1(0), vbCr)
+		names1 = Split(Codenamesx, vbCr)
 		numberoftasknames = UBound(names1)
 
 		For jan = 0 To numberoftasknames
