@@ -141,6 +141,7 @@ label2:
             Catch ex240 As Exception
                 fieldname = "E3"
                 Logerrormessage(fieldname, "PutOutTasksCodedSymbolsAndBars2 " & diagstring)
+                GoTo label1
             End Try
             ' Times are reset for every task so no hour or minute carries over from the previous
             ' one. When times are ignored or a baseline or actual date is missing, symbols plot at
@@ -644,9 +645,10 @@ label2:
                             toolboxrow, 0, 1, 0, 1, fnhour, tmfinishminutes, "", "", "", nextline)
                         End If
                         ' Unlike the other cases, the baseline pair here is added after a variable
-                        ' number of actual symbols. Indexes symbol_count + 3 and symbol_count + 4
-                        ' match the baseline symbols only when exactly two symbols were added
-                        ' before them.
+                        ' number of actual symbols. When three were added, symbol_count is moved
+                        ' up by one so symbol_count + 3 and symbol_count + 4 match the baseline
+                        ' symbols.
+                        If Isstatusdatefield(codedsymbolsandbarsStatusField) Then symbol_count = symbol_count + 1
                         If SmarterIsDate(tr.BaselineStart) = True Then
                             '***********************************   Now do the optional baselines
                             Actual_Milestones.AddSymbol(Actual_Milestones_row, FormatTheDateString(tr.BaselineStart),
@@ -665,6 +667,7 @@ label2:
                     Catch ex197 As Exception
                         fieldname = "E13"
                         Logerrormessage(fieldname, "PutOutTasksCodedSymbolsAndBars2 " & diagstring)
+                        GoTo label1
                     End Try
 
             End Select

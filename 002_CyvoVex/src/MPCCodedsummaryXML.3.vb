@@ -138,6 +138,7 @@ Partial Module MPCCodedsummaryXML
             Catch ex As Exception
                errormessage = "E3"
                Call Logerrormessage(errormessage, "PutOutTasksCodedSymbolsAndBars2 " & errormsg2)
+               Continue For
             End Try
             'get some extended symbols
             earlystartdatetexthour = 0
@@ -552,6 +553,8 @@ Partial Module MPCCodedsummaryXML
                            End If
                            objnumpointer.AddSymbol(startmilestonesrow, FormatTheDateString(MPCXml.xmlFinishDate(tasklinecount)), ithiddentextcol, startmilestonestoolboxrow, 0, 1, 0, 1, earlyfinishdatetexthour, earlyfinishdatetextminute, "", "", "", sectionfinishsymbol)
                         End If
+                        ' Three symbols precede the baselines when the status field is a date, two otherwise.
+                        If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) = True Then totalnumberofsymbols = totalnumberofsymbols + 1
                         If SmarterIsDate(MPCXml.xmlBaselineStartDate(tasklinecount)) Then
                            objnumpointer.AddSymbol(startmilestonesrow, FormatTheDateString(MPCXml.xmlBaselineStartDate(tasklinecount)), ithiddentextcol + 2, startmilestonestoolboxrow + 1, totalnumberofsymbols + 4, 0, 0, 0, latestartdatetexthour, latestartdatetextminute, thislinetext, "", "", baselinestartsymbol)
                            objnumpointer.AddSymbol(startmilestonesrow, FormatTheDateString(MPCXml.xmlBaselineFinishDate(tasklinecount)), columnoffset + 2, startmilestonestoolboxrow + 1, 0, 1, 0, 1, latefinishdatetexthour, latefinishdatetextminute, "", "", "", baselinefinishsymbol)
@@ -559,10 +562,9 @@ Partial Module MPCCodedsummaryXML
                            objnumpointer.setsymbolproperty(startmilestonesrow, totalnumberofsymbols + 4, "Percent1Override", 100)
                         End If
                      Catch ex As Exception
-                        ' This catch has no Continue For, so a task that fails in case 12 is still
-                        ' counted, sorted and refreshed.
                         errormessage = "E13"
                         Call Logerrormessage(errormessage, "PutOutTasksCodedSymbolsAndBars2 " & errormsg2)
+                        Continue For
                      End Try
                   Case Else
                End Select
