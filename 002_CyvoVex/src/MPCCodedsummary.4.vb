@@ -64,8 +64,8 @@ Partial Module MPCCodedsummary
                     If k > 5 Then
                         Setthecurrentpagefortask(k)
                     End If
-                    tempstring = GetTaskValue(tsk, codedsymbolsandbarsSymbology)
-                    ' A task whose symbology value is not numeric gets no row at all.
+                    tempstring = Split(GetTaskValue(tsk, codedsymbolsandbarsSymbology), ",")(0)
+                    ' A task whose first symbology entry is not numeric gets no row at all.
                     If IsNumeric(tempstring) = False Then
                         Continue For
                     End If

@@ -51,10 +51,10 @@ Partial Module MPCCodedsummaryXML
                 If ntask > 5 Then Setthecurrentpagefortask(ntask)
 
 
-                targetstring = GetTaskValuexml(ntask, pcwizmain.codedsymbolsandbarsSymbology)
+                targetstring = Split(GetTaskValuexml(ntask, pcwizmain.codedsymbolsandbarsSymbology), ",")(0)
 
 
-                ' A task whose symbology field is not numeric is skipped entirely. A non-numeric
+                ' A task whose first symbology entry is not numeric is skipped entirely. A non-numeric
                 ' toolbox field only falls back to row 1.
                 If Not IsNumeric(targetstring) Then GoTo getoutofloop
                 codedsymbolnumber = CInt(targetstring)
