@@ -278,6 +278,7 @@ done:
                 If (Datepos < 1 Or Datepos > 13) Then Datepos = 1
 
                 .setsymbolproperty(Row, nsymbolsonrow, "SymbolTextposition", Textpos)
+                .setsymbolproperty(Row, nsymbolsonrow, "SymbolDateposition", Datepos)
                 If (Symsize < 0.2 Or Symsize > 5) Then Symsize = 1
                 .setsymbolproperty(Row, nsymbolsonrow, "symbolsize", Symsize)
                 If (Symtype < 1 Or Symtype > 64) Then Symtype = 1

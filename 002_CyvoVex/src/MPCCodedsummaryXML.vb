@@ -220,11 +220,11 @@ Partial Module MPCCodedsummaryXML
             If Textpos < 1 Or Textpos > 13 Then
                 Textpos = 1
             End If
-            ' Datepos is range-checked but is not passed to the chart.
             If Datepos < 1 Or Datepos > 13 Then
                 Datepos = 1
             End If
             objMiles.setsymbolproperty(Row, symnumb, "SymbolTextposition", Textpos)
+            objMiles.setsymbolproperty(Row, symnumb, "SymbolDateposition", Datepos)
 
             If Symsize < 0.2 Or Symsize > 5 Then
                 Symsize = 1
