@@ -14,9 +14,8 @@ Partial Module MPCCodedsummary
 			Tasknamecodelist(i) = Trim(LCase(codedcode(i)))
 			Tasknamelist(i) = Trim(LCase(codedtitle(i)))
 		Next i
-		' Lookups scan 15 entries whatever numberofcodedcodes holds, and the arrays are indexed
-		' from 1.
-		MPCWizMain.numberoftasknames = 15
+		' The lookups scan only the slots filled above; the arrays are indexed from 1.
+		MPCWizMain.numberoftasknames = numberofcodedcodes
 	End Sub
 	
 	

@@ -197,10 +197,8 @@ Partial Module MPCCodedsummaryXML
             Tasknamecodelist(p) = Trim(LCase(codedcode(p)))
             Tasknamelist(p) = Trim(LCase(codedtitle(p)))
         Next p
-        ' This is fixed at 30 whatever numberofcodedcodes holds, so the lookups below always scan
-        ' slots 1 to 30. Tasknamecolor has indexes 0 to 30, so a numberofcodedcodes above 30
-        ' throws IndexOutOfRangeException in this loop.
-        numberoftasknames = 30
+        ' The lookups scan only the slots filled above.
+        numberoftasknames = numberofcodedcodes
     End Sub
     Private Sub Setsymprops(ByRef Row As Integer, ByRef Textpos As Integer, ByRef Datepos As Integer, ByRef Symsize As Double, ByRef Verticallevel As Integer, ByRef Symtype As Integer, ByRef Symcolor As Integer)
         FNname = "setsymprops"
