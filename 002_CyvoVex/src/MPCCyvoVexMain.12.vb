@@ -378,7 +378,7 @@ Partial Module MPCcyvovexmain
                     bsetupthecolumns = False
 
                     objMilestonestemp.setmiscproperty("summaryBarIgnoreFillToStatus", 0)
-                    objMilestonestemp.SetHideBaselineSummaryBar("0ff")
+                    objMilestonestemp.SetHideBaselineSummaryBar("off")
 
                 Case "codedpresentationtimeline", "birdsonthewire"
                     setpercentcompleteforindividualbars = 1
@@ -418,7 +418,7 @@ Partial Module MPCcyvovexmain
                     End Try
 
                     objMilestonestemp.setmiscproperty("summaryBarIgnoreFillToStatus", 0)
-                    objMilestonestemp.SetHideBaselineSummaryBar("0ff")
+                    objMilestonestemp.SetHideBaselineSummaryBar("off")
                     PutOutTasksCodedSymbols()
 
                 Case "combination"
