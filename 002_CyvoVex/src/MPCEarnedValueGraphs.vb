@@ -78,7 +78,7 @@ Module MPCEarnedValueGraphs
             End If
             If numworkdays < 6 Then
                 objvalueset.SetmiscProperty("worksaturday", 1)
-                If weekstartday = 6 Then
+                If weekstartday = 7 Then
                     objvalueset.SetmiscProperty("Weekstartday", 2)
                 End If
             End If
@@ -91,7 +91,7 @@ Module MPCEarnedValueGraphs
             End If
             If numworkdays < 6 Then
                 objvalueset.SetmiscProperty("worksaturday", 0)
-                If weekstartday = 6 Then
+                If weekstartday = 7 Then
                     objvalueset.SetmiscProperty("Weekstartday", 2)
                 End If
             End If
@@ -323,7 +323,7 @@ Module MPCEarnedValueGraphs
         Checkforescapekey()
         Refreshstatusform("Getting CPI")
         bcwpalldates = objproject.ProjectSummaryTask.TimeScaleData(startdate, stopit, MSProject.PjTaskTimescaledData.pjTaskTimescaledBCWP, valuesetalignmentconstant, 1)
-        bcwsalldates = objproject.ProjectSummaryTask.TimeScaleData(startdate, stopit, MSProject.PjTaskTimescaledData.pjTaskTimescaledBCWP, valuesetalignmentconstant, 1)
+        bcwsalldates = objproject.ProjectSummaryTask.TimeScaleData(startdate, stopit, MSProject.PjTaskTimescaledData.pjTaskTimescaledBCWS, valuesetalignmentconstant, 1)
         ' When both summary values are zero, no index or remaining funds values are written.
         If SmarterC1INT(objproject.ProjectSummaryTask.BCWP) = 0 And SmarterC1INT(objproject.ProjectSummaryTask.BCWS) = 0 Then
             ' makebcwp() & bcwpalldates would bomb...
@@ -397,6 +397,7 @@ Module MPCEarnedValueGraphs
                             Refreshstatusform(msgstring)
                         End If
                     Catch ecr As Exception
+                        Logerrormessage("E1", "SetGlobalValueSets")
                     End Try
                 Next counter7
             End If
@@ -496,7 +497,7 @@ endofthistimescaleddata:
 
             If bVSerrorshown = True Then Exit Sub
             trycount = trycount + 1
-            If trycount > 5 Then DoStandardMessageBox("An error occurred extracting " & vsname & " timescaled values from Microsoft Project.  Possible solution: Save the project's baseline.")
+            If trycount > 0 Then DoStandardMessageBox("An error occurred extracting " & vsname & " timescaled values from Microsoft Project.  Possible solution: Save the project's baseline.")
             ' Once set, later series in the same run leave at the first error. SetupTHEevvaluesets
             ' clears the flag.
             bVSerrorshown = True

@@ -24,6 +24,7 @@ End Enum
 Public Enum PjTaskTimescaledData
     pjTaskTimescaledCost = 5
     pjTaskTimescaledBCWP = 11
+    pjTaskTimescaledBCWS = 12
     pjTaskTimescaledACWP = 120
 End Enum
 

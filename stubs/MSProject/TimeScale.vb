@@ -9,7 +9,7 @@ Public Class TimeScaleValues
     Private ReadOnly items As New List(Of TimeScaleValue)
 
     ' PjTaskTimescaledData numbers the program asks for besides the named ones.
-    Private Const BaselineCost As Integer = 6, BCWS As Integer = 12, SV As Integer = 13, CV As Integer = 83, CPI As Integer = 537, SPI As Integer = 538
+    Private Const BaselineCost As Integer = 6, SV As Integer = 13, CV As Integer = 83, CPI As Integer = 537, SPI As Integer = 538
 
     Friend Sub New(task As Task, fromDate As Date, toDate As Date, type As Integer, unit As Integer, count As Integer)
         Dim leaves As List(Of Task) = task.Leaves().ToList()
@@ -18,10 +18,10 @@ Public Class TimeScaleValues
             Dim periodEnd As Date = Advance(periodStart, unit, count)
             Dim value As Object
             Select Case type
-                Case SV : value = Minus(Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWP, periodStart, periodEnd), Amount(leaves, BCWS, periodStart, periodEnd))
+                Case SV : value = Minus(Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWP, periodStart, periodEnd), Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWS, periodStart, periodEnd))
                 Case CV : value = Minus(Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWP, periodStart, periodEnd), Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledACWP, periodStart, periodEnd))
                 Case CPI : value = Ratio(Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWP, periodStart, periodEnd), Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledACWP, periodStart, periodEnd))
-                Case SPI : value = Ratio(Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWP, periodStart, periodEnd), Amount(leaves, BCWS, periodStart, periodEnd))
+                Case SPI : value = Ratio(Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWP, periodStart, periodEnd), Amount(leaves, PjTaskTimescaledData.pjTaskTimescaledBCWS, periodStart, periodEnd))
                 Case Else : value = Amount(leaves, type, periodStart, periodEnd)
             End Select
             items.Add(New TimeScaleValue(periodEnd, value))
@@ -38,7 +38,7 @@ Public Class TimeScaleValues
             Select Case type
                 Case PjTaskTimescaledData.pjTaskTimescaledCost
                     amountOf = CDbl(t.Cost) : s = t.Start : f = t.Finish
-                Case BaselineCost, BCWS
+                Case BaselineCost, PjTaskTimescaledData.pjTaskTimescaledBCWS
                     amountOf = CDbl(t.BaselineCost) : s = t.BaselineStart : f = t.BaselineFinish
                 Case PjTaskTimescaledData.pjTaskTimescaledBCWP, PjTaskTimescaledData.pjTaskTimescaledACWP
                     amountOf = CDbl(If(type = PjTaskTimescaledData.pjTaskTimescaledBCWP, t.BCWP, t.ACWP))
