@@ -260,7 +260,7 @@ Module MPCLinktasks
         Else
             ' Without inserting, every selected task is linked to the same row. Column retagging
             ' and sorting are turned off, so only symbols accumulate.
-            If tasks.Count > 0 Then
+            If tasks.Count > 1 Then
                 bupdatecolumns = False
             End If
             For Each tsk In tasks
@@ -972,7 +972,7 @@ linktaskrowproblem3:
                         Dim sColumnText As String
                         Dim sColumnTag As String
                         sColumnTag = objMilestonesLinking.getcolumnproperty(milestonessymbolright, "columntag")
-                        If sColumnTag <> "none" And Len(StartSymbolTextLine1) > 1 Then
+                        If sColumnTag <> "none" And Len(sColumnTag) > 1 Then
                             sColumnText = Gettherealfieldtext(sColumnTag)
                             objMilestonesLinking.putcell(milestonesrow1, milestonessymbolright, sColumnText)
                         End If
@@ -1194,13 +1194,13 @@ linksymbols2problem11:
 
                 If TagSymbolTextAndNotes = 1 Then
                     ' Same seven-field layout as Linksymbols2. Without text and notes, the empty
-                    ' fields are written as " , , , , ", with spaces between the commas.
+                    ' fields are written as " , , , , , ", with spaces between the commas.
                     sKeyedUniqueText = activecellID & "," & Trim(TaskDateField_Linking) & "," & _
                                        Trim(StartSymbolTextLine1) & "," & Trim(StartSymbolTextLine2) & "," & _
                                        Trim(StartSymbolTextLine3) & "," & Trim(StartSymbolNoteField) & "," & _
                                        Trim(projectjustname)
                 Else
-                    sKeyedUniqueText = activecellID & "," & Trim(TaskDateField_Linking) & " , , , , " & Trim(projectjustname)
+                    sKeyedUniqueText = activecellID & "," & Trim(TaskDateField_Linking) & " , , , , , " & Trim(projectjustname)
 
                 End If
 

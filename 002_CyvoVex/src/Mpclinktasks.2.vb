@@ -319,7 +319,7 @@ Module Mpclinktasks
                 End If
             Next tasksub
         Else
-            If taskactmilesactivetask.count > 0 Then
+            If taskactmilesactivetask.count > 1 Then
                 ' Without insertion every selected task goes onto the same milestonesrow. With
                 ' bupdatecolumns False, Linktaskrow3 adds symbols without retagging columns or
                 ' sorting.

@@ -95,6 +95,9 @@ Public Class LinkAndOtherJobsTests
         Dim milestone As XElement = Assert.Single(found(0).Elements("symbol"))
         Assert.Equal("03/27/2026", Value(milestone, "date"))
         Assert.Equal("17,finish,,,,,none", Value(milestone, "symboltag"))
+        ' A single task's row is retagged with its id and its columns take the task's values.
+        Assert.Equal("17", Value(found(0).Element("tags"), "1"))
+        Assert.Equal("Reopening", Value(found(0).Element("cells"), "1"))
         Assert.Equal("0", Setting("iinsertnewtasks"))
     End Sub
 
@@ -140,7 +143,7 @@ Public Class LinkAndOtherJobsTests
                  Sub() Click("ok"))
         Dim symbol As XElement = Assert.Single(Lines(schedule)(1).Elements("symbol"))
         Assert.Equal("2/20/2026", Value(symbol, "date"))
-        Assert.Equal("K-77,finish , , , , none", Value(symbol, "symboltag"))
+        Assert.Equal("K-77,finish , , , , , none", Value(symbol, "symboltag"))
     End Sub
 
     ' The chart refuses a symbol the line lacks; the program logs it in the chart's log and ends, leaving
