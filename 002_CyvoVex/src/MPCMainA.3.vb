@@ -262,7 +262,7 @@ Partial Module MPCMainA
                     End If
                     Call PutOutTitle()
                     bRefreshable = True
-                    .SetHideBaselineSummaryBar ("0ff")
+                    .SetHideBaselineSummaryBar ("off")
                 End If
                 If WhichMain = "customtemplate" Then
                     ' Datagraph y-range values are zeroed for pages 1 to 3.
