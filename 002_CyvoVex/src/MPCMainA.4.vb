@@ -51,7 +51,7 @@ Partial Module MPCMainA
             If Len(stringa) < 3 Then
                 Exit Sub
             End If
-            totaltimeleft = MPCWizFns.SmarterC1INT(System.Math.Abs(DateDiff("d", CDate(tempdate), CDate(stringa))))
+            totaltimeleft = MPCWizFns.SmarterC1INT(DateDiff("d", CDate(stringa), CDate(tempdate)))
             ' Days from start to status date, scaled by (1 - spi); 10 days at spi 0.8 gives 2.
             santa = totaltimeleft - (spi * totaltimeleft)
             totaltimeelapsed = MPCWizFns.SmarterC1INT(System.Math.Abs(DateDiff("d", CDate(cellcontents), CDate(stringa))))
@@ -65,15 +65,15 @@ Partial Module MPCMainA
                 spi = Smartstringtodouble(Strings.Left(spi, intb - 1))
             End If
             percentcomplete = totalworkdone * spi
-            If percentcomplete > 100 Then
-                percentcomplete = 100
+            If percentcomplete > 1 Then
+                percentcomplete = 1
             End If
             If percentcomplete < 0 Then
                 percentcomplete = 0
             End If
             ' A result between 0 and 1 is read as a fraction and scaled. For example, status 10
             ' days from start, 40-day task, spi 2: 10/40*2 = 0.5, stored as 50.
-            If percentcomplete > 0 And percentcomplete < 1 Then percentcomplete = percentcomplete * 100
+            If percentcomplete > 0 Then percentcomplete = percentcomplete * 100
             percentcomplete = Smartstringtodouble(Format(percentcomplete, "0.00"))
             If percentcomplete <= 100 Then
                 objmilestones.setpercentcomplete(ntask, percentcomplete)
