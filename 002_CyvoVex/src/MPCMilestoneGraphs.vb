@@ -84,8 +84,9 @@ Module MPCMilestoneGraphs
                         x = MPCXml.GetTaskValuexml(f, MPCMainA.projectrefreshvariable)
                         If MPCWizMain.ptemplatename = "projectreport" Then
                             mtask = MPCXml.GetTaskValuexml(f, "name")
+                        Else
+                            mtask = MPCXml.GetTaskValuexml(f, MPCWizMain.FinishSymbolTextLine1)
                         End If
-                        mtask = MPCXml.GetTaskValuexml(f, MPCWizMain.FinishSymbolTextLine1)
 
                         If tstring = "False" Then
 
@@ -97,7 +98,9 @@ Module MPCMilestoneGraphs
                                 End If
                             Else
                             tagstring = MPCWizFns.GetSymbolTagString(x, "finish", MPCWizMain.FinishSymbolTextLine1, MPCWizMain.FinishSymbolTextLine2, MPCWizMain.FinishSymbolTextLine3, "none")
-                            mtask = MPCXml.GetTaskValuexml(f, MPCWizMain.FinishSymbolTextLine1)
+                            If MPCWizMain.ptemplatename <> "projectreport" Then
+                                mtask = MPCXml.GetTaskValuexml(f, MPCWizMain.FinishSymbolTextLine1)
+                            End If
                             If MPCWizFns.SmarterIsDate(mfinishdate) = True Then
                                 ' Ordinary tasks get symbol type 3 at their finish date, but only
                                 ' when that date parses.
@@ -115,10 +118,10 @@ Module MPCMilestoneGraphs
                         If MPCWizMain.FinishSymbolTextLine1 <> "none" Then
                             mtask = MPCXml.GetTaskValuexml(f, MPCWizMain.FinishSymbolTextLine1)
                             mtask = MPCWizFns.FormatSymbolText(mtask, MPCWizMain.FinishSymbolTextLine1)
-                            tagstringstart = MPCWizFns.GetSymbolTagString(x, "Start", MPCWizMain.FinishSymbolTextLine1, MPCWizMain.FinishSymbolTextLine2, MPCWizMain.FinishSymbolTextLine3, "none")
                         Else
                             mtask = millestaskname
                         End If
+                        tagstringstart = MPCWizFns.GetSymbolTagString(x, "Start", MPCWizMain.FinishSymbolTextLine1, MPCWizMain.FinishSymbolTextLine2, MPCWizMain.FinishSymbolTextLine3, "none")
                         If MPCWizFns.SmarterIsDate(mstartdate) = True Then
                             ' The start symbol is only added when the start date parses; the
                             ' finish symbol below does not depend on it.
