@@ -122,6 +122,7 @@ Module MPCPerformanceGraphs
 With MPCcyvovexmain.objmilestones
 
         For Each cellrange In MPCWizMain.tasks
+            If cellrange Is Nothing Then Continue For
             temptaskoutlinelevel = MPCWizFns.SmartStringToInt(CStr(cellrange.OutlineLevel), 1)
             ' Keeps the deepest outline level seen so far. It is never lowered here.
             If temptaskoutlinelevel > MPCWizMain.useroutlinelevel Then
@@ -129,7 +130,6 @@ With MPCcyvovexmain.objmilestones
             End If
 
             temppercentageindent = 0
-            If cellrange Is Nothing Then Exit Sub
             
             tempstring = MPCcyvovexaux.GetTaskValue(cellrange, MPCcyvovexmain.projectrefreshvariable)
 
@@ -544,7 +544,7 @@ End With
                 MPCcyvovexmain.errortext = "newpage"
 				' The page number only ever moves forward. A LinesPerPage of 0 makes the division
 				' infinite, CInt then throws, and the catch logs E3.
-				temppagenumber = CInt(MPCWizMain.currentrow / MPCWizMain.LinesPerPage) + 1
+				temppagenumber = CInt(Int(MPCWizMain.currentrow / MPCWizMain.LinesPerPage)) + 1
 				If temppagenumber > MPCcyvovexmain.currentpage Then
 					.setcurrentpage(temppagenumber)
 					MPCcyvovexmain.currentpage = temppagenumber

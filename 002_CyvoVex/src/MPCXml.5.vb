@@ -269,9 +269,9 @@ Partial Module MPCXml
 
             End If
 
-            ' CInt rounds to the nearest whole number rather than truncating; with 12 lines per
-            ' page, task 6 (0.5) stays on page 1 but task 7 (0.58) moves to page 2.
-            MPCMainA.newPage = CInt(MPCWizMain.currenttask / MPCWizMain.LinesPerPage) + 1
+            ' The quotient is truncated; with 12 lines per page, tasks 1 to 11 stay on page 1 and
+            ' task 12 (1.0) moves to page 2.
+            MPCMainA.newPage = CInt(Int(MPCWizMain.currenttask / MPCWizMain.LinesPerPage)) + 1
             If MPCMainA.newPage > MPCMainA.currentpage Then
                 'this is where page breaks would go in
                 objmilestones.putcell(MPCWizMain.currenttask + 1, 1, "  ")
