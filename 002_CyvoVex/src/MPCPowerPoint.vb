@@ -10,7 +10,7 @@ Module MPCPowerPoint
     Public objPowerPointApplication As Microsoft.Office.Interop.PowerPoint.Application = Nothing
     Public objMilestonesP As Object
     ''' <summary>
-    ''' This multiplies every Waitloop length. It is set only in StartPPT from the "waitlooplength"
+    ''' This multiplies every Waitloop length. It is set in StartPPT and Formatslides from the "waitlooplength"
     ''' registry value. Until then it is 0, and all waits are zero length.
     ''' </summary>
     Public waitloopfactor As Integer
@@ -192,6 +192,7 @@ FoundIt:
 
         If bcanceltasks = True Then Exit Sub
         MPCWizMain.FNname = "formatslides"
+        waitloopfactor = Getregistrysettinginteger("waitlooplength", "1")
         Call Logthis("0.1", "formatslidescurrentpresentation")
 
         Try
