@@ -144,7 +144,7 @@ outtahere:  'leave
                     CodeFieldforDynamicRollup = "name"
                     ' changing this, because we don't need this going forward
                     projectrefreshvariable = "uniqueid"
-                    GoTo leavesub
+                    Exit Try
                 End Try
             Catch
             End Try
