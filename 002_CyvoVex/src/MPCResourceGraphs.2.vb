@@ -32,7 +32,7 @@ Partial Module MPCResourceGraphs
         ' ActiveSelection.Tasks is only read after a view whose name contains "gantt" is active.
         ' When another view is showing, a Gantt view is applied and everything is selected so the
         ' selection covers the whole plan.
-        intGanttLoc = InStr(1, MPCWizMain.objproject.CurrentView, "gantt")
+        intGanttLoc = InStr(1, MPCWizMain.objproject.CurrentView, "gantt", vb.CompareMethod.Text)
         Try
             If intGanttLoc < 1 Then
                 MPCWizFns.ApplyAGanttView()
