@@ -95,13 +95,13 @@ Partial Module MPCResourceGraphs
                                 If objProject.ResourcePoolName <> objProject.FullName Then
                                     TS = objProject.Tasks(taskid)
                                 Else
-                                    TS = objProject.Tasks(taskuniqueid)
+                                    TS = objProject.Tasks.Item(uniqueid:=taskuniqueid)
                                 End If
                                 If FinishSymbolTextLine1 <> "none" Then
                                     colvalue = GetTaskValue(TS, FinishSymbolTextLine1)
                                     cyvovex.putcell(summaryid, 3, colvalue)
-                                    If FinishSymbolTextLine1 <> "none" Then
-                                        colvalue = GetTaskValue(TS, FinishSymbolTextLine1)
+                                    If FinishSymbolTextLine2 <> "none" Then
+                                        colvalue = GetTaskValue(TS, FinishSymbolTextLine2)
                                         cyvovex.putcell(summaryid, 4, colvalue)
                                     End If
                                 End If
