@@ -195,6 +195,8 @@ Partial Module MPCResourceGraphs
             errortext = "start"
             taskfilename = MakeTempFileName("txt")
         Catch e As Exception
+            Logerrormessage("E1", "writeouttasks")
+            Exit Sub
         End Try
         Logthis("In WriteOuttasks CreateObject ", "WriteOuttasks")
         filesystem = CreateObject("Scripting.FileSystemObject")
@@ -210,7 +212,7 @@ Partial Module MPCResourceGraphs
                 Try
                     ' Str puts a leading space before a non-negative number, so id 12 is written
                     ' as " 12,Name".
-                    tsfile.Write(Str(TS.UniqueID) & "," & TS.Name)
+                    tsfile.WriteLine(Str(TS.UniqueID) & "," & TS.Name)
                     If TS.UniqueID = 400 Then
                         recordcount = 1
                     End If
