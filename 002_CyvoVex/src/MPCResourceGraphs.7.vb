@@ -94,11 +94,11 @@ Partial Module MPCResourceGraphs
 
             Case 9 'weeks
                 If flagx <> 2 Then
-                    dvalue = (minutesin / 60 / HoursPerDay)
+                    dvalue = (minutesin / 60 / objproject.HoursPerWeek)
                     dvalue = System.Math.Round(dvalue, 2)
                     GetWorkString = CStr(dvalue) & " w"
                 Else
-                    dvalue = (minutesin / 60 / HoursPerDay)
+                    dvalue = (minutesin / 60 / objproject.HoursPerWeek)
                     dvalue = System.Math.Round(dvalue, 2)
                     GetWorkString = CStr(dvalue)
                 End If

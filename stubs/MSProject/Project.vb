@@ -241,6 +241,12 @@ Public Class Project
         End Get
     End Property
 
+    Public ReadOnly Property HoursPerWeek As Object
+        Get
+            Return If(Values.ContainsKey("MinutesPerWeek"), CDbl(Values("MinutesPerWeek")), 5 * MinutesPerDay()) / 60
+        End Get
+    End Property
+
     ' MSPDI DurationFormat numbers the units as PjUnit does (7 days, 5 hours ...).
     Public Property DefaultDurationUnits As PjUnit
         Get
