@@ -124,9 +124,9 @@ Partial Module MPCResourceGraphs
                             bGettingAssignmentData = True
                             y = GetTaskValue(TS, FinishSymbolTextLine1)
                             .PutCell(i, 3, y)
-                            If FinishSymbolTextLine1 <> "none" Then
+                            If FinishSymbolTextLine2 <> "none" Then
                                 bGettingAssignmentData = True
-                                y = GetTaskValue(TS, FinishSymbolTextLine1)
+                                y = GetTaskValue(TS, FinishSymbolTextLine2)
                                 .PutCell(i, 4, y)
                             End If
                         End If
