@@ -1105,9 +1105,9 @@ Module MPCSetColumnSettings
 
         'Sets names on column fields
         FNname = "setcolumnfields"
-        ' The value is only lowercased here, not stripped of spaces as in SetControlsForWizard.
-        ' WizardSymbologyType must already have no spaces for the space saver branch to be taken.
-        If LCase(WizardSymbologyType) = "ganttbars-spacesaver" Then
+        ' The value is lowercased and stripped of spaces here, as in SetControlsForWizard.
+        ' Display text that contains spaces therefore still takes the space saver branch.
+        If LCase(Replace(WizardSymbologyType, " ", "")) = "ganttbars-spacesaver" Then
             FormWizardChooseColumns.CBcolumnleft1.Text = "Name"
             DisableOrEnableColumnFields(0)
 
