@@ -1114,11 +1114,7 @@ Module MPCSetColumnSettings
         Else
             DisableOrEnableColumnFields(1)
 
-        End If
-
-        ' Whichever branch ran, every box except left column 1 is enabled again here. For space
-        ' saver, left 1 stays locked on Name, while the other nine hold "none" but can still be
-        ' edited.
+        ' Outside space saver every box except left column 1 is enabled again here.
         FormWizardChooseColumns.CBcolumnleft2.Enabled = True
         FormWizardChooseColumns.CBcolumnleft3.Enabled = True
         FormWizardChooseColumns.CBcolumnleft4.Enabled = True
@@ -1128,6 +1124,7 @@ Module MPCSetColumnSettings
         FormWizardChooseColumns.CBcolumnright3.Enabled = True
         FormWizardChooseColumns.CBcolumnright4.Enabled = True
         FormWizardChooseColumns.CBcolumnright5.Enabled = True
+        End If
 
         Dim fieldin As String
         Dim oldfieldin As String

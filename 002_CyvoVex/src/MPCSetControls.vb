@@ -340,8 +340,8 @@ Module MPCSetControls
         End If
 
         ' These boxes are filled before the Select below runs. Cases that assign
-        ' StartSymbolTextLine1 or FinishSymbolTextLine1 change only the variable. In this call the
-        ' boxes keep showing the value from before the Select.
+        ' StartSymbolTextLine1 or FinishSymbolTextLine1 change only the variable. Line 1 of the
+        ' start and finish boxes is filled again after the Select.
         FormWizardAddText.CBstartsymboltextline1.Text = GetFullUpperCaseText(StartSymbolTextLine1, StartSymbolTextLine1)
         FormWizardAddText.CBstartsymboltextline2.Text = GetFullUpperCaseText(StartSymbolTextLine2, StartSymbolTextLine2)
         FormWizardAddText.CBstartsymboltextline3.Text = GetFullUpperCaseText(StartSymbolTextLine3, StartSymbolTextLine3)
@@ -951,6 +951,9 @@ Module MPCSetControls
                 bShowColorCriticalRedControl = False
 
         End Select
+
+        FormWizardAddText.CBstartsymboltextline1.Text = GetFullUpperCaseText(StartSymbolTextLine1, StartSymbolTextLine1)
+        FormWizardAddText.CBFinishSymbolTextLine1.Text = GetFullUpperCaseText(FinishSymbolTextLine1, FinishSymbolTextLine1)
 
         ' Enabled for every template, whether or not a case matched.
         FormWizardChartTypes.WIZNEXTBUTTON.Enabled = True
@@ -1565,17 +1568,15 @@ Module MPCSetControls
 
         cc = ","
 
-        ' WizardSymbologyType is only lowercased here and its spaces are kept.
-        ' SetControlsForWizard also strips spaces before comparing, so a value containing spaces
-        ' matches there but not here.
-        If LCase(WizardSymbologyType) = "ganttbars-spacesaver" Then
+        ' WizardSymbologyType is lowercased and its spaces are stripped before comparing, as in
+        ' SetControlsForWizard.
+        If LCase(Replace(WizardSymbologyType, " ", "")) = "ganttbars-spacesaver" Then
             With FormWizardChooseColumns
                 .CBcolumnleft1.Text = "Name"
                 Call DisableOrEnableColumnFields(0)
             End With
         Else
             Call DisableOrEnableColumnFields(1)
-        End If
         '-------------------------------------------------------------------------
         FormWizardChooseColumns.CBcolumnleft2.Enabled = True
         FormWizardChooseColumns.CBcolumnleft3.Enabled = True
@@ -1587,6 +1588,7 @@ Module MPCSetControls
         FormWizardChooseColumns.CBcolumnright3.Enabled = True
         FormWizardChooseColumns.CBcolumnright4.Enabled = True
         FormWizardChooseColumns.CBcolumnright5.Enabled = True
+        End If
         '--------------------------------------------------------------------
         If bIsFileXML = True Then
 
