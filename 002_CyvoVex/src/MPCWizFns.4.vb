@@ -168,6 +168,7 @@ Partial Module MPCWizFns
 		End If
 
 		PathName = MPCWizMain.sysfolder & "help\milestoneshelp\" & MPCWizMain.HelpTopicName
+		npathmane = """" & PathName & """"
 		Try
 			Help.ShowHelp(formname, PathName, HelpNavigator.Topic)
 		Catch ex As Exception
@@ -186,7 +187,7 @@ edge:
 		Exit Sub
 iexplore:
 		Try
-			Process.Start("edge.exe", npathmane)
+			Process.Start("iexplore.exe", npathmane)
 		Catch ex As Exception
 			Logerrormessage("E1", "ShowTheHelpbyTopicNumber-ie")
 			GoTo firefox
