@@ -160,6 +160,10 @@ Sub Populatecolumn()
         Dim emsg As String
         emsg = "E1"
         Call Logerrormessage(emsg, "populatecolumn")
+        getmsg = "Unable to open the milestones file.  Unable to populate schedule."
+        Call DoStandardMessageBox(getmsg)
+        Call CleanupAndEnd()
+        End
     End Try
 
     Call Logthis("1", "populatecolumn")
