@@ -179,13 +179,13 @@ Partial Module MPCWizMain
                     stemp2 = Getregistrysetting(registryname, tempstr1)
 
                     ' Both the read and the save turn commas into dots, so the stored value always
-                    ' uses a dot. A value CDbl cannot parse throws, and the rest of this block is
+                    ' uses a dot. A value that cannot be parsed throws, and the rest of this block is
                     ' skipped through E1.
                     stemp = Replace(stemp, ",", ".")
                     stemp2 = Replace(stemp2, ",", ".")
 
-                    pagesizex = CDbl(stemp)
-                    pagesizey = CDbl(stemp2)
+                    pagesizex = Double.Parse(stemp, System.Globalization.CultureInfo.InvariantCulture)
+                    pagesizey = Double.Parse(stemp2, System.Globalization.CultureInfo.InvariantCulture)
 
                     ' A width under 5, or exactly 8, resets the page to 11 by 8.5. For example, a
                     ' stored 8 by 11 becomes 11 by 8.5.
@@ -489,7 +489,7 @@ Partial Module MPCWizMain
 
                 icount = "9"
 
-                registryname = "shrink"
+                registryname = "reducerows"
                 tempstr1 = CStr(iReduceRows)
                 Saveregistrysetting(registryname, tempstr1)
 
@@ -652,7 +652,7 @@ Partial Module MPCWizMain
         applyshadowsandhighlights = 1
 
         GanttShowOptionalBar(1) = 0
-        GanttShowOptionalBar(1) = 0
+        GanttShowOptionalBar(2) = 0
 
         ' Replaced by the registry read in Getsetregistrysettings, whose own default is "weekly"
         ' in lower case.

@@ -49,7 +49,7 @@ Partial Module pcwizmain
 
         ' False is stored as 0 in this Integer array.
         GanttShowOptionalBar(1) = False
-        GanttShowOptionalBar(1) = False
+        GanttShowOptionalBar(2) = False
 
 
         valuesetalignment = "Weekly"
@@ -385,7 +385,7 @@ Partial Module pcwizmain
 
 
         GanttShowOptionalBar(1) = False
-        GanttShowOptionalBar(1) = False
+        GanttShowOptionalBar(2) = False
 
 
         valuesetalignment = "Weekly"
