@@ -227,6 +227,8 @@ Partial Module MPCWizMain
             strholder = "E2"
             Logerrormessage(strholder, "Backtowizard")
             bloading = True
+            DoStandardMessageBox("There is a problem loading a needed file.  Possible permissions problem. File name: " & TemplateFileName)
+            End
         End Try
 
         FNname = "load frmChartTypes"

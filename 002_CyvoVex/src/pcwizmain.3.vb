@@ -646,6 +646,8 @@ Partial Module pcwizmain
         Catch ex As Exception
             LogErrorMessage("E2", "backtowizard")
             bloading = True
+            DoStandardMessageBox("There is a problem loading a needed file.  Possible permissions problem. File name: " & sysfolder & "msp" & "\" & ptemplatename & ".mlg")
+            End
 
         End Try
 
