@@ -44,6 +44,7 @@ Partial Module MPCWizMain
                 If unusedfieldcount > 10000 Then
                     Exit For
                 End If
+                Tvalue = ""
                 Tvalue = objproject.Application.FieldConstantToFieldName(fcnt)
 
             Catch ex As Exception
@@ -98,7 +99,7 @@ Partial Module MPCWizMain
 ExitRoutine:
         Try
             FormGetEnterpriseFieldsStatus.tbNumberOfDefinedFields.Text = "Done"
-            If enterprisefieldcount > 0 Then
+            If enterprisefieldcount >= 0 Then
                 For cnt = 0 To enterprisefieldcount
                     fieldname = fieldname & enterprisefields(cnt) & ","
                     card = card & enterprisecontants(cnt) & ","
@@ -115,9 +116,7 @@ ExitRoutine:
                 card = card & enterprisecontants(enterprisefieldcount)
                 fieldtype = fieldtype & enterprisefieldtype(enterprisefieldcount)
             Else
-                ' With exactly one field, only its name is saved, and the constants and types stay
-                ' empty. On reload UBound is 0, so the read loop is skipped and no entry is
-                ' restored.
+                ' Reached only when no field was found, so the saved lists stay empty.
                 If enterprisefieldcount = 0 Then
                     fieldname = enterprisefields(0)
                 End If
@@ -160,9 +159,9 @@ ExitRoutine:
         nEnterpriseFlagFields = 0
         nEnterpriseNumberFields = 0
         nEnterpriseDurationFields = 0
-        ' A count of 0 (one field) also exits here, so every per-type list stays empty in that
+        ' A count of -1 (no field) exits here, so every per-type list stays empty in that
         ' case.
-        If enterprisefieldcount <= 0 Then
+        If enterprisefieldcount < 0 Then
             Exit Sub
         End If
 
@@ -289,8 +288,8 @@ ExitRoutine:
             If bIsFileXML = False Then
 
                 Addtofieldlist(datefieldlist, "none", datefieldcount)
-                Addtofieldlist(datefieldlist, "Actual  Finish", datefieldcount)
-                Addtofieldlist(datefieldlist, "Actual  Start", datefieldcount)
+                Addtofieldlist(datefieldlist, "Actual Finish", datefieldcount)
+                Addtofieldlist(datefieldlist, "Actual Start", datefieldcount)
                 Addtofieldlist(datefieldlist, "Baseline Start", datefieldcount)
                 For cntr = 1 To 10
                     cnst = "Baseline " & cntr & " Start"
@@ -438,7 +437,7 @@ ExitRoutine:
 
                 Addtofieldlist(numberfieldlist, "Baseline Cost", numberfieldcount)
                 For cntr = 1 To 10
-                    value = "Baseline " & Trim(Str(cntr)) & "Cost"
+                    value = "Baseline " & Trim(Str(cntr)) & " Cost"
                     Addtofieldlist(numberfieldlist, value, numberfieldcount)
                 Next
                 Addtofieldlist(numberfieldlist, "bcwp", numberfieldcount)
@@ -459,7 +458,7 @@ ExitRoutine:
                     value = "Number " & Trim(Str(cntr))
                     Addtofieldlist(numberfieldlist, value, numberfieldcount)
                 Next
-                Addtofieldlist(numberfieldlist, "Remaining  Cost", numberfieldcount)
+                Addtofieldlist(numberfieldlist, "Remaining Cost", numberfieldcount)
                 Addtofieldlist(numberfieldlist, "Remaining Overtime Cost", numberfieldcount)
                 Addtofieldlist(numberfieldlist, "VAC", numberfieldcount)
             Else
