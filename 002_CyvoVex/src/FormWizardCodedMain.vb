@@ -114,7 +114,7 @@ Public Class FormWizardCodedMain
                 Setupallfields(15)
             Else
                 For i = 0 To UBound(fieldlist)
-                    If Len(fieldlist(i)) > 2 Then
+                    If Len(fieldlist(i)) > 1 Then
                         CBfinishSymbolText.Items.Add(fieldlist(i))
                         CBSymbolNote.Items.Add(fieldlist(i))
                     End If

@@ -67,14 +67,14 @@ Partial Module MPCWizMain
 						
 					Case 11
 						Call My.Forms.FormWizardAddText.CBStartSymbolTextLine1.Items.Add(fieldnamelist(i))
-						Call My.Forms.FormWizardAddText.CBStartSymbolTextLine2.Items.Add(fieldlist(i))
-						Call My.Forms.FormWizardAddText.CBStartSymbolTextLine3.Items.Add(fieldlist(i))
+						Call My.Forms.FormWizardAddText.CBStartSymbolTextLine2.Items.Add(fieldnamelist(i))
+						Call My.Forms.FormWizardAddText.CBStartSymbolTextLine3.Items.Add(fieldnamelist(i))
 						Call My.Forms.FormWizardAddText.CBStartSymbolNote.Items.Add(fieldnamelist(i))
 						
 					Case 12
 						Call My.Forms.FormWizardAddText.CBFinishSymbolTextLine1.Items.Add(fieldnamelist(i))
-						Call My.Forms.FormWizardAddText.CBFinishSymbolTextLine2.Items.Add(fieldlist(i))
-						Call My.Forms.FormWizardAddText.CBFinishSymbolTextLine3.Items.Add(fieldlist(i))
+						Call My.Forms.FormWizardAddText.CBFinishSymbolTextLine2.Items.Add(fieldnamelist(i))
+						Call My.Forms.FormWizardAddText.CBFinishSymbolTextLine3.Items.Add(fieldnamelist(i))
 						Call My.Forms.FormWizardAddText.CBSymbolNoteFinish.Items.Add(fieldnamelist(i))
 						
 					Case 14
@@ -161,12 +161,12 @@ Partial Module MPCWizMain
 			Dim i As Integer
 			Dim lastfieldname As Integer = UBound(fieldnamelist, 1)
 			' Unlike the non-XML path, short entries are skipped rather than ending the scan, so
-			' all 901 slots are read. Here the threshold is Len > 2, so a two-character name is
-			' left out.
+			' all 901 slots are read. Here the threshold is Len > 1, so a two-character name is
+			' kept.
 			For i = 0 To 900
 				
 				
-				If Len(fieldlist(i)) > 2 Then
+				If Len(fieldlist(i)) > 1 Then
 					Select Case whichcombobox
 						
 						Case 1

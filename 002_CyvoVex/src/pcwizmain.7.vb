@@ -258,9 +258,8 @@ Partial Module pcwizmain
             nmax = UBound(fieldnamelist)
             For itm = 0 To 900
                 ' Unlike the native routines, this one skips short entries instead of stopping at
-                ' them, so it always scans all 901 slots. Entries of exactly 2 characters are also
-                ' dropped here. fieldlist must have at least 901 elements.
-                If (Len(fieldlist(itm)) > 2) Then
+                ' them, so it always scans all 901 slots. fieldlist must have at least 901 elements.
+                If (Len(fieldlist(itm)) > 1) Then
                     Select Case (whichcombobox)
                         Case 1
 
