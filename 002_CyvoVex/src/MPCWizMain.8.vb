@@ -697,9 +697,9 @@ Partial Module MPCWizMain
                         GetFullUpperCaseText = "Late Start"
                     ' Two keys map to the same text here, so either one selects that column name.
                     Case "levelindividualassignments"
-                        GetFullUpperCaseText = "Level Indivitual Assignments"
+                        GetFullUpperCaseText = "Level Individual Assignments"
                     Case "levelassignments"
-                        GetFullUpperCaseText = "Level Indivitual Assignments"
+                        GetFullUpperCaseText = "Level Individual Assignments"
                     Case "levelingcansplit"
                         GetFullUpperCaseText = "Leveling Can Split"
                     Case "levelingdelay"

@@ -659,7 +659,7 @@ Partial Module pcwizmain
                     Case "latestart"
                         GetFullUpperCaseText = "Late Start"
                     Case "levelindividualassignments", "levelassignments"
-                        GetFullUpperCaseText = "Level Indivitual Assignments"
+                        GetFullUpperCaseText = "Level Individual Assignments"
                     Case "levelingcansplit"
                         GetFullUpperCaseText = "Leveling Can Split"
                     Case "levelingdelay"
