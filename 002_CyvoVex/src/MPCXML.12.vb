@@ -117,7 +117,7 @@ Partial Module MPCXml
             End Try
         Next
 
-        If cancelled Then
+        If Not cancelled Then
             MPCMainA.errortext = "finish"
         End If
         objMiles = Nothing
@@ -210,6 +210,7 @@ Partial Module MPCXml
                         tagstringstart = MPCWizFns.FixedUpText(UniqueidstringXML & ",Start," & MPCWizFns.Gettagvalue((MPCWizMain.FinishSymbolTextLine1)))
                     Else
                         startSymbolText = xmlTaskName(i)
+                        tagstringstart = MPCWizFns.FixedUpText(UniqueidstringXML & ",Start," & MPCWizFns.Gettagvalue("name"))
                     End If
                     MPCMainA.nhour = xmlstarthour(i)
                     MPCMainA.nMinute = xmlstartminute(i)
