@@ -94,8 +94,8 @@ Partial Module MPCXml
 
                 errortext = "milestone"
 
-                TempHour = xmlstarthour(ntask)
-                TempMinute = xmlstartminute(ntask)
+                TempHour = xmlFinishHour(ntask)
+                TempMinute = xmlFinishMinute(ntask)
 
                 milesdatestring = FormatTheDateString(xmlFinishDate(ntask))
                 symboltag = GetSymbolTagString(UniqueidstringXML, "finish", FinishSymbolTextLine1,
@@ -138,7 +138,7 @@ Partial Module MPCXml
 
                         symboltag = GetSymbolTagString(UniqueidstringXML, "baselinefinish", "none", "none", "none", "none")
                         objmilestonesl.AddSymbol(currenttask, milesdatestring, 8, 0, 0, 0, 0, 0, TempHour, TempMinute,
-                                                 TempStartSymText1, TempStartSymtext2, TempStartSymtext3, symboltag)
+                                                 "", "", "", symboltag)
 
                     End If
                 End If
