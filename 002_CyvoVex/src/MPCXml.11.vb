@@ -67,7 +67,7 @@ Partial Module MPCXml
 					PutOutColumnValuesxml((i), currentrow)
 					
 					Putouttaskcelltagsxml(currentrow, (i)) 'put invisible tags in the cells so that we can use them to figure out what task
-					Call SetFixOutlineLevel(currentrow, CShort(j)) 'set up preserve indentation level for later
+					Call SetFixOutlineLevel(currentrow, CShort(xmlOutlineLevel(i))) 'set up preserve indentation level for later
 					
 					'set the flags, unique id for linking milestones
 					UniqueidstringXML = GetTaskValuexml((i), projectrefreshvariable)
