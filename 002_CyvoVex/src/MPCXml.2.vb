@@ -191,7 +191,7 @@ Partial Module MPCXml
                     Dim ActualDurationvalue, Durationvalue As Double
                     ActualDurationvalue = xmlActualDuration(whichrownum)
                     Durationvalue = xmlDuration(whichrownum)
-                    GetTaskValuexml = ActualDurationvalue - Durationvalue
+                    GetTaskValuexml = Durationvalue - ActualDurationvalue
                 Case "resourceinitials"
                     GetTaskValuexml = xmlResourceInitials(whichrownum)
                 Case "resourcenames"
