@@ -7,7 +7,7 @@ Partial Module MPCXml
         Dim asd As Date
         Dim afd As Date
         Dim v As Date
-        ' Returned also when any step below throws, as the Catch swallows it.
+        ' Default status; any step below that throws gives "unknown" instead.
         Getstatusvaluexml = "On Schedule"
         Dim temp1 As String
         Try
@@ -54,7 +54,7 @@ Partial Module MPCXml
             End If
 
         Catch ex As Exception
-
+            Getstatusvaluexml = "unknown"
         End Try
 
     End Function
