@@ -22,7 +22,7 @@ Partial Module MPCXml
 
             minutesperday = xmlGlobalMinutesPerDay
 
-            GetXMLdurationfield = indouble / 480
+            GetXMLdurationfield = indouble / minutesperday
 
         Catch ex As Exception
             GetXMLdurationfield = indouble / 60 / 8
@@ -226,7 +226,7 @@ Partial Module MPCXml
                     objmilestones.putcell(MPCWizMain.currenttask, 2, Format(xmlCV(ntask), "$#,##0.00;($#,##0.00)"))
 
                 Else
-                    objmilestones.putcell(MPCWizMain.currenttask, 2, Format(Math.Abs(xmlCV(ntask)), "$#,##0.00;($#,##0.00)"))
+                    objmilestones.putcell(MPCWizMain.currenttask, 2, Format(xmlCV(ntask), "$#,##0.00;($#,##0.00)"))
                 End If
 
                 'put the schedule variance on the line with the bar
@@ -234,7 +234,7 @@ Partial Module MPCXml
                     objmilestones.putcell(MPCWizMain.currenttask, 3, Format(xmlSV(ntask), "$#,##0.00;($#,##0.00)"))
 
                 Else
-                    objmilestones.putcell(MPCWizMain.currenttask, 3, Format(Math.Abs(xmlSV(ntask)), "$#,##0.00;($#,##0.00)"))
+                    objmilestones.putcell(MPCWizMain.currenttask, 3, Format(xmlSV(ntask), "$#,##0.00;($#,##0.00)"))
                 End If
 
                 'put the cost and schedule variance on the summary row - no matter what
@@ -345,7 +345,7 @@ Partial Module MPCXml
             If MPCWizMain.ptemplatename = "costandschedulestoplight" Then
 
                 If costdifference > 0 Then
-                    booleancost = True
+                    booleancost = False
 
                 End If
 
