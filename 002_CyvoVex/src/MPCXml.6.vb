@@ -88,11 +88,11 @@ Partial Module MPCXml
                 ' This pass only counts tasks that pass the filters, so that AllocTaskMemory is
                 ' sized before any task is drawn. Its filters must stay the same as the drawing
                 ' loop's or the count and the drawn rows will differ.
-                For tasknumber = 2 To XMLnumberoftasks
+                For tasknumber = 1 To XMLnumberoftasks
                     '
-                    ' skip if title
+                    ' skip if empty
                     '
-                    If Len(xmlTaskName(tasknumber)) >= 2 Then
+                    If Len(xmlTaskName(tasknumber)) >= 1 Then
                         ' The criticaltasks Gantt template keeps only tasks flagged as critical.
                         If MPCWizMain.majortypestring = "gantt" And MPCWizMain.ptemplatename = "criticaltasks" Then
                             If xmlISCritical(tasknumber) <> True Then
@@ -123,7 +123,7 @@ nextloopfirst:
             End Try
 
             ' This decrement happens only after the counting pass succeeds. With 10 tasks,
-            ' counting covers 2..10 and drawing covers 1..9.
+            ' counting covers 1..10 and drawing covers 1..9.
             XMLnumberoftasks = XMLnumberoftasks - 1
             numberoftasks = MPCWizMain.currenttask
             ' The same count is shown as the total in the progress text.
@@ -249,11 +249,11 @@ finish:
                 If xmlPredecessorUniqueID(i) = " " Or xmlPredecessorUniqueID(i) = "0" Then
                     GoTo endofloop
                 End If
-                ' A non-numeric first predecessor makes CInt throw. The catch then ends the scan,
-                ' keeping the successors found so far.
+                ' A non-numeric or empty first predecessor is skipped, and the scan goes on.
+                If Not IsNumeric(getfirstpred(xmlPredecessorUniqueID(i))) Then GoTo endofloop
                 son = CInt(getfirstpred(xmlPredecessorUniqueID(i)))
                 If x = son Then
-                    If found > 5 Then
+                    If found >= 5 Then
                         found = 5 ' do not allow more than 5 successors!
                         successorcount = found
                         GoTo backout
@@ -272,22 +272,22 @@ endofloop:
         End Try
 backout:
 
-        ' These arrays are grown to currenttask + 1 but written by tasknumber. An out-of-range
-        ' index in the writes below is caught and logged as E1.
-        ReDim Preserve successor1(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor2(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor3(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor4(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor5(MPCWizMain.currenttask + 1)
+        ' These arrays are grown to cover both currenttask + 1 and tasknumber + 1 and are never
+        ' shrunk. An out-of-range index in the writes below is caught and logged as E1.
+        GrowSuccessorArray(successor1, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor2, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor3, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor4, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor5, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
 
-        ReDim Preserve successor1type(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor2type(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor3type(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor4type(MPCWizMain.currenttask + 1)
-        ReDim Preserve successor5type(MPCWizMain.currenttask + 1)
+        GrowSuccessorArray(successor1type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor2type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor3type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor4type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor5type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
 
-        ReDim Preserve nsuccessors(MPCWizMain.currenttask + 1)
-        nsuccessors(MPCWizMain.currenttask) = successorcount
+        GrowSuccessorArray(nsuccessors, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        nsuccessors(tasknumber) = successorcount
 
         Try
             ' Only the first five successors found are copied into the five slots.
@@ -320,6 +320,12 @@ backout:
         '
         MPCMainA.errortext = "finish"
 
+    End Sub
+
+    Private Sub GrowSuccessorArray(Of T)(ByRef arr() As T, ByVal upper As Integer)
+        If arr Is Nothing OrElse UBound(arr) < upper Then
+            ReDim Preserve arr(upper)
+        End If
     End Sub
 
 End Module
