@@ -121,7 +121,7 @@ nextsuc1:
                 indpos = 2
                 ' this is the end point
                 trgt = TargetTaskxml(i, indpos)
-                If trgt < 0 Then GoTo nextsuc2
+                If trgt < 1 Then GoTo nextsuc2
                 sipos = 1
                 mypos = 2
                 isns = SmartStringToInt(missymb.getnumberofsymbolsinline(trgt), 1)
@@ -150,7 +150,7 @@ nextsuc2:
                 indpos = 3
                 ' this is the end point
                 trgt = TargetTaskxml(i, indpos)
-                If trgt < 0 Then GoTo nextsuc3
+                If trgt < 1 Then GoTo nextsuc3
                 sipos = 1
                 mypos = 2
                 isns = SmartStringToInt(missymb.getnumberofsymbolsinline(trgt), 1)
@@ -178,7 +178,7 @@ nextsuc3:
                 indpos = 4
                 ' this is the end point
                 trgt = TargetTaskxml(i, indpos)
-                If trgt < 0 Then GoTo nextsuc4
+                If trgt < 1 Then GoTo nextsuc4
                 isns = SmartStringToInt(missymb.getnumberofsymbolsinline(trgt), 1)
                 If isns > 0 Then
                     For j = 1 To isns
@@ -202,7 +202,7 @@ nextsuc4:
                 indpos = 5
                 ' this is the end point
                 trgt = TargetTaskxml(i, indpos)
-                If trgt < 0 Then GoTo nextsuc5
+                If trgt < 1 Then GoTo nextsuc5
                 isns = SmartStringToInt(missymb.getnumberofsymbolsinline(trgt), 1)
                 If isns > 0 Then
                     For j = 1 To isns
