@@ -140,13 +140,13 @@ Partial Module MPCXml
       StartSymbolNoteString = ""
       FinishSymbolNoteString = ""
 
-      If StartSymbolNoteString <> "none" Then
+      If StartSymbolNoteField <> "none" Then
         StartSymbolNoteString = GetTaskValuexml(ntask, StartSymbolNoteField)
         StartSymbolNoteString = FormatSymbolText(StartSymbolNoteString, _
             StartSymbolNoteField)
       End If
 
-      If FinishSymbolNoteString <> "none" Then
+      If FinishSymbolNoteField <> "none" Then
 
         FinishSymbolNoteString = GetTaskValuexml( _
             ntask, FinishSymbolNoteField)
