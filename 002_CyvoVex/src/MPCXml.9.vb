@@ -101,7 +101,7 @@ Partial Module MPCXml
                     milesdatestring = FormatTheDateString(xmlFinishDate(ntaskxml))
                     symtag = GetSymbolTagString(UniqueidstringXML, "finish", "none", "none", "none", "none")
 
-                    .AddSymbol(currenttask, milesdatestring, 9, 0, 0, 0, 0, 1, _
+                    .AddSymbol(currenttask, milesdatestring, 10, 0, 0, 0, 0, 1, _
                                    plannedfinishhour, plannedfinishminute, "", _
                                    "", "", symtag)
                 End If
@@ -109,13 +109,12 @@ Partial Module MPCXml
                 ' date.
                 milesdatestring = FormatTheDateString(xmlStartDate(ntaskxml))
 
-                ' Only the literal "none" turns a note off. Otherwise this shared setting is
-                ' overwritten with this task's text, and the next task tests that text.
-                If StartSymbolNoteString <> "none" Then
+                ' A note field of "none" turns the note off.
+                If StartSymbolNoteField <> "none" Then
                     StartSymbolNoteString = GetTaskValuexml(ntaskxml, StartSymbolNoteField)
                     StartSymbolNoteString = FormatSymbolText(StartSymbolNoteString, StartSymbolNoteField)
                 End If
-                If FinishSymbolNoteString <> "none" Then
+                If FinishSymbolNoteField <> "none" Then
                     FinishSymbolNoteString = GetTaskValuexml(ntaskxml, FinishSymbolNoteField)
                     FinishSymbolNoteString = FormatSymbolText(FinishSymbolNoteString, FinishSymbolNoteField)
                 End If
