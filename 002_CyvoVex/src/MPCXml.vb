@@ -154,12 +154,14 @@ Partial Module MPCXml
             xmlGlobalCurrentDate = msproject.MilesXMLGetGlobalCurrentDate
 
             ' CDate parses the component's strings using the current culture. If parsing fails,
-            ' the global strings above are already set, the project dates keep their previous
-            ' values, and the task loop still widens them.
+            ' the global strings above are already set, the project dates are cleared to an
+            ' empty range, and the task loop widens them from the tasks.
             MPCMainA.ProjectStartDate = CDate(xmlGlobalStartDate)
             MPCMainA.ProjectFinishDate = CDate(xmlGlobalFinishDate)
 
         Catch ex3 As Exception
+            MPCMainA.ProjectStartDate = Date.MaxValue
+            MPCMainA.ProjectFinishDate = Date.MinValue
         End Try
 
 
