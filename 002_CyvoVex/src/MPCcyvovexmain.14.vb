@@ -55,7 +55,7 @@ Partial Module MPCcyvovexmain
                     PutOutTitle()
                     bRefreshable = True
 
-                    .SetHideBaselineSummaryBar("0ff")
+                    .SetHideBaselineSummaryBar("off")
 
                     Setfontandsymbolsizes()
                 End If
