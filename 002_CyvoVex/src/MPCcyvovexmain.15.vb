@@ -32,8 +32,8 @@ Module MPCcyvovexmain
 				If Not SmarterIsDate(todaydate) Then todaydate = .getcurrentdate()
 				prevspcp = Smartstringtodouble(.getpercentcomplete(ntask))
 				If Len(taskstartdate) < 3 Then Exit Sub
-				' Abs means a status date before the start still counts as positive elapsed days.
-				totdur = SmarterC1INT(Math.Abs(DateDiff("d", CDate(todaydate), CDate(taskstartdate))))
+				' A status date before the start gives negative elapsed days, which end up as 0 percent.
+				totdur = SmarterC1INT(DateDiff("d", CDate(taskstartdate), CDate(todaydate)))
 				oldfactor = totdur - (spi * totdur)
 				remdur = SmarterC1INT(Math.Abs(DateDiff("d", CDate(taskenddate), CDate(taskstartdate))))
 				' A task starting and ending on the same day stops here, before the division by
@@ -45,11 +45,11 @@ Module MPCcyvovexmain
 				fndstartloc = InStr(1, CStr(spi), "&")
 				If fndstartloc > 0 Then spi = Smartstringtodouble(Left(CStr(spi), fndstartloc - 1))
 				spcp = fudgefactor * spi
-				If spcp > 100 Then spcp = 100
+				If spcp > 1 Then spcp = 1
 				If spcp < 0 Then spcp = 0
-				' A result between 0 and 1 is read as a fraction and scaled to a percent, so 0.5
+				' The result is read as a fraction and scaled to a percent, so 0.5
 				' becomes 50.
-				If CDbl(spcp) > 0 And CDbl(spcp) < 1 Then spcp = CDbl(spcp) * 100
+				spcp = CDbl(spcp) * 100
 				spcp = Smartstringtodouble(Format(spcp, "0.00"))
 				If spcp <= 100 Then
 					.setpercentcomplete(ntask, spcp)
