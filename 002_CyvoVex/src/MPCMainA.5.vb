@@ -180,11 +180,11 @@ Partial Module MPCMainA
             sEventTypes = GetSymbolTagString(schedulepercent, "baselinestart", "none", "none", "none", "none")
             objmilestones.AddSymbol(currenttask, FormatTheDateStringShort(taskin.BaselineStart), 11, 6, newsymbolnumber + 2, 0, 0, 0, nhour, nMinute, "", "", "", sEventTypes)
 
-            ' nhour still holds the baseline start hour here. For a start at 08:00 and a
-            ' finish at 17:00 the finish uses hour 16. A start at hour 0 leaves nhour at 0
-            ' whatever the finish hour.
+            ' The baseline finish hour, if it is above zero, is moved back by one. For a finish
+            ' at 17:00 the finish uses hour 16. A finish at hour 0 stays 0.
+            nhour = Hour(taskin.BaselineFinish)
             If nhour > 0 Then
-                nhour = Hour(taskin.BaselineFinish) - 1
+                nhour = nhour - 1
             End If
 
             nMinute = Minute(taskin.BaselineFinish)

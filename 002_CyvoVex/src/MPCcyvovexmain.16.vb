@@ -188,11 +188,12 @@ Partial Module MPCcyvovexmain
             newsymboltagstring = GetSymbolTagString(symboltagstring, "baselinestart", "none", "none", "none", "none")
             objmilestones.AddSymbol(currenttask, FormatTheDateStringShort(CType(taskin.BaselineStart, Date)), 11, 6, symbolindex + 2, 0, 0, 0, nhour, nMinute, "", "", "", newsymboltagstring)
 
-            ' nhour still holds the baseline start hour here; if it is above zero, the finish hour
-            ' is moved back by one. For example, a 08:00 start and a 17:30 finish give 16:30. If
-            ' the start hour is zero, the hour stays 0.
+            ' The baseline finish hour, if it is above zero, is moved back by one. For example,
+            ' a 08:00 start and a 17:30 finish give 16:30. If the finish hour is zero, the hour
+            ' stays 0.
+            nhour = Hour(taskin.BaselineFinish)
             If nhour > 0 Then
-                nhour = Hour(taskin.BaselineFinish) - 1
+                nhour = nhour - 1
             End If
             nMinute = Minute(taskin.BaselineFinish)
 
