@@ -255,7 +255,13 @@ Allocdone:
 Testsubproject:
                 If ptask Is Nothing Then GoTo Blankrow
 
-                If Not CBool(ptask.Parent) And CStr(ptask.Subproject) = "" Then
+                Dim bHasParent As Boolean
+                Try
+                    bHasParent = ptask.Parent IsNot Nothing
+                Catch ex As Exception
+                    bHasParent = False
+                End Try
+                If Not bHasParent And CStr(ptask.Subproject) = "" Then
                     v_OutlineLevel = 1               'Cant be subproject
                 Else
 

@@ -133,7 +133,7 @@ Partial Module MPCcyvovexmain
                 Catch ex As Exception
                     If objT Is Nothing Then
                         GoTo forgetthistask
-                    ElseIf Not CBool(objT.Parent) And CStr(objT.Subproject) = "" Then
+                    ElseIf objT.Parent Is Nothing And CStr(objT.Subproject) = "" Then
                         i = 1
                     ElseIf objT.Subproject > "" Then
                         Currentsubprojectname = objT.Subproject

@@ -134,7 +134,7 @@ Partial Module MPCcyvovexmain
                             If Not bNameSet Then
                                 If task Is Nothing Then
                                     bBlankRow = True
-                                ElseIf Not CBool(task.Parent) And CStr(task.Subproject) = "" Then
+                                ElseIf task.Parent Is Nothing And CStr(task.Subproject) = "" Then
                                     isite = 1
                                 ElseIf task.Subproject > "" Then
                                     Currentsubprojectname = task.Subproject
