@@ -88,10 +88,13 @@ Partial Module MPCcyvovexmain
             currenttask = 0
             Currentsubprojectname = objproject.FullName
             Selection = objproject.Tasks
+            lastcurrenttask = Selection.Count
             For Each objT In Selection
                 Try
                     Checkforescapekey()
                     If objT Is Nothing Then
+                        totaltasks = totaltasks + 1
+                        currenttask = currenttask + 1
                         GoTo forgetthistask
                     End If
                     ' Tasks that start on time or early have a variance of zero or less and are
