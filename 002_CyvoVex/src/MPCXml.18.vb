@@ -59,6 +59,7 @@ Partial Module MPCXml
                     i = i + 1
                 Catch ex As Exception
                     Logerrormessage("E1", "PutOutSingleRowOfCustomSymbologyXML")
+                    i = SmartStringToInt(CStr(objmilesl.getnumberofsymbolsinline(currenttask)), 0) + 1
                 End Try
             Next
             ' Sorting waits until every symbol has been addressed by its index.

@@ -72,7 +72,7 @@ Partial Module MPCcyvovexmain
             totaltasks = 0
 
             task = tasks
-            nTasksToDo = currenttask
+            nTasksToDo = tasks.Count
             currenttask = 0
             Currentsubprojectname = objproject.FullName
             task = tasks
@@ -336,12 +336,13 @@ Partial Module MPCcyvovexmain
                             Setsymbolflag(taskno, i, 2)
 
                         End If
-                        ' i only advances after AddSymbol and its follow-up calls succeed, so a
-                        ' slot that throws leaves its index for the next slot.
+                        ' i advances here once the follow-up calls succeed; if a slot throws, the
+                        ' handler below recounts the row so i stays past every symbol added.
                         i = i + 1 'need to keep counting the number of task symbols put out.
 
                     Catch ex As Exception
                         Logerrormessage("E1", "PutOutSingleRowOfCustomSymbology")
+                        i = .getnumberofsymbolsinline(taskno) + 1
                     End Try
                 Next k
 
