@@ -209,9 +209,9 @@ Partial Module MPCcyvovexmain
                 PutOutNotesOnSchedule(currenttask, "finish", sf, 3, -3)
 
                 pc = Smartstringtodouble(tsk.percentcomplete)
-                ' A value of 100 or below 0 is not written, so the chart keeps whatever it already
+                ' A value above 100 or below 0 is not written, so the chart keeps whatever it already
                 ' shows.
-                If pc >= 0 And pc < 100 Then
+                If pc >= 0 And pc <= 100 Then
                     o.setpercentcomplete(currenttask, pc)
                 End If
             End If
