@@ -156,12 +156,12 @@ Partial Module MPCcyvovexmain
                 Checkforbaddates()
                 e1 = ProjectStartDate
                 f1 = ProjectFinishDate
-                ' DateDiff("d", a, b) is b minus a in days. So e1 becomes the later of
+                ' DateDiff("d", a, b) is b minus a in days. So e1 becomes the earlier of
                 ' ProjectStartDate and earliestday, and f1 the later of ProjectFinishDate and
                 ' latestday. Example: project 3/10 to 5/20 with earliestday 3/5 and latestday 6/2
-                ' gives e1 3/10 and f1 6/2, which round to 3/1 through 6/30.
+                ' gives e1 3/5 and f1 6/2, which round to 3/1 through 6/30.
                 daycountearly = SmartStringToInt(DateDiff("d", earliestday, ProjectStartDate), 0)
-                If daycountearly < 0 Then e1 = earliestday
+                If daycountearly > 0 Then e1 = earliestday
                 daycountlate = SmartStringToInt(DateDiff("d", latestday, ProjectFinishDate), 0)
                 If daycountlate < 0 Then f1 = latestday
                 'need range broad enough that symbol is off the page and don't get shadow ones
