@@ -127,7 +127,11 @@ outtahere:  'leave
                     If RefreshScheduleTagsize < 5 Then
                         Exit Try
                     End If
-                    chartcreationversion = refreshsplitinfo(5)
+                    Try
+                        chartcreationversion = refreshsplitinfo(5)
+                    Catch
+                        chartcreationversion = msprojectversion
+                    End Try
                     If RefreshScheduleTagsize < 6 Then
                         Exit Try
                     End If
@@ -201,9 +205,9 @@ leavesub:
 
     ''' <summary>
     ''' Runs only when ResetDates is 1. projectfinishdate2 ends as the earliest of the project
-    ''' finish and all symbol dates, and projectstartdate2 as the latest of the project start and
-    ''' all symbol dates. Example: start 1 Mar, finish 30 Jun, symbols 15 Feb and 20 Jul give 15 Feb
-    ''' and 20 Jul.
+    ''' start and all symbol dates, and projectstartdate2 as the latest of the project finish and
+    ''' all symbol dates, so the range can only widen. Example: start 1 Mar, finish 30 Jun, symbols
+    ''' 15 Feb and 20 Jul give 15 Feb and 20 Jul.
     ''' </summary>
     Public Sub RecomputeDateRanges()
         Dim tempdate As DateTime
@@ -224,8 +228,8 @@ leavesub:
             Exit Sub
         End If
         ' compute range of dates
-        projectfinishdate2 = MPCMainA.ProjectFinishDate
-        projectstartdate2 = MPCMainA.ProjectStartDate
+        projectfinishdate2 = MPCMainA.ProjectStartDate
+        projectstartdate2 = MPCMainA.ProjectFinishDate
         numberoflines = SmartStringToInt(objmilestones.GetNumberOfLines, 1)
         Try
             If numberoflines < 1 Then

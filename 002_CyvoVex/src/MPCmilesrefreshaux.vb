@@ -70,6 +70,7 @@ Module MPCmilesrefreshaux
                                     End If
                                 Catch ex As Exception
                                     Dodebugmessage("Trouble appending using field: " & AppendSymbologyRowNumberfield, "AppendTasks")
+                                    Continue For
                                 End Try
 
                                 Try
@@ -310,7 +311,11 @@ Module MPCmilesrefreshaux
                         If RefreshScheduleTagsize < 5 Then
                             Exit Try
                         End If
-                        chartcreationversion = CShort(refreshsplitinfo(5))
+                        Try
+                            chartcreationversion = CShort(refreshsplitinfo(5))
+                        Catch ex As Exception
+                            chartcreationversion = msprojectversion
+                        End Try
 
                         If RefreshScheduleTagsize < 6 Then
                             Exit Try
@@ -410,8 +415,8 @@ finished:
             ' Despite the names, FinishDate tracks the earliest date and BeginDate the latest.
             ' Both start at the project's dates, so the range can only widen. For example, a
             ' symbol 3 days before project start replaces FinishDate.
-            FinishDate = ProjectFinishDate
-            BeginDate = ProjectStartDate
+            FinishDate = ProjectStartDate
+            BeginDate = ProjectFinishDate
             nLines = smartstringtoint(.GetNumberOfLines, 1)
 
             Try
