@@ -49,13 +49,13 @@ Partial Module MPCmilesrefreshmain
             symboltagincomplete = False
             ' The highlight is cleared first and set again only when the date, hour or minute
             ' changes, so after a refresh only changed symbols are highlighted.
-            objmilestones.setsymbolproperty(mlstask, nsym, "highlight", 0)
             tempflagval = Getsymbolflag(mlstask, nsym)
             ' Flag 2 is set below whenever this routine changes the symbol, so a symbol already
             ' changed is not processed a second time.
             If tempflagval = 2 Then
                 GoTo nextstep0
             End If
+            objmilestones.setsymbolproperty(mlstask, nsym, "highlight", 0)
         Catch ex0 As Exception
             errstring = "E0"
             Logerrormessage(errstring, "RefreshSymbol")
@@ -85,8 +85,8 @@ Partial Module MPCmilesrefreshmain
         '=====================================================
         astrresult = Split(thisSymboltag, ",")
         Try
-            ' A tag with fewer than two fields is marked incomplete. Text mode 1 and note mode 1
-            ' then skip the tag rewrite.
+            ' A tag with fewer than two fields is marked incomplete. Every text and note mode
+            ' then skips the tag rewrite.
             If UBound(astrresult) < 1 Then
                 symboltagincomplete = True
             Else
@@ -319,7 +319,7 @@ nextstep3:
             ' field before the tag is rebuilt.
             nicknamestringfortag = thissymbolnickname
 
-
+            If symboltagincomplete Then GoTo nextstep4
             thisSymboltag = GetSymbolTagString(currentuniqueid, currentrefreshdatetype, currentsymtxt1, currentsymtxt2, currentsymtxt3, currentsymnote)
 
             Try

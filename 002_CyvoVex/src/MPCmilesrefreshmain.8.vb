@@ -322,8 +322,8 @@ EndOfSub:
             milestypedavarstrings = LCase(objmilestones.gettoolboxsymbolproperty(mlstoolsym, "usage"))
 
             ' Highlight is cleared before the usage check, so status symbols lose their highlight
-            ' too even though they are not redrawn.
-            objmilestones.setsymbolproperty(mlstask, mlssym, "highlight", 0)
+            ' too even though they are not redrawn. A symbol already changed (flag 2) keeps it.
+            If Getsymbolflag(mlstask, mlssym) <> 2 Then objmilestones.setsymbolproperty(mlstask, mlssym, "highlight", 0)
 
             ' Toolbox symbols whose usage is "status" are never redrawn from task data.
             If milestypedavarstrings = "status" Then
