@@ -22,7 +22,8 @@ Partial Module MPCmilesrefreshmain
                 Logerrormessage("0.1", "RefreshASingleMilestonesSchedule")
                 x = MsgBox("Trouble opening file: " & MSProjectFileName, vbOKCancel)
                 ' Cancel skips all task processing. Value sets are still refreshed and the result
-                ' line is still written. Choosing OK carries on with the refresh.
+                ' line is still written. Choosing OK carries on, but task processing is still
+                ' skipped while no project is open.
                 If x = vbCancel Then
                     GoTo doneall
                 End If
@@ -49,6 +50,7 @@ Partial Module MPCmilesrefreshmain
         ' The extra parentheses pass a copy, so refreshoutputstring cannot be changed even if the
         ' parameter is ByRef.
         WriteOutRefreshRecord((refreshoutputstring))
+        If objproject Is Nothing Then GoTo doneall
         refreshoutputstring = "Refreshing with: " + UCase(objproject.name) + " " + vbCrLf + " " + vbCrLf
         MilesSetStatusMessage(refreshoutputstring)
         WriteOutRefreshRecord((refreshoutputstring))
@@ -221,7 +223,7 @@ doneall:
         If ProjectInterfaceType <> "refreshmulti" Then
             ' The unmatched task report runs only for single-project refresh and only when it is
             ' enabled.
-            If iReportProjectTasksNotMatched = 1 Then ReportProjectTasksNotMatched()
+            If iReportProjectTasksNotMatched = 1 And Not objproject Is Nothing Then ReportProjectTasksNotMatched()
         End If
         refreshoutputstring = "Refresh Complete." + Str(dateschanged) + " date(s) changed"
         If nTasksAppended > 0 Then refreshoutputstring = refreshoutputstring + " " + Str(nTasksAppended) + " Tasks appended"
