@@ -79,6 +79,7 @@ Partial Module MPCmilesrefreshmain
                     x = Split(milesymboltext, ",")
                 Catch ex As Exception
                     Logerrormessage("2", "Refreshfoundtasks")
+                    numberofsymbolspertask = numberofsymbolspertask + 2
                     Continue For
                 End Try
 
@@ -115,6 +116,11 @@ Partial Module MPCmilesrefreshmain
                     thissymbolnickname = ""
                 Else
                     thissymbolnickname = CStr(x(6))
+                End If
+
+                If milestypesavarvalue < 1 Then
+                    numberofsymbolspertask = numberofsymbolspertask + 2
+                    Continue For
                 End If
 
                 milestypedavarstrings = LCase(CStr(x(1)))
@@ -223,32 +229,33 @@ EndOfSub:
                         x = Split(milesymboltext, ",")
                     Catch ex As Exception
                         Logerrormessage("3", "RefreshFoundTasksBaseline")
+                        numberofsymbolspertask = numberofsymbolspertask + 2
                         Continue For
                     End Try
 
 
                     milestypesavarvalue = UBound(x)
 
-                    If milestypesavarvalue < 3 Then
+                    If milestypesavarvalue < 2 Then
                         flaggedtext = "name"
                     Else
                         flaggedtext = CStr(x(2))
 
                     End If
 
-                    If milestypesavarvalue < 4 Then
+                    If milestypesavarvalue < 3 Then
                         Color = "none"
                     Else
                         Color = CStr(x(3))
                     End If
 
-                    If milestypesavarvalue < 5 Then
+                    If milestypesavarvalue < 4 Then
                         linkname = "none"
                     Else
                         linkname = CStr(x(4))
                     End If
 
-                    If milestypesavarvalue < 6 Then
+                    If milestypesavarvalue < 5 Then
                         symphase = "none"
                     Else
                         symphase = CStr(x(5))
