@@ -793,7 +793,7 @@ linktaskrowproblem3:
             .settoolboxsymbolproperty(46, "type", 3)
             .settoolboxsymbolproperty(45, "symbolsize", 0.5)
             .settoolboxsymbolproperty(46, "symbolsize", 0.5)
-            .settoolboxsymbolproperty(46, "usage", "normal")
+            .settoolboxsymbolproperty(45, "usage", "normal")
             .settoolboxsymbolproperty(46, "usage", "normal")
             .settoolboxsymbolproperty(45, "verticallevel", 1)
             .settoolboxsymbolproperty(46, "verticallevel", 1)

@@ -840,7 +840,7 @@ getout:
         symbolcode.settoolboxsymbolproperty(46, "type", 3)
         symbolcode.settoolboxsymbolproperty(45, "symbolsize", 0.5)
         symbolcode.settoolboxsymbolproperty(46, "symbolsize", 0.5)
-        symbolcode.settoolboxsymbolproperty(46, "usage", "normal")
+        symbolcode.settoolboxsymbolproperty(45, "usage", "normal")
         symbolcode.settoolboxsymbolproperty(46, "usage", "normal")
         symbolcode.settoolboxsymbolproperty(45, "verticallevel", 1)
         symbolcode.settoolboxsymbolproperty(46, "verticallevel", 1)
@@ -1001,7 +1001,7 @@ getout:
                     For targetrow = 1 To 20
                         objmilestonesL.putcelltag(milestonesrow, targetrow, Trim(realuid))
                         fieldtag = objmilestonesL.getcolumnproperty(targetrow, "columntag")
-                        If fieldtag <> "none" And Len(linktaskstextfield2) > 1 Then
+                        If fieldtag <> "none" And Len(fieldtag) > 1 Then
                             fieldtext = Gettherealfieldtext(fieldtag)
                             objmilestonesL.putcell(milestonesrow, targetrow, fieldtext)
                         End If
@@ -1238,7 +1238,7 @@ cont1:
                     For targetrow = 1 To 20
                         objmilestonesL.putcelltag(milestonesrow, targetrow, Trim(realuid))
                         fieldtag = objmilestonesL.getcolumnproperty(targetrow, "columntag")
-                        If fieldtag <> "none" And Len(linktaskstextfield2) > 1 Then
+                        If fieldtag <> "none" And Len(fieldtag) > 1 Then
                             fieldtext = Gettherealfieldtext(fieldtag)
                             objmilestonesL.putcell(milestonesrow, targetrow, fieldtext)
                         End If
@@ -1427,7 +1427,7 @@ cont1:
 
             Else
 
-                activetaskuniqueid = Str(realuid) & "," & Trim(linktasksdatefield) & " , , , , " & Trim(symbolnickname)
+                activetaskuniqueid = realuid & "," & Trim(linktasksdatefield) & ",,,,," & Trim(symbolnickname)
 
             End If
             objmilestonesL.Use20Columns()
