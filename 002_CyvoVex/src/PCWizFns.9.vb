@@ -215,8 +215,8 @@ Partial Module pcwizfns
             Call settoolboxsymbolproperty(11, "type", BaselineSummaryStartShape(pcwizmain.WhichSymbologyToolbox))
             Call settoolboxsymbolproperty(12, "type", Baselinesummaryfinishshape(pcwizmain.WhichSymbologyToolbox))
             If baselinesummarysymbollineColor(pcwizmain.WhichSymbologyToolbox) > -1 Then
-                Call settoolboxsymbolcolor(11, "fillcolor", baselinesummarysymbollineColor(pcwizmain.WhichSymbologyToolbox))
-                Call settoolboxsymbolcolor(12, "fillcolor", baselinesummarysymbollineColor(pcwizmain.WhichSymbologyToolbox))
+                Call settoolboxsymbolcolor(11, "outlinecolor", baselinesummarysymbollineColor(pcwizmain.WhichSymbologyToolbox))
+                Call settoolboxsymbolcolor(12, "outlinecolor", baselinesummarysymbollineColor(pcwizmain.WhichSymbologyToolbox))
             End If
 
             ' These baseline summary steps test > -1, so a pattern of 0 is applied here, while the
