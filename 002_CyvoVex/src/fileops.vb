@@ -36,7 +36,7 @@ Module fileops
             ' Expanding the outline can fail; that error only skips ahead to the second selectall.
             objproject.application.outlineshowsubtasks()
 enderror:
-
+            On Error GoTo -1
             On Error GoTo selectdone
             ' Selecting again after expanding lets the count below include subtasks that were
             ' collapsed; if this fails the count is still taken.
@@ -93,9 +93,10 @@ enderror:   'handle error
             If objproject Is Nothing Then
                 dobadprojectobjectmsg()
             End If
+            Exit Sub
         End If
-' Both the success path and the error path reach this point, so bProjectFileOpened is set either
-' way.
+' Only the success path reaches this point, so bProjectFileOpened is set only when the file
+' opened.
 startconnect:
         If pcwizmain.minimizeMicrosoftProject Then
             objproject.application.appminimize()
@@ -138,7 +139,8 @@ next3:
                 putdebugmessage("CreateObject for MS Project")
 
                 GoTo ignorecreateobject
-next1:          On Error GoTo next2
+next1:          On Error GoTo -1
+                On Error GoTo next2
                 If bDebugMessages Then
                     MsgBox("CreateObject(MSProject.Application.9)")
                 End If
@@ -146,7 +148,8 @@ next1:          On Error GoTo next2
                 putdebugmessage("CreateObject for MS Project 9")
                 objprojectnew = CreateObject("MSProject.Application.9")
                 GoTo ignorecreateobject
-next2:          On Error GoTo next3
+next2:          On Error GoTo -1
+                On Error GoTo next3
                 If bDebugMessages Then
                     MsgBox("CreateObject(MSProject.Application.8)")
                 End If
@@ -206,6 +209,7 @@ errormsg:          'handle error
                 ' fresh application object and tries the same file again.
                 objmilestones.CyvoVexErrorMessage("Check to see if MS Project is waiting for user input.  Press OK to try again")
                 objmilestones.DestroyModelessMessage()
+                On Error GoTo -1
 
             Loop
             errortext = "Call GetProjectInformation"
@@ -248,6 +252,7 @@ startconnect:
 tryspecifiedversion:
 
         errortext = "Problem opening file.  File may already be open."
+        On Error GoTo -1
         On Error GoTo trywithno98
         If bDebugMessages Then
             MsgBox("A2objproject = GetObject(mpcmodule1.MSProjectFilename,  MSProject.Project.8 )")
@@ -507,6 +512,7 @@ normalcontinue:
         foo = pcwizmain.objproject
         GoTo getnum
 getvar:  'for project 98 and earlier
+        On Error GoTo -1
         On Error GoTo requestversion
         msprojectversionstring = pcwizmain.objproject.version
 
