@@ -77,6 +77,7 @@ Friend Class frmCodedSymbols
         cbSymbolDatePlacement.Text = codedsymbolsDropDown6
         cbSymbolTextPlacement.Text = codedsymbolsDropDown7
         tbcodedsymbolscolumnheading.Text = codedsymbolscolumnheading
+        chkcodedsymbolsShowBar.CheckState = CType(codedsymbolsShowBar, System.Windows.Forms.CheckState)
         bCodedSummaryInitialized = True
     End Sub
     Public Sub Helpbutton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
