@@ -54,6 +54,8 @@ Friend Class frmCustom1
                     objmilestonestemp.loadfile(customtemplatex(nCustomTemplates - 1))
                 Else
                     objmilestonestemp.loadfile(customtemplatex(0))
+                    customptemplatename = customtemplatex(0)
+                    tempstring = CStr(cbcustomtemplate.Items(0))
                 End If
             End If
             GetScheduleTags()
@@ -67,15 +69,16 @@ Friend Class frmCustom1
             bCustom1Initialized = True
             refreshpictures()
             If nCustomTemplates > 0 Then
-                lastcustomtemplate = customtemplatex(nCustomTemplates - 1)
+                lastcustomtemplate = customtemplatex(If(Len(customtemplatex(nCustomTemplates - 1)) > 5, nCustomTemplates - 1, 0))
             End If
-            ' tempstring still holds the display name from the last pass of the loop, so the box
-            ' shows the last template.
+            ' tempstring holds the display name of the loaded template, so the box shows that
+            ' template.
             cbcustomtemplate.Text = tempstring
         Catch ex As Exception
             ' On failure this skips the second SetCustomWizardOptions call and keeps
             ' customptemplatename as set earlier. The preview is still refreshed and the form
             ' still marked initialized.
+            logerrormessage(("E3"), "frmCustom1_Load")
             GoTo showpictures
         End Try
         SetColumnSettings.SetCustomWizardOptions()

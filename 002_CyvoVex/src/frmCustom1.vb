@@ -76,7 +76,7 @@ Friend Class FrmCustom1
                     objmilestonestemp.LoadFile(customtemplatex(nCustomTemplates - 1))
                 Else
                     objmilestonestemp.LoadFile(customtemplatex(0))
-
+                    tempstring = CStr(cbcustomtemplate.Items(0))
                 End If
 
             End If
@@ -99,11 +99,10 @@ Friend Class FrmCustom1
             refreshpictures()
 
             If (nCustomTemplates > 0) Then
-                lastcustomtemplate = customtemplatex(nCustomTemplates - 1)
+                lastcustomtemplate = customtemplatex(If(Len(customtemplatex(nCustomTemplates - 1)) > 5, nCustomTemplates - 1, 0))
             End If
 
-            ' tempstring still holds the last name added, which matches the last entry in
-            ' customtemplatex.
+            ' tempstring holds the display name of the loaded template.
             cbcustomtemplate.Text = tempstring
         Catch ex As Exception
 
