@@ -105,7 +105,7 @@ Friend Class FrmCustom1
             ' tempstring holds the display name of the loaded template.
             cbcustomtemplate.Text = tempstring
         Catch ex As Exception
-
+            logerrormessage("E3", "frmCustom1_Load")
         End Try
 
         ' Runs even when the block above failed, so options and previews are always refreshed and
