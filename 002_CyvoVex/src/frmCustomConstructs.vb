@@ -123,9 +123,6 @@ Public Class frmCustomConstructs
             Else
                 frmCustomConstructsChooseSymbol.ckSetPercentComplete.Checked = False
             End If
-            ' The bitmap loads before the other fields. If the file is missing, the empty Catch
-            ' swallows the error and the chooser keeps the previous slot's values.
-            frmCustomConstructsChooseSymbol.SymbolImage.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(whichCustomConstructSymbol)))
             frmCustomConstructsChooseSymbol.UpdownCustomSymbolShape.Value = CCSymShape(whichCustomConstructSymbol)
             frmCustomConstructsChooseSymbol.cbDateField.Text = CCDateField(whichCustomConstructSymbol)
             frmCustomConstructsChooseSymbol.cbcustomsymboltext1.Text = CCSymText1(whichCustomConstructSymbol)
@@ -141,6 +138,9 @@ Public Class frmCustomConstructs
                 frmCustomConstructsChooseSymbol.UpDownOverrideLevel.Value = CCLevel(whichCustomConstructSymbol)
                 frmCustomConstructsChooseSymbol.setlevellabel(CCLevel(whichCustomConstructSymbol))
             End If
+            ' The bitmap loads after the other fields. If the file is missing, the empty Catch
+            ' swallows the error and only the image keeps its previous value.
+            frmCustomConstructsChooseSymbol.SymbolImage.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(whichCustomConstructSymbol)), Nothing)
         Catch ex As Exception
         End Try
     End Sub
@@ -368,27 +368,27 @@ Public Class frmCustomConstructs
         ' label updates, including the "none" handling.
         Try
 
-            btnSymbol1.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(1)))
-            btnSymbol2.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(2)))
-            btnSymbol3.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(3)))
-            btnSymbol4.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(4)))
-            btnSymbol5.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(5)))
-            btnSymbol6.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(6)))
-            btnSymbol7.Image = Image.FromFile(SymbolBitmapNames(CCSymShape(7)))
+            btnSymbol1.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(1)), btnSymbol1.Image)
+            btnSymbol2.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(2)), btnSymbol2.Image)
+            btnSymbol3.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(3)), btnSymbol3.Image)
+            btnSymbol4.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(4)), btnSymbol4.Image)
+            btnSymbol5.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(5)), btnSymbol5.Image)
+            btnSymbol6.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(6)), btnSymbol6.Image)
+            btnSymbol7.Image = LoadImageCopy(SymbolBitmapNames(CCSymShape(7)), btnSymbol7.Image)
             ' Only bar types 1 to 31 get an image. Other nonzero values leave whatever image the
             ' connector already shows.
             Dim bCCsymShapeGreaterThanZero1 As Boolean = CCBarType(1) > 0 And CCBarType(1) < 32
-            If bCCsymShapeGreaterThanZero1 Then btnConnector1.Image = Image.FromFile(ConnectorBitmapNames(CCBarType(1)))
+            If bCCsymShapeGreaterThanZero1 Then btnConnector1.Image = LoadImageCopy(ConnectorBitmapNames(CCBarType(1)), btnConnector1.Image)
             Dim bCCsymShapeGreaterThanZero2 As Boolean = CCBarType(2) > 0 And CCBarType(2) < 32
-            If bCCsymShapeGreaterThanZero2 Then btnConnector2.Image = Image.FromFile(ConnectorBitmapNames(CCBarType(2)))
+            If bCCsymShapeGreaterThanZero2 Then btnConnector2.Image = LoadImageCopy(ConnectorBitmapNames(CCBarType(2)), btnConnector2.Image)
             Dim bCCsymShapeGreaterThanZero3 As Boolean = CCBarType(3) > 0 And CCBarType(3) < 32
-            If bCCsymShapeGreaterThanZero3 Then btnConnector3.Image = Image.FromFile(ConnectorBitmapNames(CCBarType(3)))
+            If bCCsymShapeGreaterThanZero3 Then btnConnector3.Image = LoadImageCopy(ConnectorBitmapNames(CCBarType(3)), btnConnector3.Image)
             Dim bCCsymShapeGreaterThanZero4 As Boolean = CCBarType(4) > 0 And CCBarType(4) < 32
-            If bCCsymShapeGreaterThanZero4 Then btnConnector4.Image = Image.FromFile(ConnectorBitmapNames(CCBarType(4)))
+            If bCCsymShapeGreaterThanZero4 Then btnConnector4.Image = LoadImageCopy(ConnectorBitmapNames(CCBarType(4)), btnConnector4.Image)
             Dim bCCsymShapeGreaterThanZero5 As Boolean = CCBarType(5) > 0 And CCBarType(5) < 32
-            If bCCsymShapeGreaterThanZero5 Then btnConnector5.Image = Image.FromFile(ConnectorBitmapNames(CCBarType(5)))
+            If bCCsymShapeGreaterThanZero5 Then btnConnector5.Image = LoadImageCopy(ConnectorBitmapNames(CCBarType(5)), btnConnector5.Image)
             Dim bCCsymShapeGreaterThanZero6 As Boolean = CCBarType(6) > 0 And CCBarType(6) < 32
-            If bCCsymShapeGreaterThanZero6 Then btnConnector6.Image = Image.FromFile(ConnectorBitmapNames(CCBarType(6)))
+            If bCCsymShapeGreaterThanZero6 Then btnConnector6.Image = LoadImageCopy(ConnectorBitmapNames(CCBarType(6)), btnConnector6.Image)
             ' Bar type 0 means no bar: the connector is blanked and its white design-time
             ' background is reset.
             Dim bTask1BarNone As Boolean = CCBarType(1) = 0
@@ -580,7 +580,7 @@ Public Class frmCustomConstructs
             CCToolboxLevel(x) = CCMilestonesObject.gettoolboxsymbolproperty(x, "VerticalLevel")
         Next
         For x = 1 To 32
-            ConnectorBitmapNames(x) = CCMilestonesObject.Getconnectorbitmapex(x, symbolwidth)
+            ConnectorBitmapNames(x) = CCMilestonesObject.Getconnectorbitmapex(x, connectorwidth)
         Next
         For x = 1 To 64
             SymbolBitmapNames(x) = CCMilestonesObject.getsymbolbitmapex(x, symbolheight)
@@ -588,4 +588,15 @@ Public Class frmCustomConstructs
         ' The flag is set only after all three tables are filled.
         bTempfilesloaded = True
     End Sub
+    ''' <summary>
+    ''' Loads a bitmap as an in-memory copy so the file is not held open, and disposes the old
+    ''' image when one is given.
+    ''' </summary>
+    Private Function LoadImageCopy(path As String, old As Image) As Image
+        Using img As Image = Image.FromFile(path)
+            Dim copy As New Bitmap(img)
+            If old IsNot Nothing Then old.Dispose()
+            Return copy
+        End Using
+    End Function
 End Class
