@@ -141,7 +141,7 @@ Friend Class frmCustomOptions
                             key = "title3override"
                             Call pcwizmain.saveregistrysetting(key, pcwizmain.title3override)
                         End If
-                    Else
+                    ElseIf rbfromproject.Checked Then
                         Call objmilestonestemp.settitle1(tbFromProject1.Text)
                         Call objmilestonestemp.settitle2(tbFromProject2.Text)
                         Call objmilestonestemp.settitle3("")
