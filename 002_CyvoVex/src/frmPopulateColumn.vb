@@ -6,11 +6,10 @@ Public Class frmPopulateColumn
     End Sub
 
     ''' <summary>
-    ''' End stops the whole program at once, not just this dialog, so close events and later cleanup
-    ''' never run.
+    ''' Ends the program through Cleanup, which runs the closing steps first.
     ''' </summary>
     Private Sub CancelButton_Renamed_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
-        End
+        pcwizmain.Cleanup()
     End Sub
 
     Private Sub OKButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
