@@ -159,7 +159,7 @@ Public Class FormRefreshReport
         End While
 
         ' If more lines exist, print another page.
-        If (line IsNot Nothing) Then
+        If (line IsNot Nothing AndAlso streamToPrint.Peek() >= 0) Then
 
             ' Asks for another page, which calls this handler again.
             ev.HasMorePages = True
