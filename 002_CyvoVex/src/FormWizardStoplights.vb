@@ -311,6 +311,17 @@ Partial Public Class FormWizardStoplights
             End If
 
             If CHKAddStoplightColumn.CheckState = CheckState.Checked Then
+                If MPCWizMain.Stoplighttype = "none" Then
+                    If RBSingleNumber.Checked Then
+                        MPCWizMain.Stoplighttype = "SingleNumber"
+                    ElseIf RBCompareTwoNumberColumns.Checked Then
+                        MPCWizMain.Stoplighttype = "CompareTwoNumberColumns"
+                    ElseIf RBCompareTwoDateColumns.Checked Then
+                        MPCWizMain.Stoplighttype = "CompareTwoDateColumns"
+                    ElseIf RBBasedonstatus.Checked Then
+                        MPCWizMain.Stoplighttype = "basedonstatus"
+                    End If
+                End If
                 RBSingleNumber.Enabled = True
                 RBCompareTwoDateColumns.Enabled = True
                 RBCompareTwoNumberColumns.Enabled = True
@@ -320,7 +331,7 @@ Partial Public Class FormWizardStoplights
             Else
                 ' Unchecking stores the type as "none", which is also how Load tells that no
                 ' column was chosen: a saved "none" leaves the box unchecked and every option
-                ' disabled.
+                ' disabled. Checking it again takes the type from the option still selected.
                 MPCWizMain.Stoplighttype = "none"
 
                 RBSingleNumber.Enabled = False

@@ -449,7 +449,7 @@ Friend Class frmstops
 
     ''' <summary>
     ''' Clearing the box sets Stoplighttype to "none", so the next Load starts unchecked. Checking
-    ''' it again leaves the type as "none" until a type button is chosen.
+    ''' it again takes the type from the type button that is still selected, if any.
     ''' </summary>
     Private Sub Stoplight_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Stoplight.CheckedChanged
 
@@ -462,6 +462,17 @@ Friend Class frmstops
             End If
 
             If Stoplight.CheckState = System.Windows.Forms.CheckState.Checked Then
+                If Stoplighttype = "none" Then
+                    If rbSingleNumber.Checked Then
+                        Stoplighttype = "SingleNumber"
+                    ElseIf rbCompareTwoNumberColumns.Checked Then
+                        Stoplighttype = "CompareTwoNumberColumns"
+                    ElseIf rbCompareTwoDateColumns.Checked Then
+                        Stoplighttype = "CompareTwoDateColumns"
+                    ElseIf rbBasedonstatus.Checked Then
+                        Stoplighttype = "basedonstatus"
+                    End If
+                End If
                 rbSingleNumber.Enabled = True
                 rbCompareTwoDateColumns.Enabled = True
                 rbCompareTwoNumberColumns.Enabled = True
