@@ -127,15 +127,14 @@ Partial Module MPCcyvovexmain
                     If tsk.CV >= 0 Then
                         .putcell(currenttask, 2, Format(tsk.CV, "$#,##0.00;($#,##0.00)"))
                     Else
-                        .putcell(currenttask, 2, Format(Math.Abs(tsk.CV), "$#,##0.00;($#,##0.00)"))
+                        .putcell(currenttask, 2, Format(tsk.CV, "$#,##0.00;($#,##0.00)"))
                     End If
 
                     If tsk.SV >= 0 Then
                         .putcell(currenttask, 3, Format(tsk.SV, "$#,##0.00;($#,##0.00)"))
                     Else
-                        .putcell(currenttask, 3, Format(Math.Abs(tsk.SV), "$#,##0.00;($#,##0.00)"))
+                        .putcell(currenttask, 3, Format(tsk.SV, "$#,##0.00;($#,##0.00)"))
                     End If
-                    .putcell(currenttask, 3, Format(tsk.SV, "$#,##0.00;($#,##0.00)"))
                 Catch ex As Exception
                     LogErrorMessage("E2", "putoutsingletask")
                     GoTo finishup
