@@ -132,7 +132,7 @@ Partial Module MPCmilesrefreshmain
 445:                 End If
 
 450:             End If
-455:             If flagCellTagsMismatched Then
+455:             If flagCellTagsMismatched And maxsymtoolno > 0 And deltaerrorpercentcomplete >= 0 And deltaerrorpercentcomplete <= 100 Then
 456:                 filechar = "This row (" & milestaskno & ") is tagged with more than one UniqueID in column cel tags"
 457:                 WriteOutRefreshRecord(filechar)
 458:             End If
