@@ -32,9 +32,13 @@ Partial Module MPCWizFns
     Public Function SmarterIsDate(indate As String) As Boolean
         Dim yearstring As Integer
         SmarterIsDate = True
-        ' Any string IsDate accepts returns True here, before the "na", length and year checks.
+        ' Any string IsDate accepts returns here, before the "na" and length checks, and is True
+        ' only when its year is from 1800 to 3333.
         If IsDate(indate) Then
             SmarterIsDate = True
+            If DatePart("yyyy", indate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) < 1800 Or DatePart("yyyy", indate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) > 3333 Then
+                SmarterIsDate = False
+            End If
             Exit Function
         End If
 
