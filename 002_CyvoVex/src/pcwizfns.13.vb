@@ -214,12 +214,12 @@ skipall:
 
         End Try
 
-        If lastabc = 0 Then
+        If lastabc = 0 And Not obj Is Nothing Then
             obj.DisplayMessageBox("To populate a column, the rows must first be tagged with the " + _
                                   "Microsoft Project unique identifiers.")
         End If
         ' Cleanup runs before End because End ends the process at once.
-        obj.keepscheduleopen()
+        If Not obj Is Nothing Then obj.keepscheduleopen()
         Cleanup()
         pjApplication = Nothing
         objproject = Nothing
