@@ -246,9 +246,9 @@ Partial Module MPCWizFns
 		FormatCurrencyxx = SymbolText
 		
 		Try
-			' This is a string comparison. Text sorting below "0", such as "-5", is returned
-			' without currency formatting.
-			If SymbolText < "0" Then
+			' This is a string comparison. Text sorting below "0" is returned without currency
+			' formatting, except a negative amount such as "-5".
+			If SymbolText < "0" AndAlso Left(SymbolText, 1) <> "-" Then
 				Exit Function
 			End If
 			FormatCurrencyxx = FormatCurrency(SymbolText)

@@ -108,11 +108,11 @@ Partial Module pcwizfns
 
         FormatTheDateStringshortOLD = datestringin
 
-        Dim outdate As Date = datestringin
         Try
+            Dim outdate As Date = datestringin
 
-            If SmarterIsDate(Str(datestringin)) Then
-                FormatTheDateStringshortOLD = Format(datestringin, "Short Date")
+            If SmarterIsDate(datestringin) Then
+                FormatTheDateStringshortOLD = Format(outdate, "Short Date")
 
             End If
 
@@ -170,7 +170,7 @@ Partial Module pcwizfns
         Try
 
             ' This compares text, not numbers, so empty text comes back unformatted.
-            If SymbolText < "0" Then Exit Function
+            If SymbolText < "0" AndAlso Left(SymbolText, 1) <> "-" Then Exit Function
 
             ' Two decimals in the current culture's currency format, e.g. "1234.5" gives
             ' "$1,234.50" under US settings. Text that cannot be converted lands in the Catch and
@@ -219,7 +219,7 @@ Partial Module pcwizfns
                     getpagedimensionsfromsize = "Ansi B(17 by 11 in)"
                 End If
             Case 22
-                If pagesizey = 27 Then
+                If pagesizey = 17 Then
                     getpagedimensionsfromsize = "Ansi C(22 by 27 in)"
                 End If
             Case 34
