@@ -276,7 +276,7 @@ Partial Module pcwizmain
                 m = "9"
                 n = "SuppressShading" : v = SuppressShading
                 saveregistrysetting(n, v)
-                v = "shrink" : n = iReduceRows
+                v = "reducerows" : n = iReduceRows
                 saveregistrysetting(v, n)
                 n = "shadetaskrowpercent" : v = shadetaskrowpercent
                 saveregistrysetting(n, v)
