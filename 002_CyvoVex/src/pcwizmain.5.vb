@@ -19,7 +19,7 @@ Partial Module pcwizmain
             setupxmlfields()
             ' Slots 1 to 900 are converted and slot 0 is left as it was, so both fieldlist and
             ' fieldlistlc must hold index 900. Replace strips every space, not just single ones.
-            ' For example, "Baseline 1 Cost" becomes "baseline1cost" and "Actual  Finish" becomes
+            ' For example, "Baseline 1 Cost" becomes "baseline1cost" and "Actual Finish" becomes
             ' "actualfinish".
             For i = 1 To 900
                 fieldlistlc(i) = LCase(Replace(fieldlist(i), " ", ""))
@@ -59,20 +59,17 @@ Partial Module pcwizmain
                 addtofieldlist(fieldlist, "% Work complete", cnt)
                 addtofieldlist(fieldlist, "Actual Cost", cnt)
                 addtofieldlist(fieldlist, "Actual Duration", cnt)
-                ' A few names here carry two spaces between words, such as "Actual  Finish",
-                ' "Baseline  Cost" and "Remaining  Cost". They are stored exactly as written, so
-                ' any comparison against these entries has to use the same spacing.
-                addtofieldlist(fieldlist, "Actual  Finish", cnt)
+                addtofieldlist(fieldlist, "Actual Finish", cnt)
                 addtofieldlist(fieldlist, "Actual Overtime Cost", cnt)
                 addtofieldlist(fieldlist, "Actual Overtime Work", cnt)
-                addtofieldlist(fieldlist, "Actual  Start", cnt)
+                addtofieldlist(fieldlist, "Actual Start", cnt)
                 addtofieldlist(fieldlist, "Actual Work", cnt)
                 addtofieldlist(fieldlist, "ACWP", cnt)
-                addtofieldlist(fieldlist, "Actual  Finish", cnt)
-                addtofieldlist(fieldlist, "Baseline  Cost", cnt)
+                addtofieldlist(fieldlist, "Assignment", cnt)
+                addtofieldlist(fieldlist, "Baseline Cost", cnt)
                 addtofieldlist(fieldlist, "Baseline Duration", cnt)
-                addtofieldlist(fieldlist, "Baseline  Finish", cnt)
-                addtofieldlist(fieldlist, "Baseline  Start", cnt)
+                addtofieldlist(fieldlist, "Baseline Finish", cnt)
+                addtofieldlist(fieldlist, "Baseline Start", cnt)
                 addtofieldlist(fieldlist, "Baseline Work", cnt)
                 addtofieldlist(fieldlist, "Baseline 1 Cost", cnt)
                 addtofieldlist(fieldlist, "Baseline 1 Duration", cnt)
@@ -272,7 +269,7 @@ Partial Module pcwizmain
                 addtofieldlist(fieldlist, "Project", cnt)
                 addtofieldlist(fieldlist, "Recurring", cnt)
                 addtofieldlist(fieldlist, "RegularWork", cnt)
-                addtofieldlist(fieldlist, "Remaining  Cost", cnt)
+                addtofieldlist(fieldlist, "Remaining Cost", cnt)
                 addtofieldlist(fieldlist, "Remaining Duration", cnt)
                 addtofieldlist(fieldlist, "Remaining Overtime Cost", cnt)
                 addtofieldlist(fieldlist, "Remaining Overtime Work", cnt)

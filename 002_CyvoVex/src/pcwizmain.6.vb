@@ -95,7 +95,7 @@ Partial Module pcwizmain
 		
 		Try
 			frmGetEnterpriseFieldsStatus.tbNumberOfDefinedFields.Text = "Done"
-			If enterprisefieldcount > 0 Then
+			If enterprisefieldcount >= 0 Then
 				For i = 0 To enterprisefieldcount
 					tempfields = tempfields & enterprisefields(i) & ","
 					tempfieldconstants = tempfieldconstants & CStr(enterprisecontants(i)) & ","
@@ -264,8 +264,8 @@ Partial Module pcwizmain
 			If bIsFileXML = False Then
 				' Non-file projects get "none" as the first choice.
 				addtofieldlist(datefieldlist, "none", nf)
-				addtofieldlist(datefieldlist, "Actual  Finish", nf)
-				addtofieldlist(datefieldlist, "Actual  Start", nf)
+				addtofieldlist(datefieldlist, "Actual Finish", nf)
+				addtofieldlist(datefieldlist, "Actual Start", nf)
 				addtofieldlist(datefieldlist, "Baseline Start", nf)
 				For i = 1 To 10
 					' Str puts a leading space before a positive number, so this gives "Baseline
