@@ -46,6 +46,7 @@ Partial Module pcwizmain
 					' if there are no fields in Project Server for this number,
 					' the "FieldConstantToFieldName" property causes an automation error instead of a text string response
 					If n > 10000 Then Exit For
+					fieldname = ""
 					fieldname = objproject.Application.FieldConstantToFieldName(eptr)
 				Catch ex As System.Exception
 					' A failed lookup is logged and the scan moves on to the next constant.
@@ -143,7 +144,7 @@ Partial Module pcwizmain
 		nEnterpriseDurationFields = 0
 		' iterate through enterprise defined fields list
 		' and tally entries in each field type list
-		If enterprisefieldcount > 0 Then
+		If enterprisefieldcount >= 0 Then
 			For i = 0 To enterprisefieldcount
 				tempft = LCase(enterprisefieldtype(i))
 				' add entries to field type constant lists
