@@ -50,7 +50,7 @@ Partial Module pcwizmain
                 addtofieldlist(numberfieldlist, "ACWP", itm)
                 addtofieldlist(numberfieldlist, "Baseline Cost", itm)
                 For m = 1 To 10
-                    bn = "Baseline " & Trim(Str(m)) & "Cost"
+                    bn = "Baseline " & Trim(Str(m)) & " Cost"
                     addtofieldlist(numberfieldlist, bn, itm)
                 Next
                 addtofieldlist(numberfieldlist, "bcwp", itm)
@@ -69,7 +69,7 @@ Partial Module pcwizmain
                     bn = "Number " & Trim(Str(m))
                     addtofieldlist(numberfieldlist, bn, itm)
                 Next
-                addtofieldlist(numberfieldlist, "Remaining  Cost", itm)
+                addtofieldlist(numberfieldlist, "Remaining Cost", itm)
                 addtofieldlist(numberfieldlist, "Remaining Overtime Cost", itm)
                 addtofieldlist(numberfieldlist, "VAC", itm)
 
