@@ -303,7 +303,7 @@ Module MPCEarnedValueGraphs
 
         Dim acwpalldates, bcwpalldates, bcwsalldates, CostAllDates As Object
         Dim counter7 As Integer
-        Dim SmartSPI, smartCPI, cpitotal, spitotal, cpiactual, remainingcosttotal As Double
+        Dim cpivalue, spivalue, bcwstotal, bcwptotal, acwptotal, remainingcosttotal As Double
         Dim objvaluesets As Object
         objvaluesets = objmilestones
 
@@ -338,28 +338,28 @@ Module MPCEarnedValueGraphs
                 Try
                     Checkforescapekey()
                     endit = bcwsalldates.Item(counter7).EndDate
-                    If bcwpalldates Is Nothing Then spitotal = 0 Else spitotal = Smartstringtodouble(bcwpalldates.Item(counter7).Value)
-                    If bcwsalldates Is Nothing Then cpitotal = 0 Else cpitotal = Smartstringtodouble(bcwsalldates.Item(counter7).Value)
-                    If acwpalldates Is Nothing Then cpiactual = 0 Else cpiactual = Smartstringtodouble(acwpalldates.Item(counter7).Value)
+                    If bcwpalldates Is Nothing Then bcwptotal = 0 Else bcwptotal = Smartstringtodouble(bcwpalldates.Item(counter7).Value)
+                    If bcwsalldates Is Nothing Then bcwstotal = 0 Else bcwstotal = Smartstringtodouble(bcwsalldates.Item(counter7).Value)
+                    If acwpalldates Is Nothing Then acwptotal = 0 Else acwptotal = Smartstringtodouble(acwpalldates.Item(counter7).Value)
                     ' A zero or negative divisor gives 0. Zero results are not stored, so those
                     ' periods stay empty rather than plotting 0.
-                    If cpitotal > 0 Then
-                        smartCPI = spitotal / cpitotal
+                    If bcwstotal > 0 Then
+                        spivalue = bcwptotal / bcwstotal
                     Else
-                        smartCPI = 0
+                        spivalue = 0
                     End If
-                    If cpiactual > 0 Then
-                        SmartSPI = spitotal / cpiactual
+                    If acwptotal > 0 Then
+                        cpivalue = bcwptotal / acwptotal
                     Else
-                        SmartSPI = 0
+                        cpivalue = 0
                     End If
-                    If smartCPI <> 0 Then
-                        objvaluesets.SetglobalValueSetValue("SPI", endit, smartCPI)
+                    If spivalue <> 0 Then
+                        objvaluesets.SetglobalValueSetValue("SPI", endit, spivalue)
                     End If
                     msgstring = "SPI" & counter7 & " of " & bcwsalldates.Count
 
                     Refreshstatusform(msgstring)
-                    If SmartSPI <> 0 Then objvaluesets.SetglobalValueSetValue("CPI", endit, SmartSPI)
+                    If cpivalue <> 0 Then objvaluesets.SetglobalValueSetValue("CPI", endit, cpivalue)
                     msgstring = "CPI" & counter7 & " of " & bcwsalldates.Count
                     Refreshstatusform(msgstring)
                 Catch exbcwp As Exception
@@ -386,10 +386,10 @@ Module MPCEarnedValueGraphs
 
                         remainingcosttotal = Smartstringtodouble(CostAllDates.Item(counter7).Value)
                         ' the actual for each section
-                        cpiactual = Smartstringtodouble(acwpalldates.Item(counter7).Value)
+                        acwptotal = Smartstringtodouble(acwpalldates.Item(counter7).Value)
                         ' Remaining funds is cost minus actual for the period. For example, 1500 -
                         ' 1000 = 500. A result of 0 is not stored.
-                        RemainingCost = remainingcosttotal - cpiactual
+                        RemainingCost = remainingcosttotal - acwptotal
                         If RemainingCost <> 0 Then
                             objvaluesets.SetglobalValueSetValue("Remaining Funds", endit, RemainingCost)
                             msgstring = "Remaining Cost" & counter7 & " of " & CostAllDates.Count
