@@ -151,13 +151,8 @@ Module MPCCreateProjFromMiles
         Try
             If (width < 0) Or (width > 50) Then width = 20
 
-            ' For text1 the Create argument is False as well. Every other field is added with Create False,
-            ' into the table that already exists.
-            If fieldname = "text1" Then
-                objproject2.Application.TableEdit("GARTEDORMilestonesEntry1", True, False, True, , , fieldname, ColumnHeading, width, 0, True, False, , , -1)
-            Else
-                objproject2.Application.TableEdit("GARTEDORMilestonesEntry1", True, False, True, , , fieldname, ColumnHeading, width, 0, True, False, , , -1)
-            End If
+            ' Every field, text1 too, is added with Create False, into the table that already exists.
+            objproject2.Application.TableEdit("GARTEDORMilestonesEntry1", True, False, True, , , fieldname, ColumnHeading, width, 0, True, False, , , -1)
 
         Catch Exception_ As Exception
             Dodebugmessage("1", "setuptable")
