@@ -416,13 +416,13 @@ Finishcpispi:
         Dim tsalldates As Object
         Dim tsalldatavalue As Double
         Dim trycount As Integer = 0
-        Dim ohoh As Integer
+        Dim periodsread As Integer
         Dim countposition As Integer
         ' 0 requests no data.
         If whichtsdata = 0 Then Exit Sub
         ' these would bomb if called without setting up the CURRENTDATE with toolkit
         ' TIMESCALEDAYA gives error (because it doesnt look at the msproject current)
-        ohoh = 0
+        periodsread = 0
         Try
             With objproject.ProjectSummaryTask
                 startdate2 = .start
@@ -448,7 +448,7 @@ Finishcpispi:
                 ' A value of -1 ends the whole series at once, so later periods are not stored.
                 If tsalldatavalue = -1 Then Exit Sub
                 ' Zero periods jump past storing and the status update but still count toward
-                ' ohoh.
+                ' periodsread.
                 If tsalldatavalue = 0 Then
                     GoTo endofthistimescaleddata
                 Else
@@ -490,7 +490,7 @@ Finishcpispi:
 endofthistimescaleddata:
 
                 System.GC.Collect()
-                ohoh = ohoh + 1
+                periodsread = periodsread + 1
             Next counter7
         Catch exradioall As Exception
             ' We cant get to the data because the objproject times were not resent jsut before this function was called
