@@ -508,8 +508,6 @@ normalcontinue:
         ' Application.Version is tried first, then the project's version, then a fixed 10 if both
         ' fail.
         msprojectversionstring = pcwizmain.objproject.Application.Version  'new property - is it backwards compatible to 97 and 2000?
-        Dim foo As Object
-        foo = pcwizmain.objproject
         GoTo getnum
 getvar:  'for project 98 and earlier
         On Error GoTo -1
