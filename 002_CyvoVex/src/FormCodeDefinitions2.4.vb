@@ -177,7 +177,7 @@ Partial Public Class FormCodeDefinitions2
             ' The spinner's Decimal value is used as the index into ComboBitmapNames, so a value
             ' of 3 loads ComboBitmapNames(3). If the index is out of range or the file cannot be
             ' read, the exception is caught and the picture keeps its previous image.
-            LoadRowImage(PICComboRow1, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow1, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox1_ValueChanged")
@@ -189,11 +189,11 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox2.Value
-            LoadRowImage(PICComboRow2, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow2, ComboBitmapNames(Toolbox_Row))
             ' Row 1's preview is reloaded here too, so changing row 2 also redraws picture 1 from
             ' its own spinner, and Toolbox_Row ends up holding row 1's value rather than row 2's.
             Toolbox_Row = UPDOWNToolbox1.Value
-            LoadRowImage(PICComboRow1, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow1, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox2_ValueChanged")
@@ -205,7 +205,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox3.Value
-            LoadRowImage(PICComboRow3, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow3, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox3_ValueChanged")
@@ -217,7 +217,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox4.Value
-            LoadRowImage(PICComboRow4, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow4, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox4_ValueChanged")
@@ -229,7 +229,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox5.Value
-            LoadRowImage(PICComboRow5, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow5, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox5_ValueChanged")
@@ -241,7 +241,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox6.Value
-            LoadRowImage(PICComboRow6, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow6, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox6_ValueChanged")
@@ -253,7 +253,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox7.Value
-            LoadRowImage(PICComboRow7, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow7, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox7_ValueChanged")
@@ -265,7 +265,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox8.Value
-            LoadRowImage(PICComboRow8, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow8, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox8_ValueChanged")
@@ -277,7 +277,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox9.Value
-            LoadRowImage(PICComboRow9, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow9, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox9_ValueChanged")
@@ -289,7 +289,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox10.Value
-            LoadRowImage(PICComboRow10, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow10, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox10_ValueChanged")
@@ -301,7 +301,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox11.Value
-            LoadRowImage(PICComboRow11, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow11, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox11_ValueChanged")
@@ -313,7 +313,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox12.Value
-            LoadRowImage(PICComboRow12, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow12, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox12_ValueChanged")
@@ -325,7 +325,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox13.Value
-            LoadRowImage(PICComboRow13, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow13, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox13_ValueChanged")
@@ -337,7 +337,7 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox14.Value
-            LoadRowImage(PICComboRow14, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow14, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox14_ValueChanged")
@@ -349,17 +349,11 @@ Partial Public Class FormCodeDefinitions2
         Try
             If bFormCodedSelect2Initialized = False Then Exit Sub 'don't try to change object
             Toolbox_Row = UPDOWNToolbox15.Value
-            LoadRowImage(PICComboRow15, ComboBitmapNames(Toolbox_Row))
+            ReplacePreviewImage(PICComboRow15, ComboBitmapNames(Toolbox_Row))
         Catch ex As Exception
 
             Logerrormessage("E1", "FormCodedSelect2_UPDOWNToolbox15_ValueChanged")
         End Try
-    End Sub
-
-    Private Sub LoadRowImage(pic As System.Windows.Forms.PictureBox, fileName As String)
-        Dim oldImage As Image = pic.Image
-        pic.Image = Image.FromFile(fileName)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
