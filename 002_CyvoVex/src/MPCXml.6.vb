@@ -274,19 +274,20 @@ backout:
 
         ' These arrays are grown to cover both currenttask + 1 and tasknumber + 1 and are never
         ' shrunk. An out-of-range index in the writes below is caught and logged as E1.
-        GrowSuccessorArray(successor1, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor2, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor3, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor4, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor5, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        Dim successorupper As Integer = Math.Max(MPCWizMain.currenttask, tasknumber) + 1
+        GrowSuccessorArray(successor1, successorupper)
+        GrowSuccessorArray(successor2, successorupper)
+        GrowSuccessorArray(successor3, successorupper)
+        GrowSuccessorArray(successor4, successorupper)
+        GrowSuccessorArray(successor5, successorupper)
 
-        GrowSuccessorArray(successor1type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor2type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor3type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor4type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
-        GrowSuccessorArray(successor5type, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(successor1type, successorupper)
+        GrowSuccessorArray(successor2type, successorupper)
+        GrowSuccessorArray(successor3type, successorupper)
+        GrowSuccessorArray(successor4type, successorupper)
+        GrowSuccessorArray(successor5type, successorupper)
 
-        GrowSuccessorArray(nsuccessors, Math.Max(MPCWizMain.currenttask, tasknumber) + 1)
+        GrowSuccessorArray(nsuccessors, successorupper)
         nsuccessors(tasknumber) = successorcount
 
         Try
