@@ -163,7 +163,6 @@ Sub Populatecolumn()
         getmsg = "Unable to open the milestones file.  Unable to populate schedule."
         Call DoStandardMessageBox(getmsg)
         Call CleanupAndEnd()
-        End
     End Try
 
     Call Logthis("1", "populatecolumn")
