@@ -279,7 +279,7 @@ Partial Module MPCCodedSummary
                         Case 1
 
                             'keep track of the latest finish date
-                            If latedate > maxdate Then maxdate = latedate
+                            If CDate(latedate) > CDate(maxdate) Then maxdate = latedate
 
                             ' Symbol names are the unique id and "start" or "finish". Str puts
                             ' a leading space before a positive id, e.g. " 42,finish". A
@@ -295,7 +295,7 @@ Partial Module MPCCodedSummary
                             symbolname = Str(CDbl(uid)) & "," & "start"
 
                             'keeps track of the earliest date
-                            If maxfinishdate < mindate Then mindate = maxfinishdate
+                            If CDate(maxfinishdate) < CDate(mindate) Then mindate = maxfinishdate
 
                             putdebugmessage("draw start date")
                             objmilestones.AddSymbol(line, VB6.Format(maxfinishdate, dateformatstring), 4, 1, 0, 0, 0, 0, 12, 0, "", "", "", symbolname)
@@ -346,7 +346,7 @@ Partial Module MPCCodedSummary
                             mindate = CStr(objproject.ProjectFinish)
                             maxdate = CStr(objproject.ProjectStart)
                             line = line + 1
-                            symbolnumber = 0
+                            symbolnumber = 1
                         End If
                     End If
                 Next nmiles

@@ -2,8 +2,11 @@
 ' driven as a user does over tests/data/plan.xml (Text1 holds the codes Civil, Admin and Services).
 Public Class BuildWizardCodedTests
 
-    Private Function StartOnPlan(folder As String) As Process
-        Return Start(Path.Combine(folder, "chart.xml"), "projectinterfacetype=build", "msprojectfilename=" & DataFile("plan.xml", folder))
+    ' edit, when given, rewrites the copy of plan.xml first.
+    Private Function StartOnPlan(folder As String, Optional edit As Func(Of String, String) = Nothing) As Process
+        Dim plan As String = DataFile("plan.xml", folder)
+        If edit IsNot Nothing Then File.WriteAllText(plan, edit(File.ReadAllText(plan)))
+        Return Start(Path.Combine(folder, "chart.xml"), "projectinterfacetype=build", "msprojectfilename=" & plan)
     End Function
 
     Private Sub Keys(keys As String)
@@ -239,9 +242,9 @@ Public Class BuildWizardCodedTests
 
     ' Starts on plan.xml and opens the coded page; picks the type "downs" entries below Birds on the
     ' Wire (0: Birds on the Wire), sets the code names if asked and finishes there; the chart's file.
-    Private Function FinishOnTheCodedPage(downs As Integer, Optional setCodeNames As Boolean = False) As String
+    Private Function FinishOnTheCodedPage(downs As Integer, Optional setCodeNames As Boolean = False, Optional edit As Func(Of String, String) = Nothing) As String
         Dim folder As String = NewFolder()
-        Dim program As Process = StartOnPlan(folder)
+        Dim program As Process = StartOnPlan(folder, edit)
         Try
             Click("Coded (swimlane) charts")
             Window("Create a swimlane schedule")
@@ -280,6 +283,28 @@ Public Class BuildWizardCodedTests
         Assert.Equal({"Civil", "Admin", "Services"}, lines.Select(Function(l) Cell(l, 1)).ToArray())
         Assert.Equal({"03/07/2025 Survey", "04/04/2025 Foundations", "04/25/2025 Frame", "05/29/2025 Snagging"}, TextedSymbols(lines(0)))
         Assert.Equal({"05/09/2025 Electrical", "05/14/2025 Plumbing", "05/28/2025 Fit-out"}, TextedSymbols(lines(2)))
+    End Sub
+
+    ' A line's span ends at its latest finish, even when a later task of the list finishes a year
+    ' earlier (its date is the greater text).
+    <Fact>
+    Public Sub BirdsOnTheWireEndsEachLineAtItsLatestFinish()
+        Dim chart As String = FinishOnTheCodedPage(0, edit:=Function(plan) plan.Replace("<Start>2025-05-19T08:00:00</Start><Finish>2025-05-29T17:00:00</Finish>", "<Start>2024-12-16T08:00:00</Start><Finish>2024-12-20T17:00:00</Finish>"))
+        Dim civil As XElement = TitledLines(chart)(0)
+        Assert.Equal("04/25/2025", Prop(civil.Elements("symbol").Single(Function(s) Prop(s, "symboltype") = "10"), "date"))
+    End Sub
+
+    ' A code with more tasks than a line holds (20) goes on to a new line, where each symbol keeps
+    ' its own task's text.
+    <Fact>
+    Public Sub BirdsOnTheWireWrapsALongLineWithEachTasksText()
+        Dim survey As String = Nothing
+        Dim chart As String = FinishOnTheCodedPage(0, edit:=Function(plan)
+                                                                 survey = plan.Split({vbLf}, StringSplitOptions.None).Single(Function(l) l.Contains("<Name>Survey</Name>"))
+                                                                 Return plan.Replace("</Tasks>", String.Concat(Enumerable.Range(1, 18).Select(Function(k) survey.Replace("<UID>2</UID><ID>2</ID><Name>Survey</Name>", "<UID>" & (11 + k) & "</UID><ID>" & (11 + k) & "</ID><Name>Extra " & k & "</Name>") & vbLf)) & "</Tasks>")
+                                                             End Function)
+        Dim wrapped As XElement = Schedule(chart).Root.Elements("line").Single(Function(l) l.Elements("symbol").Any(Function(s) Prop(s, "symboltag").Trim() = "29,finish"))
+        Assert.Equal({"03/07/2025 Extra 17", "03/07/2025 Extra 18"}, TextedSymbols(wrapped))
     End Sub
 
     ' Without code definitions each code (its first 4 characters) opens a line; the project summary,
