@@ -162,10 +162,10 @@ StartofRefreshNext:
             sgetreg = "E0.5"
             Logerrormessage(sgetreg, "RefreshMain")
         End Try
-        ' With no chart object still set, control jumps back to the label and tries to open the
-        ' chart file again.
+        ' With no chart object still set, the chart file could not be opened and the run ends.
         If MPCcyvovexmain.objmilestones Is Nothing Then
-            GoTo StartofRefreshNext
+            DoStandardMessageBox("Trouble getting connection to Milestones Professional")
+            Call CleanupAndEnd()
         End If
         Try
             sOutputpath = MPCcyvovexmain.objmilestones.GetMyDocumentsFolder()
@@ -333,7 +333,8 @@ StartofRefreshNext:
             FormRefreshscreen.Show()
             FormRefreshscreen.TopMost = True
         Else
-            MsgBox("Refresh Using", vbYesNoCancel, "Refresh Using this file?")
+            ' Only Yes refreshes; No or Cancel ends the run and leaves the chart as it was.
+            If MsgBox("Refresh Using", vbYesNoCancel, "Refresh Using this file?") <> vbYes Then Call CleanupAndEnd()
 
             Call RefreshFromOneorMoreProjectSchedules()
             ' Highlighting of marked symbols follows highlightchangeddates: a value of 1 turns it
@@ -389,7 +390,7 @@ StartofRefreshNext:
             End If
             ' incorporate any enterprise fields (custom field names defined in oganizational designer by user....
             ' this total set of fields may be different on each user's machine
-            If objproject <> Nothing Then
+            If objproject IsNot Nothing Then
                 If ProjectInterfaceType <> "refreshmulti" And ProjectInterfaceType <> "refreshmultipserver" Then
                     ' For a single-file refresh with an open project whose type is below 2,
                     ' enterprise fields are skipped and the flag stays False, so a later call

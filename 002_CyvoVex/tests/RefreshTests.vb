@@ -191,6 +191,34 @@ Public Class RefreshTests
         Assert.Contains("1 date(s) changed", text)
     End Sub
 
+    ' Cancel to the saved-settings prompt ends the run and the schedule stays as it was.
+    <Fact>
+    Public Sub SavedSettingsRefreshCancelledLeavesTheSchedule()
+        Dim folder As String = NewFolder()
+        Dim schedule As String = DataFile("refresh-schedule.xml", folder)
+        Dim program As Process = StartRefresh(schedule, DataFile("refresh-plan-changed.xml", folder), "usecurrentsettings=yes")
+        Try
+            Answer("Refresh Using this file?", "Escape")
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Assert.Equal(#4/25/2025#, DateOf(Symbol(Line(Driver.Schedule(schedule), "5"), "5,finish,name,,,,")))
+    End Sub
+
+    ' A chart file that does not open is reported and the run ends.
+    <Fact>
+    Public Sub AChartFileThatDoesNotOpenIsReportedAndTheRunEnds()
+        Dim folder As String = NewFolder()
+        Dim program As Process = StartRefresh(Path.Combine(folder, "missing.xml"), DataFile("plan.xml", folder))
+        Try
+            Answer("Message from Project to Milestones Wizard")
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+    End Sub
+
     ' Only a change of date counts while times are ignored (the default); with the box cleared, a finish
     ' moved to another hour of the same day moves the symbol's hour.
     <Fact>
