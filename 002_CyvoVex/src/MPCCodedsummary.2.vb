@@ -41,6 +41,12 @@ Partial Module MPCCodedsummary
         Earliestfinishdate = ""
         Latestenddate = ""
 
+        ' An XML file has no Project session; its twin reads the file's tasks.
+        If bIsFileXML Then
+            PutOutTasksCodedXML()
+            Exit Sub
+        End If
+
         ' When no task set has been supplied, the tasks currently selected in Project are used.
         If tasks Is Nothing Then
             tasks = objproject.Application.ActiveSelection.Tasks
@@ -350,7 +356,7 @@ Partial Module MPCCodedsummary
 
                             StartSymbolText1(Listmax2, NMilestonexx) = sStartSymbolText1
                             StartSymbolText2(Listmax2, NMilestonexx) = sStartSymbolText2
-                            StartSymbolText2(Listmax2, NMilestonexx) = sStartSymbolText3
+                            StartSymbolText3(Listmax2, NMilestonexx) = sStartSymbolText3
                             StartSymbolNote(Listmax2, NMilestonexx) = sStartSymbolNote
                             FinishSymbolNote(Listmax2, NMilestonexx) = FinishSymbolNoteText
                             Finishdates(Listmax2, NMilestonexx) = barfinish

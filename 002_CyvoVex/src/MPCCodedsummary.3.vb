@@ -345,7 +345,7 @@ label2:
                         Actual_Milestones.AddSymbol(Actual_Milestones_row, FormatTheDateString(tr.Finish),
                         legfinish, toolboxrow, 0, 1, 0, 1, fnhour, tmfinishminutes, "", "", "", nextline)
                         If pathpercent >= 0.0 And pathpercent <= 100.0 Then
-                            Actual_Milestones.setsymbolproperty(Actual_Milestones_row, symbol_count + 1, "Percent1Override ", pathpercent)
+                            Actual_Milestones.setsymbolproperty(Actual_Milestones_row, symbol_count + 1, "Percent1Override", pathpercent)
                         End If
                     Catch ex191 As Exception
                         fieldname = "E7"

@@ -193,7 +193,7 @@ Partial Module MPCCodedsummaryXML
         End If
 
         For j = 1 To XMLnumberoftasks
-            If Len(SelectionFlag) > 3 And Not CBool(TaskSelectFlagXML(i)) Then
+            If Len(SelectionFlag) > 3 And Not CBool(TaskSelectFlagXML(j)) Then
                 Continue For
             End If
 
@@ -230,6 +230,7 @@ Partial Module MPCCodedsummaryXML
         ' Second pass: each task is placed in a section by its code prefix, and that section's
         ' dates, durations and columns are gathered.
         For j = 1 To XMLnumberoftasks
+            If Len(SelectionFlag) > 3 AndAlso Not CBool(TaskSelectFlagXML(j)) Then Continue For
 
             earliestnewfinish = CStr(xmlFinishDate(j))
             start1 = CStr(xmlStartDate(j))
@@ -333,7 +334,7 @@ AlreadyHave:
             For k = 1 To 20
                 Try
                     If Not ColumnTypes(k) = Nothing Then
-                        ColumnData(nsection, NMilestonexx, k) = CodeNames(k)
+                        ColumnData(nsection, NMilestonexx, k) = GetTaskValuexml(j, ColumnTypes(k))
 
                     End If
                 Catch ex As System.Exception
@@ -400,9 +401,9 @@ AlreadyHave:
                 If Rowbaselinestartdates(nsection) Is Nothing Or LCase(Rowbaselinestartdates(nsection)) = "na" Then
                     Rowbaselinestartdates(nsection) = baselinestart
                 Else
-                    If baselinestart < Rowbaselinestartdates(nsection) And baselinestart <> Nothing And LCase(baselinestart) <> "na" Then
+                    If baselinestart <> Nothing AndAlso LCase(baselinestart) <> "na" AndAlso CDate(baselinestart) < CDate(Rowbaselinestartdates(nsection)) Then
                         Rowbaselinestartdates(nsection) = baselinestart
-                        If baselinestart < Startproject Then
+                        If CDate(baselinestart) < CDate(Startproject) Then
                             Startproject = baselinestart
                         End If
                     End If
@@ -411,10 +412,10 @@ AlreadyHave:
                 If Rowbaselinefinishdates(nsection) Is Nothing Or LCase(Rowbaselinefinishdates(nsection)) = "na" Then
                     Rowbaselinefinishdates(nsection) = basefinish
                 Else
-                    If basefinish > Rowbaselinefinishdates(nsection) And basefinish <> Nothing And LCase(basefinish) <> "na" Then
+                    If basefinish <> Nothing AndAlso LCase(basefinish) <> "na" AndAlso CDate(basefinish) > CDate(Rowbaselinefinishdates(nsection)) Then
                         Rowbaselinefinishdates(nsection) = basefinish
 
-                        If basefinish > Endproject Then
+                        If CDate(basefinish) > CDate(Endproject) Then
                             Endproject = basefinish
                         End If
 
@@ -426,11 +427,11 @@ AlreadyHave:
                     ' For dynamicrollup, the row span also stretches to cover baseline dates, but
                     ' only when the task has both baseline dates.
                     If Not (FixedUpText(basefinish) = "na") And Not (FixedUpText(baselinestart) = "na") Then
-                        If basefinish <> Nothing And CDate(basefinish) > CDate(Rowfinishdates(nsection)) Then
+                        If basefinish <> Nothing AndAlso CDate(basefinish) > CDate(Rowfinishdates(nsection)) Then
                             Rowfinishdates(nsection) = basefinish
                         End If
 
-                        If baselinestart <> Nothing And CDate(baselinestart) < CDate(Rowstartdates(nsection)) Then
+                        If baselinestart <> Nothing AndAlso CDate(baselinestart) < CDate(Rowstartdates(nsection)) Then
                             Rowstartdates(nsection) = baselinestart
                         End If
                     End If

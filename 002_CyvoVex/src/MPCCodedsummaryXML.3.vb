@@ -219,14 +219,12 @@ Partial Module MPCCodedsummaryXML
                If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) Then
                   sectionfinishtexts1 = MPCXml.GetTaskValuexml(tasklinecount, pcwizmain.codedsymbolsandbarsStatusField)
                Else
-                  ' This is outside any Try, so a non-numeric value here ends the whole method
-                  ' rather than being logged.
-                  percentage = CDbl(MPCXml.GetTaskValuexml(tasklinecount, pcwizmain.codedsymbolsandbarsStatusField))
+                  ' A blank or non-numeric value gives 0.
+                  percentage = Smartobjecttostringtodouble2(MPCXml.GetTaskValuexml(tasklinecount, pcwizmain.codedsymbolsandbarsStatusField))
                End If
 
-               ' This replaces the value parsed just above for every case below. A conversion
-               ' failure here also ends the method.
-               percentage = CDbl(MPCXml.GetTaskValuexml(tasklinecount, MPCXml.xmlPercentComplete(tasklinecount)))
+               ' With a date status field the percentage comes from the task's percent complete.
+               If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) Then percentage = MPCXml.xmlPercentComplete(tasklinecount)
 
                ' Any code outside 1 to 12 is drawn as code 1, a finish marker only.
                If symbolrow < 1 Or symbolrow > 12 Then
@@ -311,7 +309,7 @@ Partial Module MPCCodedsummaryXML
                         objnumpointer.AddSymbol(startmilestonesrow, FormatTheDateString(MPCXml.xmlFinishDate(tasklinecount)), columnoffset, startmilestonestoolboxrow, 0, 1, 0, 1, earlyfinishdatetexthour, earlyfinishdatetextminute, "", "", "", sectionfinishsymbol)
 
                         If percentage >= 0 And percentage <= 100 Then
-                           objnumpointer.setsymbolproperty(startmilestonesrow, totalnumberofsymbols + 1, "Percent1Override ", percentage)
+                           objnumpointer.setsymbolproperty(startmilestonesrow, totalnumberofsymbols + 1, "Percent1Override", percentage)
                         End If
 
                      Catch ex As Exception

@@ -97,10 +97,6 @@ Partial Module MPCCodedsummaryXML
             ' Symbol numbers outside 1 to 12 become 1.
             If codedsymbolnumber < 1 Or codedsymbolnumber > 12 Then codedsymbolnumber = 1
 
-            ' For a non-summary task the values below come from the following task, and the loop
-            ' then resumes after it.
-            If xmlISsummary(ntask) = False Then ntask = ntask + 1
-
             targetstring = GetTaskValuexml(ntask, pcwizmain.codedsymbolsandbarsSymbology)
             specialcalendararray = Split(targetstring, ",")
 

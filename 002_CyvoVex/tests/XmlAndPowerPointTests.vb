@@ -76,6 +76,27 @@ Public Class XmlAndPowerPointTests
                                               l.Elements("symbol").Max(Function(s) Date.Parse(s.Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "date").Value)).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture)))
     End Sub
 
+    ' A coded chart (Birds on the Wire, the coded page's first type) from an XML file: a line for
+    ' each code of Text1, with its tasks' symbols.
+    <Fact>
+    Public Sub AnXmlProjectsCodedChartPutsOneLinePerCodeWithItsTasks()
+        Dim folder As String = NewFolder()
+        Dim chartFile As String = Path.Combine(folder, "chart.xml")
+        Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
+        Try
+            PickXmlFile(DataFile("plan.xml", folder))
+            Click("Coded (swimlane) charts")
+            Window("Create a swimlane schedule")
+            Click("FINISH")
+            Answer("Schedule") ' Import Complete
+            WaitExit(program)
+        Finally
+            [Stop](program)
+        End Try
+        Assert.Equal({"Civil Survey Foundations Frame Snagging", "Admin Permits approved Frame inspected Handover", "Services Electrical Plumbing Fit-out"},
+                     Schedule(chartFile).Root.Elements("line").Take(3).Select(Function(l) String.Join(" ", l.Descendants("p").Where(Function(p) {"1", "symboltext"}.Contains(CStr(p.Attribute("k"))) AndAlso p.Value <> "").Select(Function(p) p.Value))))
+    End Sub
+
     <Fact>
     Public Sub CancellingTheXmlFilePickerEndsTheProgramWithoutAChart()
         Dim folder As String = NewFolder()
