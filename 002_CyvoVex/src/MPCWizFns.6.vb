@@ -17,9 +17,10 @@ Partial Module MPCWizFns
                 Next i
             Else
                 numberlines = SmartStringToInt(x.getnumberoflines, 1)
-                ' With no pages, task lines are removed only when there is more than one.
+                ' With no pages, task lines are removed only when there is more than one. They go
+                ' from the last one down, as the pages do.
                 If numberlines > 1 Then
-                    For i = 1 To numberlines
+                    For i = numberlines To 1 Step -1
                         x.deletetaskline(i)
                     Next i
                 End If

@@ -254,6 +254,7 @@ Partial Module pcwizmain
                 saveregistrysetting(n, majortypestring)
                 n = "minortypestring"
                 saveregistrysetting(n, ptemplatename)
+                saveregistrysetting("ptemplatename", ptemplatename)
                 n = "OptionalConnector1" : v = ganttoptionalconnector(1)
                 saveregistrysetting(n, v)
                 v = "OptionalConnector2" : n = ganttoptionalconnector(2)
