@@ -214,17 +214,16 @@ Partial Module MPCCodedsummaryXML
                   columnoffset = 64
                End If
                ' The status text is kept only when the status field is a date field. Cases 9 and
-               ' 12 test it with SmarterIsDate.
+               ' 12 test it with SmarterIsDate. The percentage then comes from the task's percent
+               ' complete.
                sectionfinishtexts1 = " "
                If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) Then
                   sectionfinishtexts1 = MPCXml.GetTaskValuexml(tasklinecount, pcwizmain.codedsymbolsandbarsStatusField)
+                  percentage = MPCXml.xmlPercentComplete(tasklinecount)
                Else
                   ' A blank or non-numeric value gives 0.
                   percentage = Smartobjecttostringtodouble2(MPCXml.GetTaskValuexml(tasklinecount, pcwizmain.codedsymbolsandbarsStatusField))
                End If
-
-               ' With a date status field the percentage comes from the task's percent complete.
-               If Isstatusdatefield(pcwizmain.codedsymbolsandbarsStatusField) Then percentage = MPCXml.xmlPercentComplete(tasklinecount)
 
                ' Any code outside 1 to 12 is drawn as code 1, a finish marker only.
                If symbolrow < 1 Or symbolrow > 12 Then
