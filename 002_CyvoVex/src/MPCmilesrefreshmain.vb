@@ -128,7 +128,6 @@ Partial Module MPCmilesrefreshmain
             synerror = "E0.2"
             Logerrormessage(synerror, "RefreshMain")
         End Try
-StartofRefreshNext:
         dateschanged = 0
         ' An existing chart object is reused; the file is opened only when none is set.
         If MPCcyvovexmain.objmilestones Is Nothing Then
