@@ -298,9 +298,8 @@ Public Class BuildWizardCodedTests
     ' its own task's text.
     <Fact>
     Public Sub BirdsOnTheWireWrapsALongLineWithEachTasksText()
-        Dim survey As String = Nothing
         Dim chart As String = FinishOnTheCodedPage(0, edit:=Function(plan)
-                                                                 survey = plan.Split({vbLf}, StringSplitOptions.None).Single(Function(l) l.Contains("<Name>Survey</Name>"))
+                                                                 Dim survey As String = plan.Split({vbLf}, StringSplitOptions.None).Single(Function(l) l.Contains("<Name>Survey</Name>"))
                                                                  Return plan.Replace("</Tasks>", String.Concat(Enumerable.Range(1, 18).Select(Function(k) survey.Replace("<UID>2</UID><ID>2</ID><Name>Survey</Name>", "<UID>" & (11 + k) & "</UID><ID>" & (11 + k) & "</ID><Name>Extra " & k & "</Name>") & vbLf)) & "</Tasks>")
                                                              End Function)
         Dim wrapped As XElement = Schedule(chart).Root.Elements("line").Single(Function(l) l.Elements("symbol").Any(Function(s) Prop(s, "symboltag").Trim() = "29,finish"))
