@@ -29,6 +29,12 @@ Partial Module MPCCodedsummary
 
         k = 0
 
+        ' An XML file has no Project session; its twin reads the file's tasks.
+        If bIsFileXML Then
+            PutOutTasksCodedOutlinedXML()
+            Exit Sub
+        End If
+
 		FNname = "APutOutTasksCodedOutlined"
 
 		Dim xxx = objmilestones

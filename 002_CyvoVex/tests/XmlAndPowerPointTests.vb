@@ -76,25 +76,49 @@ Public Class XmlAndPowerPointTests
                                               l.Elements("symbol").Max(Function(s) Date.Parse(s.Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "date").Value)).ToString("M/d/yyyy", Globalization.CultureInfo.InvariantCulture)))
     End Sub
 
-    ' A coded chart (Birds on the Wire, the coded page's first type) from an XML file: a line for
-    ' each code of Text1, with its tasks' symbols.
-    <Fact>
-    Public Sub AnXmlProjectsCodedChartPutsOneLinePerCodeWithItsTasks()
+    ' Builds a coded (swimlane) chart of the type "downs" entries below the coded page's first, Birds on
+    ' the Wire, from plan.xml, rewritten by edit when given, picked in the host's XML file picker; the
+    ' saved schedule.
+    Private Shared Function BuildCodedFromThePlan(Optional downs As Integer = 0, Optional edit As Func(Of String, String) = Nothing) As XDocument
         Dim folder As String = NewFolder()
         Dim chartFile As String = Path.Combine(folder, "chart.xml")
+        Dim plan As String = DataFile("plan.xml", folder)
+        If edit IsNot Nothing Then File.WriteAllText(plan, edit(File.ReadAllText(plan)))
         Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
         Try
-            PickXmlFile(DataFile("plan.xml", folder))
+            PickXmlFile(plan)
             Click("Coded (swimlane) charts")
             Window("Create a swimlane schedule")
+            If downs > 0 Then
+                Click("Birds on the Wire")
+                Xdotool("key --delay 500 Escape" & String.Concat(Enumerable.Repeat(" Down", downs)))
+                Threading.Thread.Sleep(2000)
+            End If
             Click("FINISH")
             Answer("Schedule") ' Import Complete
             WaitExit(program)
         Finally
             [Stop](program)
         End Try
+        Return Schedule(chartFile)
+    End Function
+
+    ' Birds on the Wire from an XML file: a line for each code of Text1, with its tasks' symbols.
+    <Fact>
+    Public Sub AnXmlProjectsCodedChartPutsOneLinePerCodeWithItsTasks()
         Assert.Equal({"Civil Survey Foundations Frame Snagging", "Admin Permits approved Frame inspected Handover", "Services Electrical Plumbing Fit-out"},
-                     Schedule(chartFile).Root.Elements("line").Take(3).Select(Function(l) String.Join(" ", l.Descendants("p").Where(Function(p) {"1", "symboltext"}.Contains(CStr(p.Attribute("k"))) AndAlso p.Value <> "").Select(Function(p) p.Value))))
+                     BuildCodedFromThePlan().Root.Elements("line").Take(3).Select(Function(l) String.Join(" ", l.Descendants("p").Where(Function(p) {"1", "symboltext"}.Contains(CStr(p.Attribute("k"))) AndAlso p.Value <> "").Select(Function(p) p.Value))))
+    End Sub
+
+    ' Coded Outlined (the coded page's last type) from an XML file, every task with symbology (Number2) and toolbox row (Number3)
+    ' 1: each task is drawn on its own line at its own finish.
+    <Fact>
+    Public Sub AnXmlProjectsCodedOutlinedChartDrawsEachTaskOnItsOwnLine()
+        Dim chart As XDocument = BuildCodedFromThePlan(10, Function(plan) plan.
+            Replace("</ExtendedAttributes>", "<ExtendedAttribute><FieldID>188743768</FieldID><FieldName>Number2</FieldName></ExtendedAttribute><ExtendedAttribute><FieldID>188743769</FieldID><FieldName>Number3</FieldName></ExtendedAttribute></ExtendedAttributes>").
+            Replace("</Summary>", "</Summary><ExtendedAttribute><FieldID>188743768</FieldID><Value>1</Value></ExtendedAttribute><ExtendedAttribute><FieldID>188743769</FieldID><Value>1</Value></ExtendedAttribute>"))
+        Assert.Equal({"Survey 03/07/2025", "Permits approved 03/14/2025", "Foundations 04/04/2025", "Frame 04/25/2025", "Frame inspected 04/28/2025", "Electrical 05/09/2025", "Plumbing 05/14/2025", "Fit-out 05/28/2025", "Handover 05/30/2025", "Snagging 05/29/2025"},
+                     chart.Root.Elements("line").Where(Function(l) l.Elements("symbol").Any()).Select(Function(l) LineName(l) & " " & l.Element("symbol").Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "date").Value))
     End Sub
 
     <Fact>
