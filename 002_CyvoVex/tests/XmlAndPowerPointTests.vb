@@ -77,14 +77,14 @@ Public Class XmlAndPowerPointTests
     End Sub
 
     ' Builds a coded (swimlane) chart of the type "downs" entries below the coded page's first, Birds on
-    ' the Wire, from plan.xml, rewritten by edit when given, picked in the host's XML file picker; the
-    ' saved schedule.
-    Private Shared Function BuildCodedFromThePlan(Optional downs As Integer = 0, Optional edit As Func(Of String, String) = Nothing) As XDocument
+    ' the Wire, from plan.xml, rewritten by edit when given, picked in the host's XML file picker, with
+    ' these key=value settings; the saved schedule.
+    Private Shared Function BuildCodedFromThePlan(Optional downs As Integer = 0, Optional edit As Func(Of String, String) = Nothing, Optional settings As String() = Nothing) As XDocument
         Dim folder As String = NewFolder()
         Dim chartFile As String = Path.Combine(folder, "chart.xml")
         Dim plan As String = DataFile("plan.xml", folder)
         If edit IsNot Nothing Then File.WriteAllText(plan, edit(File.ReadAllText(plan)))
-        Dim program As Process = Start(chartFile, "projectinterfacetype=build", "projectxml=yes")
+        Dim program As Process = Start(chartFile, {"projectinterfacetype=build", "projectxml=yes"}.Concat(If(settings, {})).ToArray())
         Try
             PickXmlFile(plan)
             Click("Coded (swimlane) charts")
@@ -119,6 +119,19 @@ Public Class XmlAndPowerPointTests
             Replace("</Summary>", "</Summary><ExtendedAttribute><FieldID>188743768</FieldID><Value>1</Value></ExtendedAttribute><ExtendedAttribute><FieldID>188743769</FieldID><Value>1</Value></ExtendedAttribute>"))
         Assert.Equal({"Survey 03/07/2025", "Permits approved 03/14/2025", "Foundations 04/04/2025", "Frame 04/25/2025", "Frame inspected 04/28/2025", "Electrical 05/09/2025", "Plumbing 05/14/2025", "Fit-out 05/28/2025", "Handover 05/30/2025", "Snagging 05/29/2025"},
                      chart.Root.Elements("line").Where(Function(l) l.Elements("symbol").Any()).Select(Function(l) LineName(l) & " " & l.Element("symbol").Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "date").Value))
+    End Sub
+
+    ' Coded Symbols and Bars 2 from an XML file, with a line for each of plan.xml's three codes: each
+    ' task's finish is drawn on its code's line whatever the status field holds, and with a date
+    ' status field a task's own percent complete marks it done.
+    <Fact>
+    Public Sub AnXmlProjectsCodedSymbolsAndBars2ChartMarksTheTasksThatAreDone()
+        Dim codes As String() = {"codedcode1=Civil", "codedcode2=Admin", "codedcode3=Services", "comparecodelength=8"}
+        For Each c In {(Status:="none", Lines:={"Survey, Foundations, Frame, Snagging", "Permits approved, Frame inspected, Handover", "Electrical, Plumbing, Fit-out"}),
+                       (Status:="date1", Lines:={"Survey done, Foundations done, Frame, Snagging", "Permits approved done, Frame inspected, Handover", "Electrical, Plumbing, Fit-out"})}
+            Assert.Equal(c.Lines, BuildCodedFromThePlan(9, settings:=codes.Concat({"codedsymbolsandbarsstatusfield=" & c.Status}).ToArray()).Root.Elements("line").Take(3).
+                Select(Function(l) String.Join(", ", l.Elements("symbol").Select(Function(s) s.Elements("p").Single(Function(p) CStr(p.Attribute("k")) = "symboltext").Value & If(s.Elements("p").Any(Function(p) CStr(p.Attribute("k")) = "percent1override" AndAlso p.Value = "100"), " done", "")))))
+        Next
     End Sub
 
     <Fact>
