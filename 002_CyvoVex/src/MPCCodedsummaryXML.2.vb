@@ -193,7 +193,7 @@ Partial Module MPCCodedsummaryXML
         End If
 
         For j = 1 To XMLnumberoftasks
-            If Len(SelectionFlag) > 3 And Not CBool(TaskSelectFlagXML(j)) Then
+            If Len(SelectionFlag) > 3 And TaskSelectFlagXML(j) = "0" Then
                 Continue For
             End If
 
@@ -230,7 +230,7 @@ Partial Module MPCCodedsummaryXML
         ' Second pass: each task is placed in a section by its code prefix, and that section's
         ' dates, durations and columns are gathered.
         For j = 1 To XMLnumberoftasks
-            If Len(SelectionFlag) > 3 AndAlso Not CBool(TaskSelectFlagXML(j)) Then Continue For
+            If Len(SelectionFlag) > 3 AndAlso TaskSelectFlagXML(j) = "0" Then Continue For
 
             earliestnewfinish = CStr(xmlFinishDate(j))
             start1 = CStr(xmlStartDate(j))

@@ -42,7 +42,7 @@ Partial Module MPCCodedsummaryXML
             ' When SelectionFlag is longer than three characters, only tasks flagged in
             ' TaskSelectFlagXML are drawn. Every GoTo getoutofloop jumps straight to Next, so it
             ' skips drawing, column output and the OK2put flag for that task.
-            If Len(SelectionFlag) > 3 And Not CBool(TaskSelectFlagXML(ntask)) Then GoTo getoutofloop
+            If Len(SelectionFlag) > 3 And TaskSelectFlagXML(ntask) = "0" Then GoTo getoutofloop
 
             Try
                 targetstring = "Task:" & ntasksummary

@@ -167,7 +167,7 @@ Partial Module MPCCodedsummaryXML
         cyclelevel = 0
         For j = 1 To XMLnumberoftasks
             Try
-                If Len(SelectionFlag) > 3 AndAlso Not CBool(TaskSelectFlagXML(j)) Then Continue For
+                If Len(SelectionFlag) > 3 AndAlso TaskSelectFlagXML(j) = "0" Then Continue For
                 Checkforescapekey()
                 s = CodedSectionForCodeXML(GetTaskValuexml(j, CodeFieldforDynamicRollup))
                 If s < 1 Then Continue For
@@ -225,7 +225,7 @@ Partial Module MPCCodedsummaryXML
                 CodeFieldforDynamicRollup = codedpresentationtimelineCodeField
                 For j = 1 To XMLnumberoftasks
                     Checkforescapekey()
-                    If Len(SelectionFlag) > 3 AndAlso Not CBool(TaskSelectFlagXML(j)) Then Continue For
+                    If Len(SelectionFlag) > 3 AndAlso TaskSelectFlagXML(j) = "0" Then Continue For
                     code = Trim(GetTaskValuexml(j, codedpresentationtimelineCodeField))
                     If code = "" Then Continue For
                     r = -1

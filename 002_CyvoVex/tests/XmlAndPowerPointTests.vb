@@ -134,6 +134,16 @@ Public Class XmlAndPowerPointTests
         Next
     End Sub
 
+    ' Coded Gantt Bars from an XML file, with only the tasks whose Flag1 is set (the Civil ones)
+    ' chosen on the main window: only their code gets a line.
+    <Fact>
+    Public Sub AnXmlProjectsCodedChartTakesOnlyTheFlaggedTasks()
+        Dim chart As XDocument = BuildCodedFromThePlan(2, Function(plan) plan.
+            Replace("</ExtendedAttributes>", "<ExtendedAttribute><FieldID>188743752</FieldID><FieldName>Flag1</FieldName></ExtendedAttribute></ExtendedAttributes>").
+            Replace("<Value>Civil</Value></ExtendedAttribute>", "<Value>Civil</Value></ExtendedAttribute><ExtendedAttribute><FieldID>188743752</FieldID><Value>1</Value></ExtendedAttribute>"), {"selectionflag=Flag1"})
+        Assert.Equal({"Civi"}, chart.Root.Elements("line").Where(Function(l) l.Elements("symbol").Any()).Select(Function(l) l.Element("cells").Elements("p").First(Function(p) CStr(p.Attribute("k")) = "1").Value))
+    End Sub
+
     <Fact>
     Public Sub CancellingTheXmlFilePickerEndsTheProgramWithoutAChart()
         Dim folder As String = NewFolder()
